@@ -133,6 +133,15 @@ Partial Class frmPrincipal
         Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator
         Me.btLancamentoCusto = New System.Windows.Forms.ToolStripButton
         Me.btUcsBaixar = New System.Windows.Forms.ToolStripButton
+        Me.lanCustosAdm = New System.Windows.Forms.ToolStripMenuItem
+        Me.ProJoa = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuRelHP = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuRelSetor = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuRelUsuarios = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuRelNatCusto = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuRelTipOrdem = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuRelOrdenAberta = New System.Windows.Forms.ToolStripMenuItem
+        Me.MenuManutenções = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuPrincipal.SuspendLayout()
         Me.StatusStrip1.SuspendLayout()
         Me.TableLayoutPanel1.SuspendLayout()
@@ -301,10 +310,22 @@ Partial Class frmPrincipal
         '
         'mnuLancamentos
         '
-        Me.mnuLancamentos.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuLanCustos, Me.MateriaisAplicadosRetiradosToolStripMenuItem, Me.mnuTransfCustos, Me.mnUnitizacaoIndividual, Me.mnuBaixaIndividual, Me.mnuEncerramentoMensalODI, Me.mnuEncerramentoMensalODD, Me.mnuEncerramentoMensalODA})
+        Me.mnuLancamentos.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuLanCustos, Me.MateriaisAplicadosRetiradosToolStripMenuItem, Me.mnuTransfCustos, Me.mnUnitizacaoIndividual, Me.mnuBaixaIndividual, Me.mnuEncerramentoMensalODI, Me.mnuEncerramentoMensalODD, Me.mnuEncerramentoMensalODA, Me.lanCustosAdm, Me.ProJoa})
         Me.mnuLancamentos.Name = "mnuLancamentos"
         Me.mnuLancamentos.Size = New System.Drawing.Size(90, 20)
         Me.mnuLancamentos.Text = "&Lançamentos"
+        '
+        'ProJoa
+        '
+        Me.ProJoa.Name = "ProJoa"
+        Me.ProJoa.Size = New System.Drawing.Size(222, 22)
+        Me.ProJoa.Text = "JOA"
+        '
+        'lanCustosAdm
+        '
+        Me.lanCustosAdm.Name = "lanCustosAdm"
+        Me.lanCustosAdm.Size = New System.Drawing.Size(222, 22)
+        Me.lanCustosAdm.Text = "Rateio de Administração Central"
         '
         'mnuLanCustos
         '
@@ -447,10 +468,40 @@ Partial Class frmPrincipal
         '
         'mnuRelCadastros
         '
-        Me.mnuRelCadastros.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EspelhoDeOrdemToolStripMenuItem, Me.MateriaisToolStripMenuItem})
+        Me.mnuRelCadastros.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EspelhoDeOrdemToolStripMenuItem, Me.MateriaisToolStripMenuItem, Me.mnuRelHP, Me.mnuRelSetor, Me.mnuRelUsuarios, Me.mnuRelNatCusto, Me.mnuRelTipOrdem})
         Me.mnuRelCadastros.Name = "mnuRelCadastros"
         Me.mnuRelCadastros.Size = New System.Drawing.Size(180, 22)
         Me.mnuRelCadastros.Text = "&Cadastros"
+        '
+        'mnuRelTipOrdem
+        '
+        Me.mnuRelTipOrdem.Name = "mnuRelTipOrdem"
+        Me.mnuRelTipOrdem.Size = New System.Drawing.Size(222, 22)
+        Me.mnuRelTipOrdem.Text = "Tipos de Ordens"
+        '
+        'mnuRelNatCusto
+        '
+        Me.mnuRelNatCusto.Name = "mnuRelNatCusto"
+        Me.mnuRelNatCusto.Size = New System.Drawing.Size(222, 22)
+        Me.mnuRelNatCusto.Text = "Natureza de Custos"
+        '
+        'mnuRelUsuarios
+        '
+        Me.mnuRelUsuarios.Name = "mnuRelUsuarios"
+        Me.mnuRelUsuarios.Size = New System.Drawing.Size(222, 22)
+        Me.mnuRelUsuarios.Text = "Usuários"
+        '
+        'mnuRelSetor
+        '
+        Me.mnuRelSetor.Name = "mnuRelSetor"
+        Me.mnuRelSetor.Size = New System.Drawing.Size(222, 22)
+        Me.mnuRelSetor.Text = "Setores"
+        '
+        'mnuRelHP
+        '
+        Me.mnuRelHP.Name = "mnuRelHP"
+        Me.mnuRelHP.Size = New System.Drawing.Size(222, 22)
+        Me.mnuRelHP.Text = "Histórico Padrão"
         '
         'EspelhoDeOrdemToolStripMenuItem
         '
@@ -491,10 +542,16 @@ Partial Class frmPrincipal
         '
         'DiversosToolStripMenuItem
         '
-        Me.DiversosToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuCustoFinOdi, Me.UnitizaçãoToolStripMenuItem, Me.CustosRP132ToolStripMenuItem, Me.TermoDeEncerramentoToolStripMenuItem, Me.ResumoAnualPorContaToolStripMenuItem, Me.ConferênciaDeCustosToolStripMenuItem, Me.RazãoPorContaToolStripMenuItem, Me.mnuRelObrasEncerradas, Me.AdiçõesPorOrdemToolStripMenuItem, Me.BaixasPorOrdemToolStripMenuItem})
+        Me.DiversosToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuCustoFinOdi, Me.UnitizaçãoToolStripMenuItem, Me.CustosRP132ToolStripMenuItem, Me.TermoDeEncerramentoToolStripMenuItem, Me.ResumoAnualPorContaToolStripMenuItem, Me.ConferênciaDeCustosToolStripMenuItem, Me.RazãoPorContaToolStripMenuItem, Me.mnuRelObrasEncerradas, Me.AdiçõesPorOrdemToolStripMenuItem, Me.BaixasPorOrdemToolStripMenuItem, Me.mnuRelOrdenAberta})
         Me.DiversosToolStripMenuItem.Name = "DiversosToolStripMenuItem"
         Me.DiversosToolStripMenuItem.Size = New System.Drawing.Size(180, 22)
         Me.DiversosToolStripMenuItem.Text = "Diversos"
+        '
+        'mnuRelOrdenAberta
+        '
+        Me.mnuRelOrdenAberta.Name = "mnuRelOrdenAberta"
+        Me.mnuRelOrdenAberta.Size = New System.Drawing.Size(222, 22)
+        Me.mnuRelOrdenAberta.Text = "Ordens Abertas"
         '
         'mnuCustoFinOdi
         '
@@ -640,11 +697,17 @@ Partial Class frmPrincipal
         '
         'ManutençõesSELTEZAToolStripMenuItem
         '
-        Me.ManutençõesSELTEZAToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ArquivoManifestToolStripMenuItem, Me.checkUpdate, Me.SolicitarSuporteToolStripMenuItem, Me.mnuRastreamento, Me.frmHoraOrdem, Me.DeParaContábil2015ToolStripMenuItem, Me.AtualizarEstruturaPadrãoDosMenusToolStripMenuItem})
+        Me.ManutençõesSELTEZAToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ArquivoManifestToolStripMenuItem, Me.checkUpdate, Me.SolicitarSuporteToolStripMenuItem, Me.mnuRastreamento, Me.frmHoraOrdem, Me.DeParaContábil2015ToolStripMenuItem, Me.AtualizarEstruturaPadrãoDosMenusToolStripMenuItem, Me.MenuManutenções})
         Me.ManutençõesSELTEZAToolStripMenuItem.Image = CType(resources.GetObject("ManutençõesSELTEZAToolStripMenuItem.Image"), System.Drawing.Image)
         Me.ManutençõesSELTEZAToolStripMenuItem.Name = "ManutençõesSELTEZAToolStripMenuItem"
         Me.ManutençõesSELTEZAToolStripMenuItem.Size = New System.Drawing.Size(208, 22)
         Me.ManutençõesSELTEZAToolStripMenuItem.Text = "&Manutenções SELTEZA"
+        '
+        'MenuManutenções
+        '
+        Me.MenuManutenções.Name = "MenuManutenções"
+        Me.MenuManutenções.Size = New System.Drawing.Size(222, 22)
+        Me.MenuManutenções.Text = "Manutenções"
         '
         'ArquivoManifestToolStripMenuItem
         '

@@ -114,7 +114,7 @@ Partial Public Class frmPrincipal
         End Try
     End Sub
 
-    Private Sub mnuCustosCoorsel_Click(sender As Object, e As EventArgs) Handles mnuCustosCoorsel.Click
+    Private Sub mnuCustosCoorsel_Click(sender As Object, e As EventArgs) Handles mnuCustosPeltanix.Click
         Try
             frmImportarCustosCoorsel.Show(Me)
         Catch ex As Exception
@@ -180,9 +180,9 @@ Partial Public Class frmPrincipal
 
     Private Sub mnuTeste_Click(sender As Object, e As EventArgs) Handles mnuTeste.Click
         Try
-            frmTestes.Show(Me)
+            Form1.Show(Me)
         Catch ex As Exception
-            frmTestes.BringToFront()
+            Form1.BringToFront()
         End Try
     End Sub
 
@@ -299,9 +299,9 @@ Partial Public Class frmPrincipal
 
     Private Sub ContasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ContasToolStripMenuItem.Click
         Try
-            frmCadConta.Show(Me)
+            frmCadContaContabil.Show(Me)
         Catch ex As Exception
-            frmCadConta.BringToFront()
+            frmCadContaContabil.BringToFront()
         End Try
     End Sub
 

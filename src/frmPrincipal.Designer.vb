@@ -9,6 +9,15 @@ Partial Class frmPrincipal
     Friend WithEvents mnuSistema As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents mnuSair As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuManutenções As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRelOrdenAberta As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRelTipOrdem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRelNatCusto As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRelUsuarios As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRelSetor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRelHP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProJoa As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lanCustosAdm As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuCadastros As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuCadAcoc As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuCadClassificar As System.Windows.Forms.ToolStripMenuItem
@@ -78,7 +87,7 @@ Partial Class frmPrincipal
     Friend WithEvents ContabilidadeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ImportaçõesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuImportarCustosODC As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ManutençõesNSSToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ManutençõesSELTEZAToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ArquivoManifestToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents checkUpdate As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SolicitarSuporteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -301,7 +301,7 @@ Partial Public Class frmPrincipal
         End Try
     End Sub
 
-    Private Sub lanCustosAdm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lanCustosAdm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lanCustosAdm.Click
         Try
             My.Forms.frmLanRateio.Show(Me)
         Catch ex As Exception
@@ -309,7 +309,7 @@ Partial Public Class frmPrincipal
         End Try
     End Sub
 
-    Private Sub ProJoa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProJoa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProJoa.Click
 
         Try
             My.Forms.frmProJoa.Show(Me)
@@ -328,7 +328,7 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    Private Sub mnuRelHP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuRelHP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRelHP.Click
         Try
             My.Forms.frmRelHP.Show(Me)
         Catch ex As Exception
@@ -344,7 +344,7 @@ Partial Public Class frmPrincipal
         End Try
     End Sub
 
-    Private Sub mnuRelSetor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuRelSetor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRelSetor.Click
         Try
             My.Forms.frmRelSetor.Show(Me)
         Catch ex As Exception
@@ -352,7 +352,7 @@ Partial Public Class frmPrincipal
         End Try
     End Sub
 
-    Private Sub mnuRelUsuarios_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuRelUsuarios_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRelUsuarios.Click
         Try
             My.Forms.frmRelUsuario.Show(Me)
         Catch ex As Exception
@@ -360,7 +360,7 @@ Partial Public Class frmPrincipal
         End Try
     End Sub
 
-    Private Sub mnuRelNatCusto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuRelNatCusto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRelNatCusto.Click
         Try
             My.Forms.frmRelNatCusto.Show(Me)
         Catch ex As Exception
@@ -368,7 +368,7 @@ Partial Public Class frmPrincipal
         End Try
     End Sub
 
-    Private Sub mnuRelTipOrdem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuRelTipOrdem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRelTipOrdem.Click
         Try
             My.Forms.frmRelTipoOrdem.Show(Me)
         Catch ex As Exception
@@ -395,7 +395,7 @@ Partial Public Class frmPrincipal
         End Try
     End Sub
 
-    Private Sub mnuRelOrdenAberta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuRelOrdenAberta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRelOrdenAberta.Click
         Try
             My.Forms.frmRelOrdemAberta.Show(Me)
         Catch ex As Exception
@@ -453,7 +453,7 @@ Partial Public Class frmPrincipal
         My.Forms.frmLogin.btEntrar.PerformClick()
     End Sub
 
-    Private Sub MenuManutenções_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuManutenções_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuManutenções.Click
         Try
             My.Forms.frmManutencao.Show(Me)
         Catch ex As Exception

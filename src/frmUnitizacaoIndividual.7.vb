@@ -322,7 +322,7 @@ Partial Public Class frmUnitizacaoIndividual
             pstrSQL += "lancto_contab_custo = 1, "
             pstrSQL += "lancto_manual = 1, "
             pstrSQL += "modelo_ordem = """ & EscaparSQL(modPrincipal.gstrModeloOrdem) & """, "
-            pstrSQL += "data_hora_usuario = """ & Format(Now(), "yyyy-MM-dd HH:mm:ss") & """, "
+            pstrSQL += "data_hora_usuario = """ & Strings.Format(Now(), "yyyy-MM-dd HH:mm:ss") & """, "
             pstrSQL += "id_usuario = """ & usuario.id & """ "
             ' Executar is called with the same arguments for every statement here, and its result
             ' is not checked.
@@ -380,7 +380,7 @@ Partial Public Class frmUnitizacaoIndividual
             ' :: ACERTAR TOTAL DE ITENS NA CAPA
             ' -----------------------------------------------
             pstrSQL = "UPDATE lan_custo SET valor = """ & Replace(dblValor, ",", ".") & """, " & _
-                      "data_hora_usuario = """ & Format(Now(), "yyyy-MM-dd HH:mm:ss") & """, " & _
+                      "data_hora_usuario = """ & Strings.Format(Now(), "yyyy-MM-dd HH:mm:ss") & """, " & _
                       "id_usuario = """ & usuario.id & """ " & _
                       "WHERE id_lan_custo = " & id_lan_custo
             Executar(pstrSQL, True, 0, "")
@@ -444,13 +444,5 @@ Partial Public Class frmUnitizacaoIndividual
         ' Each change of account reloads the debit and credit choices for that account.
         BuscarDebitoCredito()
     End Sub
-
-    ''' <summary>
-    ''' Values are embedded between double quotes in the SQL text, so backslashes and double quotes
-    ''' are doubled; for example a"b\c becomes a""b\\c.
-    ''' </summary>
-    Private Function EscaparSQL(ByVal valor As String) As String
-        Return Replace(Replace(valor, "\", "\\"), """", """""")
-    End Function
 
 End Class

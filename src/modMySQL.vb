@@ -154,4 +154,33 @@ Module modMySQL
 erro:
         MsgBox(Err.Description, MsgBoxStyle.Exclamation)
     End Sub
+
+    ''' <summary>
+    ''' As Consultar, but each "?" of astrSQL takes the next of pValores as a parameter (never as SQL
+    ''' text). Errors are shown and logged as in Consultar.
+    ''' </summary>
+    Public Function ConsultarParametros(ByVal astrSQL As String, ByRef arsConsulta As ADODB.Recordset, ByVal ParamArray pValores() As Object) As Boolean
+        Try
+            arsConsulta = ComandoParametros(astrSQL).Execute(, pValores)
+            ConsultarParametros = True
+        Catch oExcecao As Exception
+            MsgBox("Erro ao consultar a expressão SQL, mensagem do banco de dados: " & oExcecao.Message, MsgBoxStyle.Critical)
+            GravaErro("Erro na função ConsultarParametros(" & strBancoDados & "): " & oExcecao.Message, astrSQL)
+            ConsultarParametros = False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' As Executar, with the "?" of astrSQL filled from pValores as parameters; returns the records
+    ''' affected. Errors go to the caller (GravaErro itself writes through here).
+    ''' </summary>
+    Public Function ExecutarParametros(ByVal astrSQL As String, ByVal ParamArray pValores() As Object) As Integer
+        Dim lobjRegistros As Object = 0
+        ComandoParametros(astrSQL).Execute(lobjRegistros, pValores)
+        Return CInt(lobjRegistros)
+    End Function
+
+    Private Function ComandoParametros(ByVal astrSQL As String) As ADODB.Command
+        Return New ADODB.Command With {.ActiveConnection = dbConnection, .CommandType = ADODB.CommandTypeEnum.adCmdText, .CommandText = astrSQL}
+    End Function
 End Module

@@ -1,0 +1,52 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmRelatorio
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.crvRelatorio = New CrystalDecisions.Windows.Forms.CrystalReportViewer
+        Me.SuspendLayout()
+        '
+        'crvRelatorio
+        '
+        Me.crvRelatorio.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.crvRelatorio.Location = New System.Drawing.Point(0, 0)
+        Me.crvRelatorio.Name = "crvRelatorio"
+        Me.crvRelatorio.Size = New System.Drawing.Size(784, 562)
+        Me.crvRelatorio.TabIndex = 0
+        '
+        'frmRelatorio
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(784, 562)
+        Me.Controls.Add(Me.crvRelatorio)
+        Me.KeyPreview = True
+        Me.Name = "frmRelatorio"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Relatório"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents crvRelatorio As CrystalDecisions.Windows.Forms.CrystalReportViewer
+End Class
