@@ -30,6 +30,8 @@ Public Module Apoio
         AoAbrir.Clear()
         Resposta = DialogResult.Yes
         Desconectar()
+        ' VIDA_DB_PORT aponta os testes para outro MariaDB local (o padrão é o das definições).
+        If Environment.GetEnvironmentVariable("VIDA_DB_PORT") <> "" Then mySqlPort = CInt(Environment.GetEnvironmentVariable("VIDA_DB_PORT"))
         Assert.True(Conectar(mySqlHostName, mySqlPort, "nss", mySqlUserName, mySqlPassWord))
         Assert.True(Executar("USE vida_" & pEmpresa))
         strNomeEmpresa = pEmpresa
