@@ -277,7 +277,7 @@ Sair:
                 ' One row per cost item, for entries of the current model within the period. The
                 ' LEFT JOIN keeps items whose account is not an active grade-7 account of this
                 ' company, and their conta_impressao is then empty.
-                strSql = "SELECT DISTINCT " & _
+                strSql = "SELECT " & _
                     "       `c`.`id_lan_custo`" & _
                     "     , `i`.`cod_conta_contab`" & _
                     "     , `c`.`data`" & _
@@ -528,7 +528,7 @@ Sair:
                                   " SET " & _
                                   " `id_string` = '" & Lote & "'," & _
                                   " `descricao` = 'LANÇAMENTOS " & gstrModeloOrdem & " DO MÊS'," & _
-                                  " `anomes` = " & istr_Ano_Contabil & istr_Mes_Contabil & "," & _
+                                  " `anomes` = " & istr_Ano_Contabil & istr_Mes_Contabil.PadLeft(2, "0"c) & "," & _
                                   " `status`= 'A'," & _
                                   " `tipo` = 'P'," & _
                                   " `ativo` = 1," & _

@@ -203,6 +203,7 @@ Public Class frmBaixaIndividual
 			With lrs
                    If .RecordCount > 0 Then
                        txtNumeroPatrimonial.Text = IIf(String.IsNullOrEmpty(.Fields("num_patrimonial").Value.ToString()), "", .Fields("num_patrimonial").Value.ToString())
+                       txtRegistroImob.Text = IIf(String.IsNullOrEmpty(.Fields("registro_imob").Value.ToString()), "", .Fields("registro_imob").Value.ToString())
                        txtIdBaixa.Text = Formatar(IIf(String.IsNullOrEmpty(.Fields("id").Value.ToString()), "", .Fields("id").Value.ToString()), "######", True)
 					txtCod_ordem.Text = IIf(String.IsNullOrEmpty(.Fields("cod_ordem").Value.ToString()), "", .Fields("cod_ordem").Value.ToString())
 					txtSub_ordem.Text = IIf(String.IsNullOrEmpty(.Fields("sub_ordem").Value.ToString()), "", .Fields("sub_ordem").Value.ToString())

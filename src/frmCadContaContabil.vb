@@ -79,7 +79,7 @@ Public Class frmCadContaContabil
         pstrSQL &= "descrição = """ & EscaparTexto(txtDescricao.Text) & """, "
         pstrSQL &= "grau = 7, "
         pstrSQL &= "tipo = 'S', "
-        pstrSQL &= "status = 'ATIVO' "
+        pstrSQL &= "status = 'ATIVA' "
 
         If vbln_conta_existe Then pstrSQL &= "WHERE conta = """ & EscaparTexto(txtCod_conta.Text) & """ "
 

@@ -453,7 +453,7 @@ Public Class frmCadContabilizacao
         lvFiltro.Items.Clear()
 
         If Len(Trim(txtFiltro.Text)) > 0 Then
-            l_criterio = "WHERE conta_impressao LIKE ""%" & Replace(Replace(txtFiltro.Text, "\", "\\"), """", "\""") & "%"" "
+            l_criterio = "WHERE " & IIf(integracaoCont.Length > 0 And pre_operacional = "0", "conta_impressao", "conta") & " LIKE ""%" & Replace(Replace(txtFiltro.Text, "\", "\\"), """", "\""") & "%"" "
         Else
             l_criterio = ""
         End If
@@ -486,7 +486,7 @@ Public Class frmCadContabilizacao
     End Sub
 
     Private Sub lvFiltro_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles lvFiltro.ItemCheck
-        AdicionarConta(lvFiltro.Items.Item(e.Index).Text, Strings.Left(Me.cbxTipo.Text, 1))
+        If e.NewValue = CheckState.Checked Then AdicionarConta(lvFiltro.Items.Item(e.Index).Text, Strings.Left(Me.cbxTipo.Text, 1))
     End Sub
 
     Private Sub AdicionarConta(ByVal conta As String, ByVal tipo As String)

@@ -829,7 +829,9 @@ Public Class frmCadMaterial
     Private Sub txtId_material_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtId_material.KeyDown
         ' Enter also reaches the form's KeyDown, which sends a Tab.
         If e.KeyCode = Keys.Enter And IsNumeric(txtId_material.Text) Then
-            Call BuscaDados(txtId_material.Text)
+            Dim rstTemp As New ADODB.Recordset
+            ' BuscaDados procura pelo id_auxiliar; o código digitado é o id (da UC ou componente escolhido).
+            If ConsultarParametros("SELECT id_auxiliar FROM material WHERE id = ? AND uc = ?", rstTemp, txtId_material.Text, IIf(cbxTipo.SelectedIndex = 0, 1, 0)) AndAlso Not rstTemp.EOF Then Call BuscaDados(rstTemp(0).Value)
         End If
     End Sub
 

@@ -118,8 +118,8 @@ Public Class frmCadPesquisa
     ''' owner stays disabled until FormClosed enables it again.
     ''' </summary>
     Private Sub frmPesPadrao_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' The "explorer" theme gives the list the same look as Windows Explorer lists.
-        SetWindowTheme(lvResultado.Handle, "explorer", Nothing)
+        ' The "explorer" theme gives the list the same look as Windows Explorer lists (uxtheme.dll: Windows only).
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then SetWindowTheme(lvResultado.Handle, "explorer", Nothing)
         Me.Owner.Enabled = False
         MontarCriterios()
         MontarCabecalhoColunas()

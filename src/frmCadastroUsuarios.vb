@@ -142,8 +142,7 @@ Public Class frmCadastroUsuarios
             strSql = "UPDATE `" & tabelaConfig & "`.`usuarios` SET "
             strSql &= "`nome` = '" & EscaparSql(txtNomeCompleto.Text) & "', "
             strSql &= "`senha` = '" & EscaparSql(Crypt(txtSenha.Text)) & "', "
-            strSql &= "`perfil_menu` = " & Microsoft.VisualBasic.Left(cbPerfilMenu.Text, 2) & ", "
-            strSql &= "`administrador` = TRUE "
+            strSql &= "`perfil_menu` = " & Microsoft.VisualBasic.Left(cbPerfilMenu.Text, 2) & " "
             'Condição para atualizar o usuário escolhido através do ID
             strSql &= "WHERE `id` = " & txtId.Text & " "
             Executar(strSql, True, 0, "")

@@ -162,9 +162,9 @@ Public Class frmExportacaoProjetosRealValor
 
                         Case Else
                             ' Removing CR and LF keeps each value on one line. The result is
-                            ' always a String, so numbers that reach this branch are stored as
-                            ' text.
-                            ef.Worksheets(planilhaProjetos).Cells(r + lIne, c + CCol).Value = Trim(Replace(Replace(RS(c).Value, Chr(13), ""), Chr(10), ""))
+                            ' always a String (NULL gives ""), so numbers that reach this branch
+                            ' are stored as text.
+                            ef.Worksheets(planilhaProjetos).Cells(r + lIne, c + CCol).Value = Trim(Replace(Replace(RS(c).Value.ToString, Chr(13), ""), Chr(10), ""))
 
                     End Select
                 Next

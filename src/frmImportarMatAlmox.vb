@@ -84,11 +84,10 @@ Public Class frmImportarMatAlmox
     End Sub
 
     ''' <summary>
-    ''' This runs on every change of Enabled, including the disable in btClassificar_Click, so the
-    ''' list reloads then and again whenever the form is enabled once more.
+    ''' The list reloads whenever the form is enabled again (after frmCadMaterial closes).
     ''' </summary>
     Private Sub frmImportarMatAlmox_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.EnabledChanged
-        Me.btVisualizar.PerformClick()
+        If Me.Enabled Then Me.btVisualizar.PerformClick()
     End Sub
 
     Private Sub frmImportarMatAlmox_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

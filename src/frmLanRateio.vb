@@ -366,7 +366,7 @@ Public Class frmLanRateio
                      """, " & _
             "num_doc = 'RATEIO', " & _
             "valor = """ & _
-                Replace(CDbl(lvOrdens.Items(intIndex).SubItems(4).Text), ",", ".") & _
+                Replace(CDbl(lvOrdens.Items(intIndex).SubItems(6).Text), ",", ".") & _
             """, " & _
             "id_hp = NULL, " & _
             "compl_hp = 'VLR REF. RATEIO ADMINISTRAÇÃO CENTRAL', " & _
@@ -402,7 +402,7 @@ Public Class frmLanRateio
                 lvOrdens.Items(intIndex).SubItems(3).Text & _
             """, " & _
             "valor = """ & _
-                Replace(CDbl(lvOrdens.Items(intIndex).SubItems(4).Text), ",", ".") & _
+                Replace(CDbl(lvOrdens.Items(intIndex).SubItems(6).Text), ",", ".") & _
             """, " & _
             "complemento = 'VLR REF. RATEIO ADMINISTRAÇÃO CENTRAL', " & _
             "tipo = 'D', " & _
@@ -418,7 +418,7 @@ Public Class frmLanRateio
 
                 If CDbl(Replace(BuscarValorDespesas("per", Formatar(intDespesa, "##", True)), "%", "")) > CDbl("0,00") Then
 
-                    dblValorRateado(intDespesa) = Format(CDbl(lvOrdens.Items(intIndex).SubItems(4).Text) * (CDbl(Replace(BuscarValorDespesas("per", Formatar(intDespesa, "##", True)), "%", "")) / 100), "standard")
+                    dblValorRateado(intDespesa) = Format(CDbl(lvOrdens.Items(intIndex).SubItems(6).Text) * (CDbl(Replace(BuscarValorDespesas("per", Formatar(intDespesa, "##", True)), "%", "")) / 100), "standard")
 
                     dblTotRateio = dblTotRateio + dblValorRateado(intDespesa)
 
@@ -426,9 +426,9 @@ Public Class frmLanRateio
 
             Next
 
-            If CDbl(lvOrdens.Items(intIndex).SubItems(4).Text) <> dblTotRateio Then
+            If CDbl(lvOrdens.Items(intIndex).SubItems(6).Text) <> dblTotRateio Then
 
-                dblValorDif = CDbl(lvOrdens.Items(intIndex).SubItems(4).Text) - dblTotRateio
+                dblValorDif = CDbl(lvOrdens.Items(intIndex).SubItems(6).Text) - dblTotRateio
 
                 For intDespesa = 0 To 25
 

@@ -126,10 +126,9 @@ Public Class frmProJoa
 
             Executar(pstrSQL, True, 0, "")
 
-            pstrSQL = "SELECT c.id_ordem, o.id_tipo_ordem, o.perc_financiado, t.cod_conta " & _
+            pstrSQL = "SELECT DISTINCT c.id_ordem, o.id_tipo_ordem, o.perc_financiado, t.cod_conta " & _
                       "FROM lan_custo AS c, cad_ordem AS o, cad_tipo_ordem AS t " & _
-                      "WHERE MONTH(data) <= """ & getConfig("MES_CONTABIL", "") & """ " & _
-                      "  AND YEAR(data) <= """ & getConfig("ANO_CONTABIL", "") & """ " & _
+                      "WHERE c.data <= """ & getConfig("ANO_CONTABIL", "") & "-" & getConfig("MES_CONTABIL", "") & "-" & UltimoDiaMes(getConfig("MES_CONTABIL", ""), getConfig("ANO_CONTABIL", "")) & """ " & _
                       "  AND c.id_ordem = o.id_ordem " & _
                       "  AND t.id_tipo_ordem = o.id_tipo_ordem " & _
                       "  AND o.modelo_ordem = """ & gstrModeloOrdem & """ "
@@ -137,13 +136,13 @@ Public Class frmProJoa
                 With lrsOrdens
                     If .RecordCount > 0 Then
                         Do While Not .EOF()
-                            lusIdTipoOrdem = IIf(String.IsNullOrEmpty(.Fields("id_tipo_ordem").Value.ToString), "", .Fields("id_tipo_ordem").Value.ToString)
+                            lusIdTipoOrdem = IIf(String.IsNullOrEmpty(.Fields("id_ordem").Value.ToString), "", .Fields("id_ordem").Value.ToString)
                             lusCod_conta = IIf(String.IsNullOrEmpty(.Fields("cod_conta").Value.ToString), "", .Fields("cod_conta").Value.ToString)
 
                             pstrSQL = "SELECT SUM(c.valor) AS total, t.tipo " & _
                                       "FROM lan_custo AS c, cad_tipo_custo AS t " & _
-                                      "WHERE MONTH(c.data) <= """ & getConfig("MES_CONTABIL", "") & """ " & _
-                                      "  AND YEAR(c.data) <= """ & getConfig("ANO_CONTABIL", "") & """ " & _
+                                      "WHERE c.data <= """ & getConfig("ANO_CONTABIL", "") & "-" & getConfig("MES_CONTABIL", "") & "-" & UltimoDiaMes(getConfig("MES_CONTABIL", ""), getConfig("ANO_CONTABIL", "")) & """ " & _
+                                      "  AND t.modelo_ordem = """ & gstrModeloOrdem & """ " & _
                                       "  AND c.cod_tipo_custo = t.cod_tipo_custo " & _
                                       "  AND c.id_ordem = """ & lusIdTipoOrdem & """ " & _
                                       "GROUP BY t.tipo "
@@ -217,9 +216,9 @@ Public Class frmProJoa
                                         End If
 
                                         '2º Buscar o tipo de custo de acordo com o modelo ordem.
-                                        pstrSQL = "SELECT c.tipo, c.cod_conta_contab " & _
-                                                  "FROM cad_custo_contab AS c, cad_tipo_ordem AS t " & _
-                                                  "WHERE t.id_tipo_ordem = c.id_tipo_ordem " & _
+                                        pstrSQL = "SELECT i.tipo, i.conta AS cod_conta_contab " & _
+                                                  "FROM cad_custo_contab AS c, cad_custo_contab_item AS i, cad_tipo_ordem AS t " & _
+                                                  "WHERE t.id_tipo_ordem = c.id_tipo_ordem AND i.id_custo_contab = c.id " & _
                                                   "  AND c.modelo_ordem = """ & gstrModeloOrdem & """ " & _
                                                   "  AND c.cod_tipo_custo = """ & lusCodTipoRecurso & """ " & _
                                                   "  AND t.cod_conta = """ & lusCod_conta & """ "

@@ -123,6 +123,8 @@ Public Class frmRelBalanceteMensal
         pstrSQL &= "  AND o.modelo_ordem = """ & gstrModeloOrdem & """ "
         pstrSQL &= "  AND c.cod_ordem = t.cod_tipo_ordem  "
         pstrSQL &= "  AND c.conta = t.cod_conta "
+        ' In Mensal mode the end picker is hidden: the window ends with the chosen month.
+        If pstrTipoDeRelatorio = "Mensal" Then dtpMesAnoFim.Value = dtpMesAnoInicio.Value
         If chkResumo.Checked Then
             ' The window starts on 1 January of the year before the start year and ends on the
             ' last day of the end month. For example, start year 2 and end month 5 of year 3 give

@@ -42,7 +42,7 @@ Public Class frmRelCustoRP132
         AbrirFormAguarde("", Nothing)  'chama a tela aguarde
 
         If Len(Trim(txtCod_ordem.Text)) > 0 Then
-            strCod_ordem = " AND c.cod_ordem = " & txtCod_ordem.Text
+            strCod_ordem = " AND u.cod_ordem = " & txtCod_ordem.Text
         End If
 
         ' Seleciona os dados que serão apresentados no relatório
@@ -251,6 +251,7 @@ Public Class frmRelCustoRP132
         pstrSQL &= "  AND u.conta = t.cod_conta "
         pstrSQL &= "  AND MONTH(u.data_imobilizacao) = """ & Month(Me.dtpMesAno.Text) & """ "
         pstrSQL &= "  AND YEAR(u.data_imobilizacao) = """ & Year(Me.dtpMesAno.Text) & """ "
+        pstrSQL &= strCod_ordem & " "
 
         pstrSQL &= "GROUP BY cod_ordem, sub_ordem, id_tipo_instalacao "
 

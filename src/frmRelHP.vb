@@ -1,6 +1,6 @@
 Public Class frmRelHP
 
-    Private Sub btnFechar_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnFechar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btFechar.Click
         Me.Close()
         Me.DestroyHandle()
     End Sub

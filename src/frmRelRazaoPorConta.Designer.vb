@@ -222,7 +222,7 @@ Partial Class frmRelRazaoPorConta
         Me.Label4.TabIndex = 48
         Me.Label4.Text = "Tipo Custo:"
         '
-        'frmRelSlipContabil
+        'frmRelRazaoPorConta
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -232,10 +232,10 @@ Partial Class frmRelRazaoPorConta
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.KeyPreview = True
         Me.MaximizeBox = False
-        Me.Name = "frmRelSlipContabil"
+        Me.Name = "frmRelRazaoPorConta"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "Relatório de SLIP Contábil"
+        Me.Text = "Relatório de Razão por Conta"
         Me.gbOpcoesImpressao.ResumeLayout(False)
         Me.gbOpcoesImpressao.PerformLayout()
         Me.tsMenuPrincipal.ResumeLayout(False)

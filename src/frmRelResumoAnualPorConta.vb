@@ -145,41 +145,6 @@ Public Class frmRelResumoAnualPorConta
 
         Executar(pstrSQL, True, 0, "")
 
-        'CALCULAR TOTAL DEBITO DO PERIODO ANTERIOR AO INICIO DO PERIODO SELECIONADO
-        pstrSQL = "SELECT COALESCE(SUM(custo.valor),0) AS total FROM lan_custo AS custo, cad_tipo_custo AS tipo_custo " & _
-                  "WHERE custo.conta = """ & SqlTexto(strConta) & """ " & _
-                  "AND custo.data < """ & Year(CDate(dtpMesAno1.Text)) & "-" & Month(CDate(dtpMesAno1.Text)) & "-" & "01"" " & _
-                  "AND tipo_custo.modelo_ordem = """ & SqlTexto(gstrModeloOrdem) & """ " & _
-                  "AND custo.modelo_ordem = """ & SqlTexto(gstrModeloOrdem) & """ " & _
-                  "AND custo.cod_tipo_custo = tipo_custo.cod_tipo_custo AND tipo_custo.tipo = 'D'"
-
-        Consultar(pstrSQL, objRs2, True, False)
-
-        If objRs2.RecordCount > 0 Then
-            ' The opening balance is debits before the start month minus credits before it. Debits
-            ' 500 and credits 200 give 300.
-            dblAnterior = IIf(String.IsNullOrEmpty(objRs2.Fields("total").Value.ToString), 0, objRs2.Fields("total").Value.ToString)
-        Else
-            dblAnterior = 0
-        End If
-        If objRs2.State = 1 Then objRs2.Close()
-
-        'CALCULAR TOTAL CREDITO DO PERIODO ANTERIOR AO INICIO DO PERIODO SELECIONADO
-        pstrSQL = "SELECT COALESCE(SUM(custo.valor),0) AS total FROM lan_custo AS custo, cad_tipo_custo AS tipo_custo " & _
-                  "WHERE custo.conta = """ & SqlTexto(strConta) & """ " & _
-                  "AND custo.data < """ & Year(CDate(dtpMesAno1.Text)) & "-" & Month(CDate(dtpMesAno1.Text)) & "-" & "01"" " & _
-                  "AND tipo_custo.modelo_ordem = """ & SqlTexto(gstrModeloOrdem) & """ " & _
-                  "AND custo.modelo_ordem = """ & SqlTexto(gstrModeloOrdem) & """ " & _
-                  "AND custo.cod_tipo_custo = tipo_custo.cod_tipo_custo AND tipo_custo.tipo = 'C'"
-        Consultar(pstrSQL, objRs2, True, False)
-
-        If objRs2.RecordCount > 0 Then
-            dblAnterior -= IIf(String.IsNullOrEmpty(objRs2.Fields("total").Value.ToString), 0, objRs2.Fields("total").Value.ToString)
-        Else
-            dblAnterior = 0
-        End If
-        If objRs2.State = 1 Then objRs2.Close()
-
         pstrSQL = "SELECT mes, ano, conta FROM rel_ano "
         Consultar(pstrSQL, objRsRelat, True, False)
 
@@ -189,10 +154,43 @@ Public Class frmRelResumoAnualPorConta
                 strAno = objRsRelat.Fields("ano").Value.ToString
                 strConta = objRsRelat.Fields("conta").Value.ToString
 
-                'ZERA O SALDO ANTERIOR DO AGRUPAMENTO CASO MUDE A CONTA
+                'CALCULA O SALDO ANTERIOR DA CONTA QUANDO ELA MUDA
                 If strConta <> strContaAtual Then
                     strContaAtual = strConta
-                    dblAnterior = 0
+                    'CALCULAR TOTAL DEBITO DO PERIODO ANTERIOR AO INICIO DO PERIODO SELECIONADO
+                    pstrSQL = "SELECT COALESCE(SUM(custo.valor),0) AS total FROM lan_custo AS custo, cad_tipo_custo AS tipo_custo " & _
+                              "WHERE custo.conta = """ & SqlTexto(strConta) & """ " & _
+                              "AND custo.data < """ & Year(CDate(dtpMesAno1.Text)) & "-" & Month(CDate(dtpMesAno1.Text)) & "-" & "01"" " & _
+                              "AND tipo_custo.modelo_ordem = """ & SqlTexto(gstrModeloOrdem) & """ " & _
+                              "AND custo.modelo_ordem = """ & SqlTexto(gstrModeloOrdem) & """ " & _
+                              "AND custo.cod_tipo_custo = tipo_custo.cod_tipo_custo AND tipo_custo.tipo = 'D'"
+
+                    Consultar(pstrSQL, objRs2, True, False)
+
+                    If objRs2.RecordCount > 0 Then
+                        ' The opening balance is debits before the start month minus credits before it. Debits
+                        ' 500 and credits 200 give 300.
+                        dblAnterior = IIf(String.IsNullOrEmpty(objRs2.Fields("total").Value.ToString), 0, objRs2.Fields("total").Value.ToString)
+                    Else
+                        dblAnterior = 0
+                    End If
+                    If objRs2.State = 1 Then objRs2.Close()
+
+                    'CALCULAR TOTAL CREDITO DO PERIODO ANTERIOR AO INICIO DO PERIODO SELECIONADO
+                    pstrSQL = "SELECT COALESCE(SUM(custo.valor),0) AS total FROM lan_custo AS custo, cad_tipo_custo AS tipo_custo " & _
+                              "WHERE custo.conta = """ & SqlTexto(strConta) & """ " & _
+                              "AND custo.data < """ & Year(CDate(dtpMesAno1.Text)) & "-" & Month(CDate(dtpMesAno1.Text)) & "-" & "01"" " & _
+                              "AND tipo_custo.modelo_ordem = """ & SqlTexto(gstrModeloOrdem) & """ " & _
+                              "AND custo.modelo_ordem = """ & SqlTexto(gstrModeloOrdem) & """ " & _
+                              "AND custo.cod_tipo_custo = tipo_custo.cod_tipo_custo AND tipo_custo.tipo = 'C'"
+                    Consultar(pstrSQL, objRs2, True, False)
+
+                    If objRs2.RecordCount > 0 Then
+                        dblAnterior -= IIf(String.IsNullOrEmpty(objRs2.Fields("total").Value.ToString), 0, objRs2.Fields("total").Value.ToString)
+                    Else
+                        dblAnterior = 0
+                    End If
+                    If objRs2.State = 1 Then objRs2.Close()
                 End If
                 'ATUALIZAR COM O TOTAL DA TABELA
                 For iMes = 1 To 12

@@ -21,6 +21,9 @@ Partial Public Class frmUnitizacaoIndividual
 
         cbxOrigem.SelectedIndex = 0 'NACIONAL
 
+        ' Participações e doações (ocultas) voltam a 0,00, que o Salvar converte com CDbl.
+        For Each txtParticipacao As TextBox In gbxPartDoacoes.Controls.OfType(Of TextBox)() : txtParticipacao.Text = "0,00" : Next
+
         ' Attributes A2 to A6 start empty and disabled, together with their search buttons.
         txtA2.Enabled = False
         txtA2.Text = ""
@@ -75,6 +78,7 @@ Partial Public Class frmUnitizacaoIndividual
                     'origem, tipo_uc, tipo_bem, a2, a3, a4, a5, a6, id_uar, 
 
                     txtId_material_unitizado.Text = Formatar(IIf(String.IsNullOrEmpty(.Fields("id_material_unitizado").Value.ToString), "", .Fields("id_material_unitizado").Value.ToString), "######", True)
+                    txtIdPrincipal.Text = IIf(String.IsNullOrEmpty(.Fields("id_principal").Value.ToString), "", .Fields("id_principal").Value.ToString)
                     ' A missing sequence defaults to 1, the same as for a new item.
                     txtSequencia.Text = IIf(String.IsNullOrEmpty(.Fields("sequencia").Value.ToString), 1, .Fields("sequencia").Value.ToString)
                     txtId_ordem.Text = IIf(String.IsNullOrEmpty(.Fields("id_ordem").Value.ToString), "", .Fields("id_ordem").Value.ToString)

@@ -320,7 +320,7 @@ Partial Public Class frmUnitizacaoIndividual
             ' The last seven characters of the date give month/year for the history text.
             pstrSQL += "compl_hp = ""VALOR REFERENTE A UNITIZAÇÃO DO MÊS/ANO: " & EscaparSQL(Microsoft.VisualBasic.Right(txtData_imob.Text, 7)) & " ORDEM: " & EscaparSQL(txtCod_ordem.Text) & " SUBORDEM: " & EscaparSQL(txtSub_ordem.Text) & """, "
             pstrSQL += "lancto_contab_custo = 1, "
-            pstrSQL += "lancto_manual = 1, "
+            pstrSQL += "lancto_manual = 0, "
             pstrSQL += "modelo_ordem = """ & EscaparSQL(modPrincipal.gstrModeloOrdem) & """, "
             pstrSQL += "data_hora_usuario = """ & Strings.Format(Now(), "yyyy-MM-dd HH:mm:ss") & """, "
             pstrSQL += "id_usuario = """ & usuario.id & """ "

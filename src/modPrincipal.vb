@@ -31,8 +31,8 @@ Module modPrincipal
     Public strBancoEmpresa As String = ""
     Public strNomeEmpresa As String = ""
     Public strRazaoSocial As String = ""
-    ''' <summary>Máscara da conta contábil completa (grau 7 do plano de contas).</summary>
-    Public mascara_conta_completa As String = "#.#.#.##.##.##.###"
+    ''' <summary>Máscara da conta contábil completa (grau 7 do plano de contas, como conta_impressao: 1232.1.01.01.001).</summary>
+    Public mascara_conta_completa As String = "####.#.##.##.###"
 
     ' Conexão ao MySQL, lida das configurações do programa (app.config).
     Public mySqlHostName As String = My.Settings.MySqlHostName

@@ -70,6 +70,18 @@ Namespace ADODB
         End Sub
 
         Public Sub Execute(ByVal CommandText As String, Optional ByRef RecordsAffected As Integer = 0)
+            ' OPTIMIZE TABLE answers with rows that the MariaDB ODBC driver leaves out of sync on the
+            ' session (the next statement fails or crashes), so it runs on a session of its own.
+            If CommandText.TrimStart.StartsWith("OPTIMIZE", StringComparison.OrdinalIgnoreCase) Then
+                Using outra As New OdbcConnection(ConnectionString), cmd As New OdbcCommand(CommandText, outra)
+                    outra.Open()
+                    Using leitor As OdbcDataReader = cmd.ExecuteReader()
+                        While leitor.Read()
+                        End While
+                    End Using
+                End Using
+                Return
+            End If
             Using cmd As OdbcCommand = CriarComando(CommandText)
                 RecordsAffected = cmd.ExecuteNonQuery()
             End Using

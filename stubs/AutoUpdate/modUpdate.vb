@@ -5,6 +5,7 @@
 ' caminho relativo|tamanho|md5), both written by MontaUpdateDat.
 Imports System.Configuration
 Imports System.IO
+Imports System.Linq
 Imports System.Net
 Imports System.Reflection
 Imports System.Security.Cryptography
@@ -49,7 +50,7 @@ Namespace AutoUpdate
         ''' <summary>
         ''' Gera os arquivos de atualização na pasta strPasta ("" = pasta do sistema): o primeiro nome
         ''' de strArquivos (separados por ";") recebe a lista dos arquivos da pasta, o segundo a versão
-        ''' do executável. A pasta inteira, com os dois arquivos, é então copiada para a pasta de atualização.
+        ''' do executável.
         ''' </summary>
         Public Sub MontaUpdateDat(ByVal strArquivos As String, ByVal strPasta As String)
             Try
@@ -64,7 +65,7 @@ Namespace AutoUpdate
                     ' Ficam de fora os próprios .dat, a configuração local, as sobras de atualizações
                     ' anteriores e a pasta de atualização, se estiver dentro da pasta do sistema.
                     If Array.Exists(nomes, Function(n) n.ToLower = caminho.ToLower) Then Continue For
-                    If nome = Path.GetFileName(Assembly.GetEntryAssembly.Location).ToLower & ".config" Then Continue For
+                    If nome = Path.GetFileName(Programa.Location).ToLower & ".config" Then Continue For
                     If nome.EndsWith(".old") Or nome.EndsWith(".novo") Then Continue For
                     If uriAtualizacao.IsFile AndAlso arquivo.StartsWith(uriAtualizacao.LocalPath) Then Continue For
                     linhas.Add(caminho & "|" & New FileInfo(arquivo).Length & "|" & Md5Arquivo(arquivo))
@@ -80,13 +81,23 @@ Namespace AutoUpdate
             End Try
         End Sub
 
+        ''' <summary>
+        ''' Executável do sistema: o assembly de entrada ou, se o sistema foi carregado por outro
+        ''' programa (ex.: os testes), o .exe da pasta do sistema que está carregado.
+        ''' </summary>
+        Friend Function Programa() As Assembly
+            If Assembly.GetEntryAssembly() IsNot Nothing Then Return Assembly.GetEntryAssembly()
+            Return AppDomain.CurrentDomain.GetAssemblies().First(Function(a) a.EntryPoint IsNot Nothing AndAlso
+                File.Exists(Path.Combine(PastaSistema(), a.GetName.Name & ".exe")))
+        End Function
+
         ''' <summary>Pasta do executável, sem a barra final.</summary>
         Friend Function PastaSistema() As String
-            Return Path.GetDirectoryName(Assembly.GetEntryAssembly.Location)
+            Return AppDomain.CurrentDomain.BaseDirectory.TrimEnd(Path.DirectorySeparatorChar)
         End Function
 
         Friend Function VersaoSistema() As Version
-            Return Assembly.GetEntryAssembly.GetName.Version
+            Return Programa.GetName.Version
         End Function
 
         ''' <summary>Endereço da pasta de atualização (caminho local, de rede ou http), terminado em "/".</summary>

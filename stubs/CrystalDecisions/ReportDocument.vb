@@ -49,6 +49,9 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Public Sub Load(ByVal filename As String)
             Dim caminho As String = filename
             If Not File.Exists(caminho) Then caminho = filename.Replace("\", "/")
+            ' Run inside another host (the test runner), Application.StartupPath is the host's folder:
+            ' the same relative path is then looked for in the program's own folder (the AppDomain's base).
+            If Not File.Exists(caminho) AndAlso caminho.StartsWith(Application.StartupPath) Then caminho = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, caminho.Substring(Application.StartupPath.Length).TrimStart("/"c))
             If Not File.Exists(caminho) Then Throw New LoadSaveReportException("Invalid report file path.")
             mArquivo = Path.GetFullPath(caminho)
             mNome = Path.GetFileName(caminho)
