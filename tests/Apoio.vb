@@ -1,4 +1,4 @@
-' Apoio dos testes: entra na base de teste como frmLogin e frmSelecionarRegional fazem, e responde
+' Apoio dos testes: recria os bancos do seed e entra neles como frmLogin e frmSelecionarRegional fazem, e responde
 ' às caixas de mensagem que o programa abre, guardando os seus textos.
 Imports System.Reflection
 
@@ -32,6 +32,7 @@ Public Module Apoio
         Desconectar()
         ' VIDA_DB_PORT aponta os testes para outro MariaDB local (o padrão é o das definições).
         If Environment.GetEnvironmentVariable("VIDA_DB_PORT") <> "" Then mySqlPort = CInt(Environment.GetEnvironmentVariable("VIDA_DB_PORT"))
+        RecarregarBancos()
         Assert.True(Conectar(mySqlHostName, mySqlPort, "nss", mySqlUserName, mySqlPassWord))
         Assert.True(Executar("USE vida_" & pEmpresa))
         strNomeEmpresa = pEmpresa
@@ -41,6 +42,19 @@ Public Module Apoio
         ' No anfitrião dos testes não há assembly de entrada para a verificação de atualizações.
         launchedByLauncher = True
         usuario = New DadosUsuario With {.id = 999, .login = "admin", .senha = "admin", .nome = "Administrador"}
+    End Sub
+
+    ''' <summary>Cada teste começa dos bancos do seed: db/load.sh os recria.</summary>
+    Private Sub RecarregarBancos()
+        Dim script As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "db", "load.sh"))
+        Dim info As New ProcessStartInfo("bash", """" & script & """ --host " & mySqlHostName & " --port " & mySqlPort & " --user " & mySqlUserName & " --password " & mySqlPassWord)
+        info.UseShellExecute = False
+        info.RedirectStandardOutput = True
+        Using p As Process = Process.Start(info)
+            p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Assert.Equal(0, p.ExitCode)
+        End Using
     End Sub
 
     Private Sub GuardarErro(ByVal sender As Object, ByVal e As Threading.ThreadExceptionEventArgs)

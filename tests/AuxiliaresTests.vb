@@ -18,6 +18,9 @@ Public Class AuxiliaresTests
         Executar("DELETE FROM contabil.lote WHERE id_string <> 'FECHADO'")
     End Sub
 
+    ''' <summary>Partidas dos dois custos do seed (outros testes também lançam no mês).</summary>
+    Private Const DoSeed As String = " FROM contabil.diario_det t JOIN contabil.diario d ON d.id = t.id_diario WHERE d.string_origem IN ('ODI00001', 'ODI00002')"
+
     Private Shared Sub Exportar()
         Dim f = Global.vida.My.MyProject.Forms.FrmExportarContabilidade
         f.Show()
@@ -32,8 +35,8 @@ Public Class AuxiliaresTests
         Assert.Contains("Fim do processamento.", Mensagens)
         Assert.Equal(202612, CInt(Valor("SELECT anomes FROM contabil.lote WHERE id_string = 'ODI 12/26' AND status = 'A'")))
         Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM contabil.diario d JOIN contabil.lote l ON l.id = d.id_lote WHERE l.id_string = 'ODI 12/26' AND d.string_origem IN ('ODI00001', 'ODI00002')")))
-        Assert.Equal(4, CInt(Valor("SELECT COUNT(*) FROM contabil.diario_det")))
-        Assert.Equal(2300, Numero("SELECT SUM(valor) FROM contabil.diario_det WHERE deb_cred = 'D'"))
+        Assert.Equal(4, CInt(Valor("SELECT COUNT(*)" & DoSeed)))
+        Assert.Equal(2300, Numero("SELECT SUM(t.valor)" & DoSeed & " AND t.deb_cred = 'D'"))
         Assert.Equal("IMOBILIZADO EM CURSO - MATERIAL", Valor("SELECT descricao_conta FROM contabil.diario_det WHERE conta_formatada = '1232.1.01.01.001'"))
     End Sub
 
@@ -43,15 +46,15 @@ Public Class AuxiliaresTests
         Exportar()
         Exportar()
         Assert.Contains(Mensagens, Function(m) m.StartsWith("Existem lançamentos de ODI no período e lote informados."))
-        Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM contabil.diario")))
-        Assert.Equal(4, CInt(Valor("SELECT COUNT(*) FROM contabil.diario_det")))
+        Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM contabil.diario WHERE string_origem IN ('ODI00001', 'ODI00002')")))
+        Assert.Equal(4, CInt(Valor("SELECT COUNT(*)" & DoSeed)))
 
         Executar("UPDATE contabil.lote SET status = 'F' WHERE id_string = 'ODI 12/26'")
         Mensagens.Clear()
         Exportar()
         Assert.Contains(Mensagens, Function(m) m.Contains("O lote abaixo está fechado no sistema contábil:"))
         Assert.Contains("Processamento cancelado", Mensagens)
-        Assert.Equal(4, CInt(Valor("SELECT COUNT(*) FROM contabil.diario_det")))
+        Assert.Equal(4, CInt(Valor("SELECT COUNT(*)" & DoSeed)))
     End Sub
 
     ''' <summary>J38: uma conta que não está em ctb.plano_contas pergunta se cancela; Sim cancela.</summary>
@@ -286,7 +289,8 @@ Public Class AuxiliaresTests
 
     ''' <summary>J90: temp_rel_custos_unitizacao refeita; com vários tipos de UC, cada custo é rateado pelo total CA de cada tipo.</summary>
     <Fact> Public Sub Form1_RateiaCustosEntreTiposDeUC()
-        Entrar()
+        ' Na SUL, onde os outros testes não deixam unitizações (Form1 refaz a tabela com todas).
+        Entrar("sul")
         Executar("INSERT INTO cad_material_unitizado (cod_ordem, sub_ordem, tipo_uc, valor_uc, valor_com, valor_ca, data_imobilizacao, id_tipo_instalacao, titulo, conta_debito) VALUES " &
                  "('10001', '0001', '295', 250, 50, 300, '2026-12-20', 1, 'EXTENSÃO', '1232.2.01.01.001'), ('10001', '0001', '160', 80, 20, 100, '2026-12-20', 1, 'EXTENSÃO', '1232.2.01.01.001'), " &
                  "('10002', '0001', '565', 40, 10, 50, '2026-12-21', 2, 'REFORÇO', '1232.2.01.01.001')")
