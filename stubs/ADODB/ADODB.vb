@@ -97,6 +97,28 @@ Namespace ADODB
         Public Property ActiveConnection As Connection
         Public Property CommandType As CommandTypeEnum
         Public Property CommandText As String = ""
+
+        ' Parameterised path (modMySQL.ConsultarParametros/ExecutarParametros), as ADO's
+        ' Command.Execute(RecordsAffected, Parameters): each value of Parameters is bound, in order,
+        ' to a "?" of CommandText as an OdbcParameter, so values never become SQL text.
+        ''' <summary>
+        ''' Returns the rows, all read at once; a statement without rows gives a closed Recordset.
+        ''' </summary>
+        Public Function Execute(Optional ByRef RecordsAffected As Object = Nothing, Optional ByVal Parameters As Object() = Nothing) As Recordset
+            Dim rs As New Recordset
+            Using cmd As OdbcCommand = ActiveConnection.CriarComando(CommandText)
+                If Parameters IsNot Nothing Then
+                    For Each valor As Object In Parameters
+                        cmd.Parameters.AddWithValue("?", If(valor, DBNull.Value))
+                    Next
+                End If
+                Using leitor As OdbcDataReader = cmd.ExecuteReader()
+                    If leitor.FieldCount > 0 Then rs.Carregar(leitor)
+                    RecordsAffected = leitor.RecordsAffected
+                End Using
+            End Using
+            Return rs
+        End Function
     End Class
 
     Public Class Field
@@ -155,18 +177,22 @@ Namespace ADODB
                 sql = Source
             End If
             Close()
+            Using cmd As OdbcCommand = conexao.CriarComando(sql), leitor As OdbcDataReader = cmd.ExecuteReader()
+                Carregar(leitor)
+            End Using
+        End Sub
+
+        Friend Sub Carregar(ByVal leitor As OdbcDataReader)
             mFields = New Fields
             mLinhas = New List(Of Object())
-            Using cmd As OdbcCommand = conexao.CriarComando(sql), leitor As OdbcDataReader = cmd.ExecuteReader()
-                For i As Integer = 0 To leitor.FieldCount - 1
-                    mFields.mLista.Add(New Field With {.Name = leitor.GetName(i), .Type = Tipo(leitor.GetFieldType(i)), .mLinhas = mLinhas, .mRecordset = Me, .mIndice = i})
-                Next
-                While leitor.Read()
-                    Dim valores(leitor.FieldCount - 1) As Object
-                    leitor.GetValues(valores)
-                    mLinhas.Add(valores)
-                End While
-            End Using
+            For i As Integer = 0 To leitor.FieldCount - 1
+                mFields.mLista.Add(New Field With {.Name = leitor.GetName(i), .Type = Tipo(leitor.GetFieldType(i)), .mLinhas = mLinhas, .mRecordset = Me, .mIndice = i})
+            Next
+            While leitor.Read()
+                Dim valores(leitor.FieldCount - 1) As Object
+                leitor.GetValues(valores)
+                mLinhas.Add(valores)
+            End While
             mPosicao = 0
             State = ObjectStateEnum.adStateOpen
         End Sub
@@ -235,51 +261,6 @@ Namespace ADODB
 
     Public Class RecordsetClass
         Inherits Recordset
-    End Class
-
-End Namespace
-
-' Parameterised path (modMySQL.ConsultarParametros/ExecutarParametros), as ADO's
-' Command.Execute(RecordsAffected, Parameters): each value of Parameters is bound, in order, to a
-' "?" of CommandText as an OdbcParameter, so values never become SQL text.
-Namespace ADODB
-
-    Partial Public Class Command
-        ''' <summary>
-        ''' Returns the rows, all read at once; a statement without rows gives a closed Recordset.
-        ''' </summary>
-        Public Function Execute(Optional ByRef RecordsAffected As Object = Nothing, Optional ByVal Parameters As Object() = Nothing) As Recordset
-            Dim rs As New Recordset
-            Using cmd As OdbcCommand = ActiveConnection.CriarComando(CommandText)
-                If Parameters IsNot Nothing Then
-                    For Each valor As Object In Parameters
-                        cmd.Parameters.AddWithValue("?", If(valor, DBNull.Value))
-                    Next
-                End If
-                Using leitor As OdbcDataReader = cmd.ExecuteReader()
-                    If leitor.FieldCount > 0 Then rs.Carregar(leitor)
-                    RecordsAffected = leitor.RecordsAffected
-                End Using
-            End Using
-            Return rs
-        End Function
-    End Class
-
-    Partial Public Class Recordset
-        Friend Sub Carregar(ByVal leitor As OdbcDataReader)
-            mFields = New Fields
-            mLinhas = New List(Of Object())
-            For i As Integer = 0 To leitor.FieldCount - 1
-                mFields.mLista.Add(New Field With {.Name = leitor.GetName(i), .Type = Tipo(leitor.GetFieldType(i)), .mLinhas = mLinhas, .mRecordset = Me, .mIndice = i})
-            Next
-            While leitor.Read()
-                Dim valores(leitor.FieldCount - 1) As Object
-                leitor.GetValues(valores)
-                mLinhas.Add(valores)
-            End While
-            mPosicao = 0
-            State = ObjectStateEnum.adStateOpen
-        End Sub
     End Class
 
 End Namespace
