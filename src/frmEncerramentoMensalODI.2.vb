@@ -3,7 +3,7 @@ Partial Public Class frmEncerramentoMensalODI
 
 #Region "Private Methods"
     Private Sub lvMaterial_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dtgProdutos.MouseDoubleClick
-        If dtgProdutos.SelectedRows.Count > 0 Then ClassificarMaterial()
+        ClassificarMaterial()
     End Sub
 
     Private Sub ClassificarMaterial()
@@ -151,9 +151,7 @@ Partial Public Class frmEncerramentoMensalODI
                            objIdTipoOrdem, strOrdem, strSubOrdem, strConta, strTitulo, strData, mes_contabil & "/" & ano_contabil, dblSaldo, _
                            "VALOR REFERENTE A UNITIZAÇÃO DO MÊS/ANO: " & mes_contabil & "/" & ano_contabil & " ORDEM: " & strOrdem & " SUBORDEM: " & strSubOrdem, _
                            gstrModeloOrdem, usuario.id)
-        ConsultarParametros("SELECT LAST_INSERT_ID() AS id", rec)
-        Dim idLanCusto As Integer = CInt(rec("id").Value)
-        rec.Close()
+        Dim idLanCusto As Integer = getLastInsertID("lan_custo")
         For Each strItem As String() In {New String() {"D", strContaD}, New String() {"C", strContaC}}
             ExecutarParametros("INSERT INTO lan_custo_item SET id_lan_custo = ?, cod_conta_contab = ?, tipo = ?, valor = ?, modelo_ordem = ?", _
                                idLanCusto, strItem(1), strItem(0), dblSaldo, gstrModeloOrdem)

@@ -126,9 +126,11 @@ Public Class frmProJoa
 
             Executar(pstrSQL, True, 0, "")
 
+            ' Custos até o último dia do mês contábil.
+            Dim strDataLimite As String = getConfig("ANO_CONTABIL", "") & "-" & getConfig("MES_CONTABIL", "") & "-" & UltimoDiaMes(getConfig("MES_CONTABIL", ""), getConfig("ANO_CONTABIL", ""))
             pstrSQL = "SELECT DISTINCT c.id_ordem, o.id_tipo_ordem, o.perc_financiado, t.cod_conta " & _
                       "FROM lan_custo AS c, cad_ordem AS o, cad_tipo_ordem AS t " & _
-                      "WHERE c.data <= """ & getConfig("ANO_CONTABIL", "") & "-" & getConfig("MES_CONTABIL", "") & "-" & UltimoDiaMes(getConfig("MES_CONTABIL", ""), getConfig("ANO_CONTABIL", "")) & """ " & _
+                      "WHERE c.data <= """ & strDataLimite & """ " & _
                       "  AND c.id_ordem = o.id_ordem " & _
                       "  AND t.id_tipo_ordem = o.id_tipo_ordem " & _
                       "  AND o.modelo_ordem = """ & gstrModeloOrdem & """ "
@@ -141,7 +143,7 @@ Public Class frmProJoa
 
                             pstrSQL = "SELECT SUM(c.valor) AS total, t.tipo " & _
                                       "FROM lan_custo AS c, cad_tipo_custo AS t " & _
-                                      "WHERE c.data <= """ & getConfig("ANO_CONTABIL", "") & "-" & getConfig("MES_CONTABIL", "") & "-" & UltimoDiaMes(getConfig("MES_CONTABIL", ""), getConfig("ANO_CONTABIL", "")) & """ " & _
+                                      "WHERE c.data <= """ & strDataLimite & """ " & _
                                       "  AND t.modelo_ordem = """ & gstrModeloOrdem & """ " & _
                                       "  AND c.cod_tipo_custo = t.cod_tipo_custo " & _
                                       "  AND c.id_ordem = """ & lusIdTipoOrdem & """ " & _

@@ -16,10 +16,6 @@ Public Class frmRelatorio
 
     Private Sub frmRelatorio_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         crvRelatorio.ReportSource = cryRpt
-        ' The window title comes from p_titulo when the caller set it.
-        If cryRpt IsNot Nothing AndAlso cryRpt.Parametros.ContainsKey("p_titulo") Then
-            Me.Text = cryRpt.Parametros("p_titulo").ToString
-        End If
     End Sub
 
 End Class

@@ -69,7 +69,7 @@ Module modPrincipal
     ''' </summary>
     Public Function getConfig(ByVal pChave As String, ByVal pPadrao As String) As String
         Dim rs As New ADODB.Recordset
-        If ConsultarParametros("SELECT valor FROM config WHERE LOWER(chave) = LOWER(?)", rs, pChave) AndAlso rs.RecordCount > 0 Then
+        If ConsultarParametros("SELECT valor FROM config WHERE chave = ?", rs, pChave) AndAlso rs.RecordCount > 0 Then
             If Not IsDBNull(rs.Fields("valor").Value) Then Return rs.Fields("valor").Value.ToString
         End If
         Return pPadrao
@@ -77,29 +77,19 @@ Module modPrincipal
 
     ''' <summary>Grava a chave na tabela config (altera a que já existe, em qualquer caixa).</summary>
     Public Sub setConfig(ByVal pChave As String, ByVal pTipo As String, ByVal pValor As String)
-        Dim rs As New ADODB.Recordset
-        Dim lstrSQL As String
-        If Not ConsultarParametros("SELECT chave FROM config WHERE LOWER(chave) = LOWER(?)", rs, pChave) Then Exit Sub
         Try
-            If rs.RecordCount > 0 Then
-                lstrSQL = "UPDATE config SET tipo = ?, valor = ? WHERE LOWER(chave) = LOWER(?)"
-                ExecutarParametros(lstrSQL, pTipo, pValor, pChave)
-            Else
-                lstrSQL = "INSERT INTO config (chave, tipo, valor) VALUES (?, ?, ?)"
-                ExecutarParametros(lstrSQL, pChave, pTipo, pValor)
-            End If
+            ExecutarParametros("INSERT INTO config (chave, tipo, valor) VALUES (?, ?, ?) ON DUPLICATE KEY UPDATE tipo = VALUES(tipo), valor = VALUES(valor)", _
+                               pChave, pTipo, pValor)
         Catch oExcecao As Exception
             MsgBox("Erro ao gravar a configuração " & pChave & ", mensagem do banco de dados: " & oExcecao.Message, MsgBoxStyle.Critical, gstrTituloMensagem)
             GravaErro("Erro na função setConfig(" & strBancoDados & "): " & oExcecao.Message, "config: " & pChave)
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Id gerado pelo último INSERT desta conexão, se ele está na tabela informada; senão 0.
-    ''' </summary>
+    ''' <summary>Id gerado pelo último INSERT desta conexão (pTabela: a tabela em que o chamador inseriu).</summary>
     Public Function getLastInsertID(ByVal pTabela As String) As Integer
         Dim rs As New ADODB.Recordset
-        If Consultar("SELECT id FROM " & pTabela & " WHERE id = LAST_INSERT_ID()", rs, True, False) AndAlso rs.RecordCount > 0 Then
+        If Consultar("SELECT LAST_INSERT_ID() AS id", rs, True, False) AndAlso rs.RecordCount > 0 Then
             Return CInt(rs.Fields("id").Value)
         End If
         Return 0
@@ -232,11 +222,7 @@ Module modPrincipal
     Public Sub AbrirFormAguarde(ByVal pMensagem As String, ByVal pOwner As Form)
         With My.Forms.frmAguarde
             If pMensagem <> "" Then .lblMensagem.Text = pMensagem
-            If pOwner Is Nothing Then
-                .Show()
-            Else
-                .Show(pOwner)
-            End If
+            .Show(pOwner)
         End With
     End Sub
 

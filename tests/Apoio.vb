@@ -7,7 +7,10 @@ Imports System.Reflection
 Public Module Apoio
     Public ReadOnly Mensagens As New List(Of String)
     Public Resposta As DialogResult = DialogResult.Yes
-    ''' <summary>Ações a fazer, uma vez, quando um formulário com esse nome aparece (ex.: um diálogo modal).</summary>
+    ''' <summary>
+    ''' Ações a fazer, uma vez, quando um formulário com esse nome (ou, sem nome, desse tipo: o diálogo
+    ''' de pasta do Mono é um DialogForm) aparece (ex.: um diálogo modal).
+    ''' </summary>
     Public ReadOnly AoAbrir As New Dictionary(Of String, Action(Of Form))
     ''' <summary>Exceções que os eventos dos formulários deixaram escapar (Application.ThreadException).</summary>
     Public ReadOnly Erros As New List(Of Exception)
@@ -22,13 +25,17 @@ Public Module Apoio
         Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
         RemoveHandler Application.ThreadException, AddressOf GuardarErro
         AddHandler Application.ThreadException, AddressOf GuardarErro
-        Erros.Clear()
         mTimer = New Timer With {.Interval = 50}
         AddHandler mTimer.Tick, AddressOf Responder
         mTimer.Start()
-        Mensagens.Clear()
         AoAbrir.Clear()
         Resposta = DialogResult.Yes
+        ' Nenhuma janela de um teste anterior sobrevive.
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+            f.Close()
+        Next
+        Erros.Clear()
+        Mensagens.Clear()
         Desconectar()
         ' VIDA_DB_PORT aponta os testes para outro MariaDB local (o padrão é o das definições).
         If Environment.GetEnvironmentVariable("VIDA_DB_PORT") <> "" Then mySqlPort = CInt(Environment.GetEnvironmentVariable("VIDA_DB_PORT"))
@@ -42,6 +49,11 @@ Public Module Apoio
         ' No anfitrião dos testes não há assembly de entrada para a verificação de atualizações.
         launchedByLauncher = True
         usuario = New DadosUsuario With {.id = 999, .login = "admin", .senha = "admin", .nome = "Administrador"}
+        ' Como frmSelecionarRegional e frmPrincipal fazem; e nenhuma verificação de atualização pendente.
+        intIdEmpresa = CInt(Valor("SELECT id_empresa FROM empresa"))
+        intIdSistema = GetIdSistema("vida_")
+        AutoUpdate.modUpdate.strAtualizacaoDisponivel = ""
+        AutoUpdate.modUpdate.bolVerificacaoInicial = False
     End Sub
 
     ''' <summary>Cada teste começa dos bancos do seed: db/load.sh os recria.</summary>
@@ -67,9 +79,11 @@ Public Module Apoio
             If f.GetType().Name = "MessageBoxForm" AndAlso f.DialogResult = DialogResult.None Then
                 Mensagens.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                 f.DialogResult = Resposta
-            ElseIf f.Visible AndAlso AoAbrir.ContainsKey(f.Name) Then
-                Dim acao As Action(Of Form) = AoAbrir(f.Name)
-                AoAbrir.Remove(f.Name)
+            ElseIf f.Visible Then
+                Dim chave As String = If(AoAbrir.ContainsKey(f.Name), f.Name, f.GetType().Name)
+                If Not AoAbrir.ContainsKey(chave) Then Continue For
+                Dim acao As Action(Of Form) = AoAbrir(chave)
+                AoAbrir.Remove(chave)
                 acao(f)
             End If
         Next
@@ -82,4 +96,55 @@ Public Module Apoio
         If rs.EOF Then Return Nothing
         Return rs(0).Value
     End Function
+
+    Public Function Texto(ByVal pSQL As String) As String
+        Return CStr(Valor(pSQL))
+    End Function
+
+    ''' <summary>Valor numérico da consulta; 0 sem linha ou com NULL.</summary>
+    Public Function Numero(ByVal pSQL As String) As Double
+        Dim v As Object = Valor(pSQL)
+        Return If(v Is Nothing OrElse IsDBNull(v), 0, CDbl(v))
+    End Function
+
+    ''' <summary>Comando que prepara os dados do teste; tem de dar certo.</summary>
+    Public Sub Sql(ByVal pSQL As String)
+        Assert.True(Executar(pSQL), pSQL)
+    End Sub
+
+    ''' <summary>Na frmPesquisaSimples aberta por último, escolhe a linha com esse texto na coluna e clica em Selecionar.</summary>
+    Public Sub EscolherPesquisaSimples(ByVal pColuna As Integer, ByVal pTexto As String)
+        Dim p As frmPesquisaSimples = Application.OpenForms.OfType(Of frmPesquisaSimples)().Last()
+        p.lvResultado.SelectedItems.Clear()
+        p.lvResultado.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(pColuna).Text = pTexto).Selected = True
+        p.btSelecionar.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' No frmCadPesquisa aberto, escolhe a linha com esse texto na coluna (sem pTexto, fica a
+    ''' seleção que houver) e dá um duplo clique na lista.
+    ''' </summary>
+    Public Sub EscolherCadPesquisa(Optional ByVal pColuna As Integer = 0, Optional ByVal pTexto As String = Nothing)
+        Dim p As frmCadPesquisa = Global.vida.My.MyProject.Forms.frmCadPesquisa
+        Assert.True(p.Visible)
+        If pTexto IsNot Nothing Then
+            p.lvResultado.SelectedItems.Clear()
+            p.lvResultado.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(pColuna).Text = pTexto).Selected = True
+        End If
+        Disparar(p.lvResultado, "OnDoubleClick", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>O campo perde o foco (LostFocus).</summary>
+    Public Sub SairDoCampo(ByVal pCampo As Control)
+        Disparar(pCampo, "OnLostFocus", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>A tecla é pressionada no campo (KeyDown).</summary>
+    Public Sub Teclar(ByVal pCampo As Control, ByVal pTecla As Keys)
+        Disparar(pCampo, "OnKeyDown", New KeyEventArgs(pTecla))
+    End Sub
+
+    Private Sub Disparar(ByVal pControle As Control, ByVal pMetodo As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(pMetodo, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(pControle, {e})
+    End Sub
 End Module

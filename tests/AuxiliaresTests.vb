@@ -1,24 +1,11 @@
 ' Testes dos menus Auxiliares (Exportações, Importações) e das ferramentas de conversão (J38, J39,
-' J41, J44, J45, J81, J90). Cada teste desfaz no fim o que gravou além do que o programa grava.
+' J41, J44, J45, J81, J90). Arquivos que os testes escrevem são apagados no fim.
 Imports System.IO
 Imports NPOI.HSSF.UserModel
 
 Public Class AuxiliaresTests
 
-    Private Shared Function Numero(ByVal pSQL As String) As Double
-        Dim v As Object = Valor(pSQL)
-        Return If(v Is Nothing OrElse IsDBNull(v), 0, CDbl(v))
-    End Function
-
-    ''' <summary>Entra na empresa e limpa o que exportações anteriores deixaram no banco contábil.</summary>
-    Private Shared Sub EntrarContabil(ByVal pEmpresa As String, ByVal pIdEmpresa As Integer)
-        Entrar(pEmpresa)
-        intIdEmpresa = pIdEmpresa
-        Executar("DELETE FROM contabil.diario")
-        Executar("DELETE FROM contabil.lote WHERE id_string <> 'FECHADO'")
-    End Sub
-
-    ''' <summary>Partidas dos dois custos do seed (outros testes também lançam no mês).</summary>
+    ''' <summary>Partidas dos dois custos do seed.</summary>
     Private Const DoSeed As String = " FROM contabil.diario_det t JOIN contabil.diario d ON d.id = t.id_diario WHERE d.string_origem IN ('ODI00001', 'ODI00002')"
 
     Private Shared Sub Exportar()
@@ -28,9 +15,12 @@ Public Class AuxiliaresTests
         f.Close()
     End Sub
 
-    ''' <summary>J38: os itens de custo do mês vão para o lote, o diário e o diario_det do banco contábil.</summary>
-    <Fact> Public Sub ExportarContabilidade_LancaItensDoMesNoDiario()
-        EntrarContabil("norte", 1)
+    ''' <summary>
+    ''' J38: os itens de custo do mês vão para o lote, o diário e o diario_det do banco contábil; uma
+    ''' nova exportação do mesmo lote estorna a anterior; com o lote fechado, é recusada.
+    ''' </summary>
+    <Fact> Public Sub ExportarContabilidade_LancaEstornaAnteriorERecusaLoteFechado()
+        Entrar()
         Exportar()
         Assert.Contains("Fim do processamento.", Mensagens)
         Assert.Equal(202612, CInt(Valor("SELECT anomes FROM contabil.lote WHERE id_string = 'ODI 12/26' AND status = 'A'")))
@@ -38,18 +28,13 @@ Public Class AuxiliaresTests
         Assert.Equal(4, CInt(Valor("SELECT COUNT(*)" & DoSeed)))
         Assert.Equal(2300, Numero("SELECT SUM(t.valor)" & DoSeed & " AND t.deb_cred = 'D'"))
         Assert.Equal("IMOBILIZADO EM CURSO - MATERIAL", Valor("SELECT descricao_conta FROM contabil.diario_det WHERE conta_formatada = '1232.1.01.01.001'"))
-    End Sub
 
-    ''' <summary>J38: uma nova exportação do mesmo lote estorna a anterior; com o lote fechado, é recusada.</summary>
-    <Fact> Public Sub ExportarContabilidade_EstornaAnteriorERecusaLoteFechado()
-        EntrarContabil("norte", 1)
-        Exportar()
         Exportar()
         Assert.Contains(Mensagens, Function(m) m.StartsWith("Existem lançamentos de ODI no período e lote informados."))
         Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM contabil.diario WHERE string_origem IN ('ODI00001', 'ODI00002')")))
         Assert.Equal(4, CInt(Valor("SELECT COUNT(*)" & DoSeed)))
 
-        Executar("UPDATE contabil.lote SET status = 'F' WHERE id_string = 'ODI 12/26'")
+        Sql("UPDATE contabil.lote SET status = 'F' WHERE id_string = 'ODI 12/26'")
         Mensagens.Clear()
         Exportar()
         Assert.Contains(Mensagens, Function(m) m.Contains("O lote abaixo está fechado no sistema contábil:"))
@@ -59,68 +44,43 @@ Public Class AuxiliaresTests
 
     ''' <summary>J38: uma conta que não está em ctb.plano_contas pergunta se cancela; Sim cancela.</summary>
     <Fact> Public Sub ExportarContabilidade_ContaForaDoPlano_PerguntaECancela()
-        EntrarContabil("norte", 1)
-        Executar("INSERT INTO lan_custo_item (id_lan_custo, cod_conta_contab, tipo, valor, modelo_ordem) VALUES (1, '9999.9.99.99.999', 'D', 10, 'ODI')")
-        Try
-            Exportar()
-            Assert.Contains("Conta não cadastrada (9999.9.99.99.999)." & vbNewLine & vbNewLine & "Deseja cancelar?", Mensagens)
-            Assert.Contains("Processamento cancelado", Mensagens)
-            Assert.DoesNotContain("Fim do processamento.", Mensagens)
-        Finally
-            Executar("DELETE FROM lan_custo_item WHERE cod_conta_contab = '9999.9.99.99.999'")
-        End Try
+        Entrar()
+        Sql("INSERT INTO lan_custo_item (id_lan_custo, cod_conta_contab, tipo, valor, modelo_ordem) VALUES (1, '9999.9.99.99.999', 'D', 10, 'ODI')")
+        Exportar()
+        Assert.Contains("Conta não cadastrada (9999.9.99.99.999)." & vbNewLine & vbNewLine & "Deseja cancelar?", Mensagens)
+        Assert.Contains("Processamento cancelado", Mensagens)
+        Assert.DoesNotContain("Fim do processamento.", Mensagens)
     End Sub
 
     ''' <summary>J38: mês contábil de um dígito (lote com anomes yyyyMM) e dois itens iguais do mesmo custo (os dois lançados).</summary>
     <Fact> Public Sub ExportarContabilidade_MesDeUmDigitoEItensIguais()
-        EntrarContabil("sul", 2)
-        Executar("UPDATE config SET valor = '3' WHERE chave = 'MES_CONTABIL'")
-        Executar("INSERT INTO lan_custo (id_lan_custo, cod_ordem, sub_ordem, conta, cod_tipo_custo, data, valor, compl_hp, modelo_ordem) VALUES (90, '10001', '0001', '1232.1.01', 1, '2026-03-15', 200, 'DUAS REQUISICOES', 'ODI')")
-        Executar("INSERT INTO lan_custo_item (id_lan_custo, cod_conta_contab, tipo, valor, modelo_ordem) VALUES (90, '1232.1.01.01.001', 'D', 100, 'ODI'), (90, '1232.1.01.01.001', 'D', 100, 'ODI'), (90, '1132.1.01.01.001', 'C', 200, 'ODI')")
-        Try
-            Exportar()
-            Assert.Contains("Fim do processamento.", Mensagens)
-            Assert.Equal(202603, CInt(Valor("SELECT anomes FROM contabil.lote WHERE id_string = 'ODI 03/26'")))
-            Assert.Equal(200, Numero("SELECT SUM(valor) FROM contabil.diario_det WHERE deb_cred = 'D'"))
-            Assert.Equal(200, Numero("SELECT SUM(valor) FROM contabil.diario_det WHERE deb_cred = 'C'"))
-        Finally
-            Executar("DELETE FROM lan_custo WHERE id_lan_custo = 90")
-            Executar("DELETE FROM lan_custo_item WHERE id_lan_custo = 90")
-            Executar("UPDATE config SET valor = '12' WHERE chave = 'MES_CONTABIL'")
-        End Try
-    End Sub
-
-    ''' <summary>Ao aparecer um formulário do tipo dado (ex.: o diálogo de pasta do Mono), faz a ação uma vez.</summary>
-    Private Shared Sub AoAbrirTipo(ByVal pTipo As String, ByVal pAcao As Action(Of Form))
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If f.Visible AndAlso f.GetType().Name = pTipo Then
-                                       t.Dispose()
-                                       pAcao(f)
-                                       Exit For
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
+        Entrar("sul")
+        Sql("UPDATE config SET valor = '3' WHERE chave = 'MES_CONTABIL'")
+        Sql("INSERT INTO lan_custo (id_lan_custo, cod_ordem, sub_ordem, conta, cod_tipo_custo, data, valor, compl_hp, modelo_ordem) VALUES (90, '10001', '0001', '1232.1.01', 1, '2026-03-15', 200, 'DUAS REQUISICOES', 'ODI')")
+        Sql("INSERT INTO lan_custo_item (id_lan_custo, cod_conta_contab, tipo, valor, modelo_ordem) VALUES (90, '1232.1.01.01.001', 'D', 100, 'ODI'), (90, '1232.1.01.01.001', 'D', 100, 'ODI'), (90, '1132.1.01.01.001', 'C', 200, 'ODI')")
+        Exportar()
+        Assert.Contains("Fim do processamento.", Mensagens)
+        Assert.Equal(202603, CInt(Valor("SELECT anomes FROM contabil.lote WHERE id_string = 'ODI 03/26'")))
+        Assert.Equal(200, Numero("SELECT SUM(valor) FROM contabil.diario_det WHERE deb_cred = 'D'"))
+        Assert.Equal(200, Numero("SELECT SUM(valor) FROM contabil.diario_det WHERE deb_cred = 'C'"))
     End Sub
 
     ''' <summary>J39: a planilha de quatro abas é gravada na pasta escolhida com os projetos unitizados do período.</summary>
     <Fact> Public Sub ExportarProjetosRealValor_GravaPlanilhaNaPasta()
         Entrar()
+        ' A ordem 10002 tem ACOC emitida em 12/2026; sem descrição detalhada (NULL).
+        Sql("UPDATE cad_ordem SET descr_detalhada = NULL WHERE id_ordem = 2")
+        Sql("INSERT INTO cad_material_unitizado (cod_ordem, sub_ordem, tipo_uc, valor_uc, valor_com, valor_ca, data_imobilizacao, id_material, descricao_completa, descricao_a3) VALUES " &
+            "('10002', '0001', '160', 1000.25, 200, 1200.25, '2026-12-20', 501, 'POSTE', ''), ('10002', '0001', '295', 300, 50, 350, '2026-12-20', 10002, 'MEDIDOR TRIFÁSICO', 'TRIFÁSICO')")
         Dim pasta As String = IO.Path.Combine(IO.Path.GetTempPath(), "auxiliares_xls_" & Now.Ticks)
         Directory.CreateDirectory(pasta)
-        ' A ordem 10002 tem ACOC emitida em 12/2026; sem descrição detalhada (NULL).
-        Executar("UPDATE cad_ordem SET descr_detalhada = NULL WHERE id_ordem = 2")
-        Executar("INSERT INTO cad_material_unitizado (cod_ordem, sub_ordem, tipo_uc, valor_uc, valor_com, valor_ca, data_imobilizacao, id_material, descricao_completa, descricao_a3) VALUES " &
-                 "('10002', '0001', '160', 1000.25, 200, 1200.25, '2026-12-20', 501, 'POSTE', ''), ('10002', '0001', '295', 300, 50, 350, '2026-12-20', 10002, 'MEDIDOR TRIFÁSICO', 'TRIFÁSICO')")
         Try
             Dim f As New frmExportacaoProjetosRealValor
             f.Show()
             f.dtInicial.Value = New Date(2026, 1, 1)
             f.dtFinal.Value = New Date(2026, 12, 31)
             f.FolderBrowserDialog1.SelectedPath = pasta
-            AoAbrirTipo("DialogForm", Sub(d) d.DialogResult = DialogResult.OK)
+            AoAbrir("DialogForm") = Sub(d) d.DialogResult = DialogResult.OK
             f.btExportar.PerformClick()
             f.Close()
 
@@ -140,8 +100,7 @@ Public Class AuxiliaresTests
                 Assert.Equal("T", m.GetRow(4).GetCell(4).ToString())
             End Using
         Finally
-            Executar("DELETE FROM cad_material_unitizado WHERE cod_ordem = '10002'")
-            Executar("UPDATE cad_ordem SET descr_detalhada = 'REFORÇO DE REDE MONOFÁSICA' WHERE id_ordem = 2")
+            Directory.Delete(pasta, True)
         End Try
     End Sub
 
@@ -180,7 +139,7 @@ Public Class AuxiliaresTests
             Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM lan_custo WHERE compl_hp IN ('SERVIÇO EXCEL', 'SEM CLASSIFICAÇÃO', 'SEM ORDEM')")))
             Assert.Equal(150.5, Numero("SELECT valor FROM lan_custo WHERE compl_hp = 'SERVIÇO EXCEL' AND data = '2026-12-15' AND cod_tipo_custo = 4 AND id_tipo_ordem = 1 AND titulo = 'EXTENSÃO DE REDE - BAIRRO NOVO'"))
         Finally
-            Executar("DELETE FROM lan_custo WHERE compl_hp = 'SERVIÇO EXCEL'")
+            File.Delete(arquivo)
         End Try
     End Sub
 
@@ -194,47 +153,38 @@ Public Class AuxiliaresTests
         f.lvItem.Items(1).Selected = True
         f.btClassificar.PerformClick()
         Dim m = Global.vida.My.MyProject.Forms.frmCadMaterial
-        Try
-            Assert.False(f.Enabled)
-            Assert.Equal("20006", m.txtId_material.Text)
-            Assert.Equal("ARRUELA QUADRADA 38 MM", m.txtDescricao.Text)
-            Assert.Equal(1, m.cbxTipo.SelectedIndex)
-            m.txtCod_tipo_uc.Text = "295"
-            m.btSalvar.PerformClick()
-            Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM material WHERE id = 20006 AND uc = 0 AND unidade = 'PC'")))
-            Assert.True(f.Enabled)
-            Assert.Equal({"10002"}, f.lvItem.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
-        Finally
-            f.Close()
-            Executar("DELETE FROM material WHERE id = 20006")
-        End Try
+        Assert.False(f.Enabled)
+        Assert.Equal("20006", m.txtId_material.Text)
+        Assert.Equal("ARRUELA QUADRADA 38 MM", m.txtDescricao.Text)
+        Assert.Equal(1, m.cbxTipo.SelectedIndex)
+        m.txtCod_tipo_uc.Text = "295"
+        m.btSalvar.PerformClick()
+        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM material WHERE id = 20006 AND uc = 0 AND unidade = 'PC'")))
+        Assert.True(f.Enabled)
+        Assert.Equal({"10002"}, f.lvItem.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
+        f.Close()
     End Sub
 
     ''' <summary>J41: os custos da ODC de mesmo código vão para a ordem do modelo atual, uma vez só.</summary>
     <Fact> Public Sub ImportarCustosODC_CopiaParaOrdemUmaVez()
         Entrar()
-        Executar("INSERT INTO cad_ordem (id_ordem, id_tipo_ordem, cod_tipo_ordem, cod_ordem, sub_ordem, descricao, modelo_ordem, cod_conta) VALUES (60, 1, '10001', '40001', '0001', 'SUBESTAÇÃO NOVA', 'ODI', '1232.1.01')")
-        Executar("INSERT INTO lan_custo (cod_ordem, sub_ordem, conta, cod_tipo_custo, data, num_doc, valor, compl_hp, modelo_ordem) VALUES ('40001', '0001', '1232.3.03.04', 4, '2026-11-20', 'NF-9', 1200, 'PROJETO', 'ODC')")
-        Try
-            Dim f = Global.vida.My.MyProject.Forms.frmImportarCustosODC
-            f.Show()
-            f.txtCod_ordem.Text = "40001"
-            f.txtSubOrdem.Text = "0001"
-            f.txtDt_inicio.Text = "01/11/2026"
-            f.txtDt_fim.Text = "30/11/2026"
-            f.btVisualizar.PerformClick()
-            Assert.Equal(1, f.lvCustos.Items.Count)
-            f.btImportar.PerformClick()
-            f.btVisualizar.PerformClick()
-            f.btImportar.PerformClick()
-            f.Close()
-            Assert.Contains("1 custo(s) da ODC importado(s) para a ODI.", Mensagens)
-            Assert.Contains("0 custo(s) da ODC importado(s) para a ODI.", Mensagens)
-            Assert.Equal(1200, Numero("SELECT SUM(valor) FROM lan_custo WHERE modelo_ordem = 'ODI' AND id_ordem = 60 AND conta = '1232.1.01' AND num_doc = 'NF-9'"))
-        Finally
-            Executar("DELETE FROM lan_custo WHERE cod_ordem = '40001' AND sub_ordem = '0001'")
-            Executar("DELETE FROM cad_ordem WHERE id_ordem = 60")
-        End Try
+        Sql("INSERT INTO cad_ordem (id_ordem, id_tipo_ordem, cod_tipo_ordem, cod_ordem, sub_ordem, descricao, modelo_ordem, cod_conta) VALUES (60, 1, '10001', '40001', '0001', 'SUBESTAÇÃO NOVA', 'ODI', '1232.1.01')")
+        Sql("INSERT INTO lan_custo (cod_ordem, sub_ordem, conta, cod_tipo_custo, data, num_doc, valor, compl_hp, modelo_ordem) VALUES ('40001', '0001', '1232.3.03.04', 4, '2026-11-20', 'NF-9', 1200, 'PROJETO', 'ODC')")
+        Dim f = Global.vida.My.MyProject.Forms.frmImportarCustosODC
+        f.Show()
+        f.txtCod_ordem.Text = "40001"
+        f.txtSubOrdem.Text = "0001"
+        f.txtDt_inicio.Text = "01/11/2026"
+        f.txtDt_fim.Text = "30/11/2026"
+        f.btVisualizar.PerformClick()
+        Assert.Equal(1, f.lvCustos.Items.Count)
+        f.btImportar.PerformClick()
+        f.btVisualizar.PerformClick()
+        f.btImportar.PerformClick()
+        f.Close()
+        Assert.Contains("1 custo(s) da ODC importado(s) para a ODI.", Mensagens)
+        Assert.Contains("0 custo(s) da ODC importado(s) para a ODI.", Mensagens)
+        Assert.Equal(1200, Numero("SELECT SUM(valor) FROM lan_custo WHERE modelo_ordem = 'ODI' AND id_ordem = 60 AND conta = '1232.1.01' AND num_doc = 'NF-9'"))
     End Sub
 
     Private Shared Function ArquivoDePara(ByVal pEmpresa As String) As String
@@ -253,8 +203,8 @@ Public Class AuxiliaresTests
         Dim inicio As Date = Now
         Directory.CreateDirectory(IO.Path.GetDirectoryName(ArquivoDePara("norte")))
         File.WriteAllLines(ArquivoDePara("norte"), {"12321;1232.1.01", "", "123210101001;1232.1.01.01.001"})
-        Executar("INSERT INTO lan_custo (id_lan_custo, cod_ordem, sub_ordem, conta, cod_tipo_custo, data, valor, modelo_ordem) VALUES (70, 'DP', '0001', '12321', 1, '2015-12-01', 5, 'ODI')")
-        Executar("INSERT INTO lan_custo_item (id_lan_custo, cod_conta_contab, tipo, valor, modelo_ordem) VALUES (70, '123210101001', 'D', 5, 'ODI'), (70, '999990000000', 'C', 5, 'ODI')")
+        Sql("INSERT INTO lan_custo (id_lan_custo, cod_ordem, sub_ordem, conta, cod_tipo_custo, data, valor, modelo_ordem) VALUES (70, 'DP', '0001', '12321', 1, '2015-12-01', 5, 'ODI')")
+        Sql("INSERT INTO lan_custo_item (id_lan_custo, cod_conta_contab, tipo, valor, modelo_ordem) VALUES (70, '123210101001', 'D', 5, 'ODI'), (70, '999990000000', 'C', 5, 'ODI')")
         Try
             Dim f As New frmDePara2015
             f.Show()
@@ -270,8 +220,6 @@ Public Class AuxiliaresTests
             Assert.Contains("Fim da conversão", log)
         Finally
             File.Delete(ArquivoDePara("norte"))
-            Executar("DELETE FROM lan_custo WHERE id_lan_custo = 70")
-            Executar("DELETE FROM lan_custo_item WHERE id_lan_custo = 70")
         End Try
     End Sub
 
@@ -289,26 +237,20 @@ Public Class AuxiliaresTests
 
     ''' <summary>J90: temp_rel_custos_unitizacao refeita; com vários tipos de UC, cada custo é rateado pelo total CA de cada tipo.</summary>
     <Fact> Public Sub Form1_RateiaCustosEntreTiposDeUC()
-        ' Na SUL, onde os outros testes não deixam unitizações (Form1 refaz a tabela com todas).
         Entrar("sul")
-        Executar("INSERT INTO cad_material_unitizado (cod_ordem, sub_ordem, tipo_uc, valor_uc, valor_com, valor_ca, data_imobilizacao, id_tipo_instalacao, titulo, conta_debito) VALUES " &
-                 "('10001', '0001', '295', 250, 50, 300, '2026-12-20', 1, 'EXTENSÃO', '1232.2.01.01.001'), ('10001', '0001', '160', 80, 20, 100, '2026-12-20', 1, 'EXTENSÃO', '1232.2.01.01.001'), " &
-                 "('10002', '0001', '565', 40, 10, 50, '2026-12-21', 2, 'REFORÇO', '1232.2.01.01.001')")
-        Executar("INSERT INTO lan_custo (cod_ordem, sub_ordem, conta, cod_tipo_custo, data, valor, compl_hp, modelo_ordem) VALUES ('10002', '0001', '1232.1.01', 4, '2026-12-01', 70, 'FORM1', 'ODI')")
-        Executar("INSERT INTO temp_rel_custos_unitizacao (cod_ordem) VALUES ('VELHA')")
-        Try
-            Dim f = Global.vida.My.MyProject.Forms.Form1
-            f.Show()
-            f.Button1.PerformClick()
-            f.Close()
-            Assert.Contains("Concluído!", Mensagens)
-            Assert.Equal(3, CInt(Valor("SELECT COUNT(*) FROM temp_rel_custos_unitizacao")))
-            Assert.Equal(600, Numero("SELECT pessoal FROM temp_rel_custos_unitizacao WHERE cod_ordem = '10001' AND tipo_uc = '295'"))
-            Assert.Equal(200, Numero("SELECT pessoal FROM temp_rel_custos_unitizacao WHERE cod_ordem = '10001' AND tipo_uc = '160' AND total_ca = 100"))
-            Assert.Equal(70, Numero("SELECT serv_terceiros FROM temp_rel_custos_unitizacao WHERE cod_ordem = '10002' AND tipo_uc = '565' AND descricao_instalacao = 'REDE DE DISTRIBUIÇÃO RURAL'"))
-        Finally
-            Executar("DELETE FROM cad_material_unitizado WHERE cod_ordem IN ('10001', '10002')")
-            Executar("DELETE FROM lan_custo WHERE compl_hp = 'FORM1'")
-        End Try
+        Sql("INSERT INTO cad_material_unitizado (cod_ordem, sub_ordem, tipo_uc, valor_uc, valor_com, valor_ca, data_imobilizacao, id_tipo_instalacao, titulo, conta_debito) VALUES " &
+            "('10001', '0001', '295', 250, 50, 300, '2026-12-20', 1, 'EXTENSÃO', '1232.2.01.01.001'), ('10001', '0001', '160', 80, 20, 100, '2026-12-20', 1, 'EXTENSÃO', '1232.2.01.01.001'), " &
+            "('10002', '0001', '565', 40, 10, 50, '2026-12-21', 2, 'REFORÇO', '1232.2.01.01.001')")
+        Sql("INSERT INTO lan_custo (cod_ordem, sub_ordem, conta, cod_tipo_custo, data, valor, compl_hp, modelo_ordem) VALUES ('10002', '0001', '1232.1.01', 4, '2026-12-01', 70, 'FORM1', 'ODI')")
+        Sql("INSERT INTO temp_rel_custos_unitizacao (cod_ordem) VALUES ('VELHA')")
+        Dim f = Global.vida.My.MyProject.Forms.Form1
+        f.Show()
+        f.Button1.PerformClick()
+        f.Close()
+        Assert.Contains("Concluído!", Mensagens)
+        Assert.Equal(3, CInt(Valor("SELECT COUNT(*) FROM temp_rel_custos_unitizacao")))
+        Assert.Equal(600, Numero("SELECT pessoal FROM temp_rel_custos_unitizacao WHERE cod_ordem = '10001' AND tipo_uc = '295'"))
+        Assert.Equal(200, Numero("SELECT pessoal FROM temp_rel_custos_unitizacao WHERE cod_ordem = '10001' AND tipo_uc = '160' AND total_ca = 100"))
+        Assert.Equal(70, Numero("SELECT serv_terceiros FROM temp_rel_custos_unitizacao WHERE cod_ordem = '10002' AND tipo_uc = '565' AND descricao_instalacao = 'REDE DE DISTRIBUIÇÃO RURAL'"))
     End Sub
 End Class

@@ -1,30 +1,9 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' J11 Classificação, J18 Tipos de Ordens, J22 Materiais, J23 Contabilização e J25/J26 Conta
 ''' Contábil: Novo, Salvar (inclusão e alteração), campo obrigatório, Pesquisar, Excluir e as
 ''' consultas de cada tela, pelos botões, como o usuário faz.
 ''' </summary>
 Public Class Cadastros2Tests
-
-    ''' <summary>Na pesquisa simples aberta por último, escolhe a linha com esse texto na coluna e clica em Selecionar.</summary>
-    Private Shared Sub EscolherSimples(ByVal pColuna As Integer, ByVal pTexto As String)
-        Dim p As frmPesquisaSimples = Application.OpenForms.OfType(Of frmPesquisaSimples)().Last()
-        Dim item As ListViewItem = p.lvResultado.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(pColuna).Text = pTexto)
-        p.lvResultado.SelectedItems.Clear()
-        item.Selected = True
-        p.btSelecionar.PerformClick()
-    End Sub
-
-    ''' <summary>No frmCadPesquisa aberto, escolhe a linha com esse texto na coluna e dá um duplo clique nela.</summary>
-    Private Shared Sub EscolherCadPesquisa(ByVal pColuna As Integer, ByVal pTexto As String)
-        Dim p As frmCadPesquisa = Global.vida.My.MyProject.Forms.frmCadPesquisa
-        Assert.True(p.Visible)
-        Dim item As ListViewItem = p.lvResultado.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(pColuna).Text = pTexto)
-        p.lvResultado.SelectedItems.Clear()
-        item.Selected = True
-        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(p.lvResultado, {EventArgs.Empty})
-    End Sub
 
     Private Shared Function Contem(ByVal pTexto As String) As Boolean
         Return Mensagens.Any(Function(m) m.Contains(pTexto))
@@ -33,15 +12,15 @@ Public Class Cadastros2Tests
     ''' <summary>J11: ordem escolhida, conta marcada e salva; a ODI nova traz os custos da ODC; pesquisa, desmarca e exclui.</summary>
     <Fact> Public Sub Classificacao_SalvaPesquisaAlteraExclui()
         Entrar()
-        Executar("INSERT INTO lan_custo (cod_ordem, sub_ordem, cod_tipo_custo, data, valor, num_doc, compl_hp, modelo_ordem) " & _
-                 "VALUES ('10002', '0001', 4, '2026-06-10', 350.00, 'NF-9', 'PROJETO', 'ODC')")
+        Sql("INSERT INTO lan_custo (cod_ordem, sub_ordem, cod_tipo_custo, data, valor, num_doc, compl_hp, modelo_ordem) " & _
+            "VALUES ('10002', '0001', 4, '2026-06-10', 350.00, 'NF-9', 'PROJETO', 'ODC')")
         Dim f As New frmCadClassificacao
         f.Show()
         f.btSalvar.PerformClick()
         Assert.True(Contem("Selecione uma ordem"))
 
         f.btPesOrdem.PerformClick()
-        EscolherSimples(1, "10002")
+        EscolherPesquisaSimples(1, "10002")
         Assert.Equal("MELHORIA DA REDE RURAL", f.txtDescr_ordem.Text)
         Assert.Equal({"1232.1.01"}, f.lvContas.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
         f.lvContas.Items(0).Checked = True
@@ -52,7 +31,7 @@ Public Class Cadastros2Tests
         Assert.Equal(350D, CDec(Valor("SELECT SUM(valor) FROM lan_custo WHERE cod_ordem = '10002' AND modelo_ordem = 'ODI'")))
 
         f.btPesquisar.PerformClick()
-        EscolherSimples(0, id.ToString)
+        EscolherPesquisaSimples(0, id.ToString)
         Assert.Equal("10002", f.txtCod_tipo_ordem.Text)
         Assert.True(f.lvContas.Items(0).Checked)
         f.lvContas.Items(0).Checked = False
@@ -60,7 +39,7 @@ Public Class Cadastros2Tests
         Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM cad_classificacao_item WHERE id_classificacao = " & id)))
 
         f.btPesquisar.PerformClick()
-        EscolherSimples(0, id.ToString)
+        EscolherPesquisaSimples(0, id.ToString)
         f.btExcluir.PerformClick()
         Assert.Null(Valor("SELECT id_classificacao FROM cad_classificacao WHERE id_classificacao = " & id))
         Assert.Empty(Erros)
@@ -147,7 +126,7 @@ Public Class Cadastros2Tests
         Assert.Equal("1|345|01|2|11 METROS|01", Valor("SELECT CONCAT_WS('|', uc, tipo_uc, tipo_bem, a2, a2_descricao, uar) FROM material WHERE id_auxiliar = " & aux))
 
         f.btPesquisar.PerformClick()
-        EscolherSimples(0, aux.ToString)
+        EscolherPesquisaSimples(0, aux.ToString)
         Assert.Equal("30001", f.txtId_material.Text)
         Assert.Equal("11 METROS", f.txtDescri_a2.Text)
         f.txtDescricao.Text = "POSTE DT 11 M 300 DAN"
@@ -155,7 +134,7 @@ Public Class Cadastros2Tests
         Assert.Equal("POSTE DT 11 M 300 DAN", Valor("SELECT descricao FROM material WHERE id_auxiliar = " & aux))
 
         f.btPesquisar.PerformClick()
-        EscolherSimples(0, aux.ToString)
+        EscolherPesquisaSimples(0, aux.ToString)
         f.btExcluir.PerformClick()
         Assert.Null(Valor("SELECT id FROM material WHERE id_auxiliar = " & aux))
         Assert.Empty(Erros)
@@ -180,7 +159,7 @@ Public Class Cadastros2Tests
         f.btNovo.PerformClick()
         f.cbxTipo.SelectedIndex = 1
         f.txtId_material.Text = "20005"
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.txtId_material, {New KeyEventArgs(Keys.Enter)})
+        Teclar(f.txtId_material, Keys.Enter)
         Assert.Equal("PARAFUSO M16 X 250", f.txtDescricao.Text)
         f.Close()
     End Sub
@@ -194,15 +173,15 @@ Public Class Cadastros2Tests
         Assert.True(Contem("Codigo da ordem deve ser informada"))
 
         f.btPesOrdem.PerformClick()
-        EscolherSimples(0, "2")
+        EscolherPesquisaSimples(0, "2")
         Assert.Equal("10002", f.txtCod_ordem.Text)
         Assert.Equal("1232.1.01", f.txtConta.Text)
         f.cbxTipo_custo.SelectedIndex = 3
         f.btPesHP.PerformClick()
-        EscolherSimples(0, "1")
+        EscolherPesquisaSimples(0, "1")
         Assert.Equal("PAGAMENTO A FORNECEDOR", f.txtDescr_hp.Text)
         f.txtFiltro.Text = "123210101001"
-        GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.txtFiltro, {EventArgs.Empty})
+        SairDoCampo(f.txtFiltro)
         Assert.Equal("1232.1.01.01.001", f.txtFiltro.Text)
         f.btFiltrar.PerformClick()
         f.cbxTipo.SelectedIndex = 0
@@ -217,7 +196,7 @@ Public Class Cadastros2Tests
         Assert.Equal("1232.1.01.01.001 D,2111.1.01.01.001 C", Valor("SELECT GROUP_CONCAT(conta, ' ', tipo ORDER BY tipo DESC) FROM cad_custo_contab_item WHERE id_custo_contab = " & id))
 
         f.btPesquisar.PerformClick()
-        EscolherSimples(0, id.ToString)
+        EscolherPesquisaSimples(0, id.ToString)
         Assert.Equal("SERVIÇOS DE TERCEIROS", f.cbxTipo_custo.Text)
         Assert.Equal("PAGAMENTO A FORNECEDOR", f.txtDescr_hp.Text)
         f.lvCredito.Items(0).Selected = True
@@ -226,7 +205,7 @@ Public Class Cadastros2Tests
         Assert.Equal("1232.1.01.01.001 D", Valor("SELECT GROUP_CONCAT(conta, ' ', tipo) FROM cad_custo_contab_item WHERE id_custo_contab = " & id))
 
         f.btPesquisar.PerformClick()
-        EscolherSimples(0, id.ToString)
+        EscolherPesquisaSimples(0, id.ToString)
         f.btExcluir.PerformClick()
         Assert.Null(Valor("SELECT id FROM cad_custo_contab WHERE id = " & id))
         Assert.Empty(Erros)
@@ -242,21 +221,17 @@ Public Class Cadastros2Tests
         Dim f As frmCadContabilizacao = Global.vida.My.MyProject.Forms.frmCadContabilizacao
         f.Show()
         f.btPesOrdem.PerformClick()
-        EscolherSimples(0, "1")
+        EscolherPesquisaSimples(0, "1")
         f.cbxTipo_custo.SelectedIndex = 0
         f.btPesHP.PerformClick()
-        EscolherSimples(0, "3")
+        EscolherPesquisaSimples(0, "3")
         f.btSalvar.PerformClick()
         Assert.True(Contem("Essa contabilização já foi cadastrado no sistema!"))
         Assert.Equal(1L, CLng(Valor("SELECT COUNT(*) FROM cad_custo_contab WHERE id_tipo_ordem = 1 AND cod_tipo_custo = 1")))
 
         setConfig("empresa.pre_operacional", "String", "1")
         f.txtFiltro.Text = "1232.1.01.01"
-        Try
-            f.btFiltrar.PerformClick()
-        Finally
-            setConfig("empresa.pre_operacional", "String", "0")
-        End Try
+        f.btFiltrar.PerformClick()
         Assert.Equal({"1232.1.01.01.001", "1232.1.01.01.002"}, f.lvFiltro.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
         f.cbxTipo.SelectedIndex = 0
         f.lvFiltro.Items(0).Checked = True
@@ -282,14 +257,14 @@ Public Class Cadastros2Tests
         Assert.Equal("ATIVA", Valor("SELECT status FROM ctb_plano_contas WHERE conta = '1232.1.01.01.003'"))
 
         f.btPesquisar.PerformClick()
-        EscolherSimples(0, "1232.1.01.01.003")
+        EscolherPesquisaSimples(0, "1232.1.01.01.003")
         Assert.Equal("IMOBILIZADO EM CURSO - SERVIÇOS", f.txtDescricao.Text)
         f.txtDescricao.Text = "IMOBILIZADO EM CURSO - TERCEIROS"
         f.btSalvar.PerformClick()
         Assert.Equal("IMOBILIZADO EM CURSO - TERCEIROS", Valor("SELECT `descrição` FROM ctb_plano_contas WHERE conta = '1232.1.01.01.003'"))
 
         f.btPesquisar.PerformClick()
-        EscolherSimples(0, "1232.1.01.01.003")
+        EscolherPesquisaSimples(0, "1232.1.01.01.003")
         f.btExcluir.PerformClick()
         Assert.Null(Valor("SELECT conta FROM ctb_plano_contas WHERE conta = '1232.1.01.01.003'"))
         Assert.Empty(Erros)

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' J13-J17, J19, J20: os cadastros simples do menu Cadastros. Cada tela pelos botões, como o usuário:
 ''' Salvar inclui, Pesquisar acha e preenche, Salvar altera, Novo limpa, Excluir apaga; e as regras.
@@ -22,7 +20,7 @@ Public Class CadastrosTests
             cp.tlpDetalhe.Controls("descricao").Text = pTexto
             cp.btPesquisar.PerformClick()
             Assert.Equal(1, cp.lvResultado.Items.Count)
-            GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(cp.lvResultado, {EventArgs.Empty})
+            EscolherCadPesquisa()
         End If
     End Sub
 
@@ -147,7 +145,7 @@ Public Class CadastrosTests
         f.txtSigla.Text = "CTS"
         f.txtCnpj.Text = "11444777000162"
         f.txtPercentual.Text = "150"
-        GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.txtPercentual, {EventArgs.Empty})
+        SairDoCampo(f.txtPercentual)
         Assert.Equal("100,00", f.txtPercentual.Text)
         f.btSalvar.PerformClick()
         Assert.Contains(Mensagens, Function(m) m.Contains("CPF/CNPJ Inválido"))

@@ -2,10 +2,6 @@
 ' ODA (J33, J35), rateio da administração central (J36) e JOA (J37), no mês contábil 12/2026.
 Public Class Lancamentos2Tests
 
-    Private Sub Sql(ByVal pSQL As String)
-        Assert.True(Executar(pSQL))
-    End Sub
-
     ''' <summary>Material 10001 na ordem: 10 aplicados a 45,00 e 3 retirados.</summary>
     Private Function AbrirMateriais(ByVal pIdOrdem As Integer, ByVal pSubOrdem As String) As frmMaterial
         Sql("INSERT INTO cad_material_unitizado (id_ordem, cod_ordem, sub_ordem, id_material, unidade, qtdade, valor) VALUES (" & pIdOrdem & ", '1000" & pIdOrdem & "', '" & pSubOrdem & "', 10001, 'PC', 10, 450)")
@@ -100,44 +96,35 @@ Public Class Lancamentos2Tests
         f.Close()
     End Sub
 
-    Private Sub OrdemODA(ByVal pSubOrdem As String, ByVal pDebito As Integer, ByVal pCredito As Integer)
-        If pSubOrdem <> "0001" Then Sql("INSERT INTO cad_ordem (id_tipo_ordem, cod_tipo_ordem, cod_ordem, sub_ordem, descricao, modelo_ordem, cod_conta, acoc_dt_emissao) VALUES (4, '30001', '30001', '" & pSubOrdem & "', 'VENDA', 'ODA', '1119.2.01', '2026-12-15')")
-        Sql("INSERT INTO lan_custo (cod_ordem, sub_ordem, conta, cod_tipo_custo, data, valor, modelo_ordem) VALUES ('30001', '" & pSubOrdem & "', '1119.2.01', 1, '2026-12-01', " & pDebito & ", 'ODA'), ('30001', '" & pSubOrdem & "', '1119.2.01', 3, '2026-12-02', " & pCredito & ", 'ODA')")
-    End Sub
-
-    Private Sub EncerrarODA()
+    ''' <summary>Encerra o mês ODA pela tela e a fecha; devolve as ações listadas.</summary>
+    Private Function EncerrarODA() As List(Of String)
         Dim f = Global.vida.My.MyProject.Forms.frmEncerramentoMensalODA
         f.Show()
         f.btEncerrar.PerformClick()
+        Dim acoes = f.lvAcao.Items.Cast(Of Object).Select(Function(o) CStr(o)).ToList()
         f.btFechar.PerformClick()
         Assert.True(f.IsDisposed)
-    End Sub
+        Return acoes
+    End Function
 
-    ''' <summary>J35: ordem ODA com ACOC no mês e créditos maiores que débitos recebe lucro (tipo 11) e suas partidas.</summary>
-    <Fact> Public Sub EncerramentoODA_Lucro_LancaTipo11ComPartidas()
+    ''' <summary>
+    ''' J35: ordem ODA com ACOC no mês e créditos maiores que débitos recebe lucro (tipo 11) e suas
+    ''' partidas; uma nova execução apaga o lançamento automático do mês antes de apurar, e o saldo
+    ''' devedor vira perda (tipo 12).
+    ''' </summary>
+    <Fact> Public Sub EncerramentoODA_LucroENovaExecucaoComPerda()
         Entrar("norte", "ODA")
-        OrdemODA("0001", 1000, 1500)
+        Sql("INSERT INTO lan_custo (cod_ordem, sub_ordem, conta, cod_tipo_custo, data, valor, modelo_ordem) VALUES ('30001', '0001', '1119.2.01', 1, '2026-12-01', 1000, 'ODA'), ('30001', '0001', '1119.2.01', 3, '2026-12-02', 1500, 'ODA')")
         Sql("INSERT INTO cad_custo_contab (id, id_tipo_ordem, cod_tipo_ordem, cod_conta, cod_tipo_custo, modelo_ordem) VALUES (20, 4, '30001', '1119.2.01', 11, 'ODA')")
         Sql("INSERT INTO cad_custo_contab_item (id_custo_contab, conta, tipo) VALUES (20, '1119.2.01.01.001', 'D'), (20, '6105.1.01.01.001', 'C')")
-        Dim f = Global.vida.My.MyProject.Forms.frmEncerramentoMensalODA
-        f.Show()
-        f.btEncerrar.PerformClick()
+        Assert.Contains("Lançado valor de lucro na obra: Ordem: 30001 SubOrdem: 0001;", EncerrarODA())
         Dim id = Valor("SELECT id_lan_custo FROM lan_custo WHERE cod_tipo_custo = 11 AND sub_ordem = '0001' AND valor = 500 AND data = '2026-12-31' AND id_tipo_ordem = 4")
         Assert.NotNull(id)
         Assert.Equal("1119.2.01.01.001 D 500.00|6105.1.01.01.001 C 500.00", Valor("SELECT GROUP_CONCAT(cod_conta_contab, ' ', tipo, ' ', valor ORDER BY tipo DESC SEPARATOR '|') FROM lan_custo_item WHERE id_lan_custo = " & id))
-        Assert.Contains("Lançado valor de lucro na obra: Ordem: 30001 SubOrdem: 0001;", f.lvAcao.Items.Cast(Of Object).Select(Function(o) CStr(o)))
-        f.btFechar.PerformClick()
-        Assert.True(f.IsDisposed)
-    End Sub
 
-    ''' <summary>J35: nova execução apaga o lançamento automático do mês antes de apurar; saldo devedor vira perda (tipo 12).</summary>
-    <Fact> Public Sub EncerramentoODA_NovaExecucao_SubstituiPorPerda()
-        Entrar("norte", "ODA")
-        OrdemODA("0012", 1000, 1500)
+        Sql("INSERT INTO lan_custo (cod_ordem, sub_ordem, conta, cod_tipo_custo, data, valor, modelo_ordem) VALUES ('30001', '0001', '1119.2.01', 1, '2026-12-03', 2000, 'ODA')")
         EncerrarODA()
-        Sql("INSERT INTO lan_custo (cod_ordem, sub_ordem, conta, cod_tipo_custo, data, valor, modelo_ordem) VALUES ('30001', '0012', '1119.2.01', 1, '2026-12-03', 2000, 'ODA')")
-        EncerrarODA()
-        Assert.Equal("12 1500.00", Valor("SELECT GROUP_CONCAT(cod_tipo_custo, ' ', valor) FROM lan_custo WHERE sub_ordem = '0012' AND cod_tipo_custo IN (11, 12)"))
+        Assert.Equal("12 1500.00", Valor("SELECT GROUP_CONCAT(cod_tipo_custo, ' ', valor) FROM lan_custo WHERE cod_ordem = '30001' AND sub_ordem = '0001' AND cod_tipo_custo IN (11, 12)"))
     End Sub
 
     ''' <summary>J36: base de 800 (mão de obra da ordem classificada), despesas 1.000 e unidades 200: rateio de 80 repartido 60/40.</summary>
@@ -200,12 +187,7 @@ Public Class Lancamentos2Tests
         Entrar()
         setConfig("MES_CONTABIL", "String", "01")
         setConfig("ANO_CONTABIL", "String", "2027")
-        Try
-            ProcessarJoa()
-            Assert.Equal(1L, CLng(Valor("SELECT COUNT(*) FROM lan_custo WHERE cod_tipo_custo = 8 AND id_ordem = 1 AND num_doc = '01/2027' AND data = '2027-01-31'")))
-        Finally
-            setConfig("MES_CONTABIL", "String", "12")
-            setConfig("ANO_CONTABIL", "String", "2026")
-        End Try
+        ProcessarJoa()
+        Assert.Equal(1L, CLng(Valor("SELECT COUNT(*) FROM lan_custo WHERE cod_tipo_custo = 8 AND id_ordem = 1 AND num_doc = '01/2027' AND data = '2027-01-31'")))
     End Sub
 End Class

@@ -1,50 +1,23 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' J30 Transferência de Custos, J31 Unitização Individual e J32 Baixa Individual, pelos botões das
-''' telas e pelas pesquisas, como o usuário; confere as linhas gravadas. Cada teste usa uma obra
-''' ODI 10001 com sub-ordem só sua (12/2026).
+''' telas e pelas pesquisas, como o usuário; confere as linhas gravadas. Os testes criam uma obra
+''' ODI 10001 (12/2026).
 ''' </summary>
 Public Class LancamentosTests
 
-    ''' <summary>Na frmPesquisaSimples aberta, escolhe a linha com esse texto na coluna.</summary>
-    Private Shared Sub EscolherPesquisaSimples(ByVal pColuna As Integer, ByVal pTexto As String)
-        Dim ps As frmPesquisaSimples = Application.OpenForms.OfType(Of frmPesquisaSimples)().Last()
-        ps.lvResultado.SelectedItems.Clear()
-        ps.lvResultado.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(pColuna).Text = pTexto).Selected = True
-        ps.btSelecionar.PerformClick()
-    End Sub
-
-    ''' <summary>Na frmCadPesquisa aberta, dá um duplo clique na linha com esse texto na coluna.</summary>
-    Private Shared Sub EscolherCadPesquisa(ByVal pColuna As Integer, ByVal pTexto As String)
-        Dim p As frmCadPesquisa = Global.vida.My.MyProject.Forms.frmCadPesquisa
-        Assert.True(p.Visible)
-        p.lvResultado.SelectedItems.Clear()
-        p.lvResultado.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(pColuna).Text = pTexto).Selected = True
-        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(p.lvResultado, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Sub SairDoCampo(ByVal pCampo As Control)
-        GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(pCampo, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Function Texto(ByVal pSQL As String) As String
-        Return CStr(Valor(pSQL))
-    End Function
-
     ''' <summary>
-    ''' Uma obra ODI 10001/pSubOrdem só do teste, classificada na conta 1232.1.01, com 1500,00 de
+    ''' Uma obra ODI 10001/pSubOrdem, classificada na conta 1232.1.01, com 1500,00 de
     ''' material (tipo 1) e 800,00 de mão de obra (tipo 3) em 12/2026.
     ''' </summary>
     Private Shared Sub NovaObra(ByVal pSubOrdem As String)
-        Assert.True(Executar("INSERT INTO cad_ordem (id_tipo_ordem, cod_tipo_ordem, cod_ordem, sub_ordem, descricao, modelo_ordem, cod_conta, id_tipo_instalacao, cm1, cm2, cm3) " & _
-                             "VALUES (1, '10001', '10001', '" & pSubOrdem & "', 'OBRA " & pSubOrdem & "', 'ODI', '1232.1.01', 1, 1, 1, 1)"))
+        Sql("INSERT INTO cad_ordem (id_tipo_ordem, cod_tipo_ordem, cod_ordem, sub_ordem, descricao, modelo_ordem, cod_conta, id_tipo_instalacao, cm1, cm2, cm3) " & _
+            "VALUES (1, '10001', '10001', '" & pSubOrdem & "', 'OBRA " & pSubOrdem & "', 'ODI', '1232.1.01', 1, 1, 1, 1)")
         Dim strId As String = Texto("SELECT LAST_INSERT_ID()")
-        Assert.True(Executar("INSERT INTO cad_classificacao (id_ordem, cod_ordem, sub_ordem, titulo, modelo_ordem) VALUES (" & strId & ", '10001', '" & pSubOrdem & "', 'OBRA', 'ODI')"))
-        Assert.True(Executar("INSERT INTO cad_classificacao_item (id_classificacao, cod_conta, dt_sit) VALUES (LAST_INSERT_ID(), '1232.1.01', '2026-10-01')"))
-        Assert.True(Executar("INSERT INTO lan_custo (id_ordem, id_tipo_ordem, cod_ordem, sub_ordem, conta, cod_tipo_custo, data, valor, modelo_ordem) VALUES " & _
-                             "(" & strId & ", 1, '10001', '" & pSubOrdem & "', '1232.1.01', 1, '2026-12-05', 1500, 'ODI'), " & _
-                             "(" & strId & ", 1, '10001', '" & pSubOrdem & "', '1232.1.01', 3, '2026-12-10', 800, 'ODI')"))
+        Sql("INSERT INTO cad_classificacao (id_ordem, cod_ordem, sub_ordem, titulo, modelo_ordem) VALUES (" & strId & ", '10001', '" & pSubOrdem & "', 'OBRA', 'ODI')")
+        Sql("INSERT INTO cad_classificacao_item (id_classificacao, cod_conta, dt_sit) VALUES (LAST_INSERT_ID(), '1232.1.01', '2026-10-01')")
+        Sql("INSERT INTO lan_custo (id_ordem, id_tipo_ordem, cod_ordem, sub_ordem, conta, cod_tipo_custo, data, valor, modelo_ordem) VALUES " & _
+            "(" & strId & ", 1, '10001', '" & pSubOrdem & "', '1232.1.01', 1, '2026-12-05', 1500, 'ODI'), " & _
+            "(" & strId & ", 1, '10001', '" & pSubOrdem & "', '1232.1.01', 3, '2026-12-10', 800, 'ODI')")
     End Sub
 
     ' ------------------------------------------------------------------ J30
@@ -106,48 +79,33 @@ Public Class LancamentosTests
         f.txtLocalizacao.Text = "RUA DAS FLORES"
     End Sub
 
-    ''' <summary>Grava o bem (300,00) e, como segunda UAR do mesmo bem, outra de 100,00.</summary>
-    Private Shared Function UnitizarComSegundaUAR(ByVal pSubOrdem As String) As frmUnitizacaoIndividual
-        NovaObra(pSubOrdem)
+    ''' <summary>
+    ''' J31: o bem (300,00) e, como sua segunda UAR, outra de 100,00 gravam as sequências 1 e 2; o
+    ''' principal fica com 300 - 100, os valores de UC e CA são rateados pelos custos da obra (300/2300
+    ''' de 1500 e de 800) e a transferência (tipo 12) de 300,00 é lançada com as partidas da
+    ''' contabilização. Achado e salvo de novo, o bem continua o principal da sua segunda UAR (não o
+    ''' maior id); excluir a segunda UAR acerta o lançamento do mês e excluir a última o apaga.
+    ''' </summary>
+    <Fact> Public Sub Unitizacao_SegundaUAR_AchadaEditadaEExcluida_AcertaLancamento()
+        Entrar()
+        NovaObra("0033")
         Dim f = Global.vida.My.MyProject.Forms.frmUnitizacaoIndividual
         f.Show()
-        PreencherUnitizacao(f, pSubOrdem)
+        PreencherUnitizacao(f, "0033")
         f.btSalvar.PerformClick()
         Assert.Equal("2", f.txtSequencia.Text)
         f.txtValor.Text = "100,00"
         Resposta = DialogResult.No
         f.btSalvar.PerformClick()
         Resposta = DialogResult.Yes
-        Return f
-    End Function
-
-    ''' <summary>
-    ''' J31: sequências 1 e 2 do mesmo bem; o principal fica com 300 - 100, os valores de UC e CA são
-    ''' rateados pelos custos da obra (300/2300 de 1500 e de 800) e a transferência (tipo 12) de 300,00
-    ''' é lançada com as partidas da contabilização.
-    ''' </summary>
-    <Fact> Public Sub Unitizacao_BemComSegundaUAR_GravaSequenciaELancaCusto()
-        Entrar()
-        Dim f = UnitizarComSegundaUAR("0032")
-        Dim strIds As String = Texto("SELECT GROUP_CONCAT(id_material_unitizado ORDER BY sequencia) FROM cad_material_unitizado WHERE sub_ordem = '0032'")
-        Dim strId1 As String = strIds.Split(","c)(0)
-        Assert.Equal(strId1 & "|1|295|1|2|1|200.00|300.00|195.65|104.35|2026-12-31|1232.2.01.01.001|1232.1.01.01.001|1", _
-                     Texto("SELECT CONCAT_WS('|', id_principal, sequencia, tipo_uc, tipo_bem, a2, id_uar, valor, valor_original, valor_uc, valor_ca, data_imobilizacao, conta_debito, conta_credito, lancto_individual) FROM cad_material_unitizado WHERE id_material_unitizado = " & strId1))
-        Assert.Equal(strId1 & "|2|100.00", Texto("SELECT CONCAT_WS('|', id_principal, sequencia, valor) FROM cad_material_unitizado WHERE id_material_unitizado = " & strIds.Split(","c)(1)))
-        Assert.Equal("1|300.00|2026-12-31|NF-77", Texto("SELECT CONCAT_WS('|', COUNT(*), MAX(valor), MAX(data), MAX(num_doc)) FROM lan_custo WHERE cod_tipo_custo = 12 AND sub_ordem = '0032'"))
-        Assert.Equal("1232.2.01.01.001 D 300.00|1232.1.01.01.001 C 300.00", _
-                     Texto("SELECT GROUP_CONCAT(CONCAT_WS(' ', i.cod_conta_contab, i.tipo, i.valor) ORDER BY i.tipo DESC SEPARATOR '|') FROM lan_custo_item i JOIN lan_custo c ON c.id_lan_custo = i.id_lan_custo WHERE c.cod_tipo_custo = 12 AND c.sub_ordem = '0032'"))
-        f.Close()
-    End Sub
-
-    ''' <summary>
-    ''' Achado e salvo de novo, o bem continua o principal da sua segunda UAR (não o maior id); excluir a
-    ''' segunda UAR acerta o lançamento do mês e excluir a última o apaga.
-    ''' </summary>
-    <Fact> Public Sub Unitizacao_AchadoEditadoEExcluido_MantemPrincipalEAcertaLancamento()
-        Entrar()
-        Dim f = UnitizarComSegundaUAR("0033")
         Dim strIds() As String = Texto("SELECT GROUP_CONCAT(id_material_unitizado ORDER BY sequencia) FROM cad_material_unitizado WHERE sub_ordem = '0033'").Split(","c)
+        Assert.Equal(strIds(0) & "|1|295|1|2|1|200.00|300.00|195.65|104.35|2026-12-31|1232.2.01.01.001|1232.1.01.01.001|1", _
+                     Texto("SELECT CONCAT_WS('|', id_principal, sequencia, tipo_uc, tipo_bem, a2, id_uar, valor, valor_original, valor_uc, valor_ca, data_imobilizacao, conta_debito, conta_credito, lancto_individual) FROM cad_material_unitizado WHERE id_material_unitizado = " & strIds(0)))
+        Assert.Equal(strIds(0) & "|2|100.00", Texto("SELECT CONCAT_WS('|', id_principal, sequencia, valor) FROM cad_material_unitizado WHERE id_material_unitizado = " & strIds(1)))
+        Assert.Equal("1|300.00|2026-12-31|NF-77", Texto("SELECT CONCAT_WS('|', COUNT(*), MAX(valor), MAX(data), MAX(num_doc)) FROM lan_custo WHERE cod_tipo_custo = 12 AND sub_ordem = '0033'"))
+        Assert.Equal("1232.2.01.01.001 D 300.00|1232.1.01.01.001 C 300.00", _
+                     Texto("SELECT GROUP_CONCAT(CONCAT_WS(' ', i.cod_conta_contab, i.tipo, i.valor) ORDER BY i.tipo DESC SEPARATOR '|') FROM lan_custo_item i JOIN lan_custo c ON c.id_lan_custo = i.id_lan_custo WHERE c.cod_tipo_custo = 12 AND c.sub_ordem = '0033'"))
+
         Dim strCusto As String = "SELECT CONCAT_WS('|', COUNT(DISTINCT c.id_lan_custo), MAX(c.valor), MAX(i.valor)) FROM lan_custo c JOIN lan_custo_item i ON i.id_lan_custo = c.id_lan_custo WHERE c.cod_tipo_custo = 12 AND c.sub_ordem = '0033'"
         f.btPesquisar.PerformClick()
         EscolherCadPesquisa(0, strIds(0))
@@ -226,7 +184,10 @@ Public Class LancamentosTests
         f.Close()
     End Sub
 
-    ''' <summary>J32: a baixa do bem escolhido no imob é gravada, achada na pesquisa e excluída.</summary>
+    ''' <summary>
+    ''' J32: a baixa do bem escolhido no imob é gravada, achada na pesquisa, salva de novo (guarda o
+    ''' registro do imob que tinha) e excluída.
+    ''' </summary>
     <Fact> Public Sub Baixa_BemDoImob_GravaAchaEExclui()
         Entrar()
         Dim f = AbrirBaixa("PAT-000102")
@@ -238,28 +199,23 @@ Public Class LancamentosTests
         EscolherPesquisaSimples(0, strId)
         Assert.Equal(Formatar(strId, "######", True), f.txtIdBaixa.Text)
         Assert.Equal("PAT-000102", f.txtNumeroPatrimonial.Text)
+        f.txtQtdade.Text = "3,00"
+        f.btSalvar.PerformClick()
+        Assert.Equal("1|REG-2019-0002|3.0000", Texto("SELECT CONCAT_WS('|', COUNT(*), MAX(registro_imob), MAX(qtdade)) FROM baixas_odd WHERE num_patrimonial = 'PAT-000102'"))
+        f.btPesquisar.PerformClick()
+        EscolherPesquisaSimples(0, strId)
         f.btExcluir.PerformClick()
         Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM baixas_odd WHERE num_patrimonial = 'PAT-000102'")))
         f.Close()
     End Sub
 
-    ''' <summary>
-    ''' Com o imob configurado o número patrimonial é obrigatório; uma baixa achada e salva de novo
-    ''' guarda o registro do imob que tinha.
-    ''' </summary>
-    <Fact> Public Sub Baixa_PatrimonioObrigatorioEAchadaMantemRegistroDoImob()
+    ''' <summary>Com o imob configurado o número patrimonial é obrigatório.</summary>
+    <Fact> Public Sub Baixa_SemPatrimonio_Recusa()
         Entrar()
         Dim f = AbrirBaixa("PAT-000201")
         f.txtNumeroPatrimonial.Text = ""
         f.btSalvar.PerformClick()
         Assert.True(Mensagens.Any(Function(m) m.Contains("O Número Patrimonial deve ser informado")))
-        f.txtNumeroPatrimonial.Text = "PAT-000201"
-        f.btSalvar.PerformClick()
-        f.btPesquisar.PerformClick()
-        EscolherPesquisaSimples(0, Texto("SELECT id FROM baixas_odd WHERE num_patrimonial = 'PAT-000201'"))
-        f.txtQtdade.Text = "3,00"
-        f.btSalvar.PerformClick()
-        Assert.Equal("1|REG-2020-0015|3.0000", Texto("SELECT CONCAT_WS('|', COUNT(*), MAX(registro_imob), MAX(qtdade)) FROM baixas_odd WHERE num_patrimonial = 'PAT-000201'"))
         f.Close()
     End Sub
 End Class

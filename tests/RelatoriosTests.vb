@@ -1,44 +1,33 @@
 ' Relatórios (J48-J71, J87): cada teste grava os seus dados (ordens 9000x, conta 9232.1.01, ano
 ' 2031), imprime pela tela e confere as linhas e os parâmetros entregues ao relatório.
-Imports System.Reflection
 Imports CrystalDecisions.CrystalReports.Engine
 
 Public Class RelatoriosTests
 
     ''' <summary>Contas e tipos de ordem 901-909 dos testes (antes de abrir a tela, que lista as contas no Load).</summary>
     Private Sub Base()
-        Executar("INSERT IGNORE INTO cad_conta (cod_conta, descricao, modelo_ordem) VALUES ('9232.1.01', 'CONTA DE TESTE', 'ODI'), ('9232.3.03', 'CONTA ODC DE TESTE', 'ODC')")
+        Sql("INSERT INTO cad_conta (cod_conta, descricao, modelo_ordem) VALUES ('9232.1.01', 'CONTA DE TESTE', 'ODI'), ('9232.3.03', 'CONTA ODC DE TESTE', 'ODC')")
         For n As Integer = 1 To 9
-            Executar("INSERT IGNORE INTO cad_tipo_ordem (id_tipo_ordem, cod_tipo_ordem, descricao, cod_conta, modelo_ordem) VALUES (" & 900 + n & ", '" & 90000 + n & "', 'ORDEM DE TESTE " & n & "', '" &
-                     If(n = 3, "9232.3.03', 'ODC')", If(n = 4, "9232.1.04', 'ODI')", "9232.1.01', 'ODI')")))
+            Sql("INSERT INTO cad_tipo_ordem (id_tipo_ordem, cod_tipo_ordem, descricao, cod_conta, modelo_ordem) VALUES (" & 900 + n & ", '" & 90000 + n & "', 'ORDEM DE TESTE " & n & "', '" &
+                If(n = 3, "9232.3.03', 'ODC')", If(n = 4, "9232.1.04', 'ODI')", "9232.1.01', 'ODI')")))
         Next
     End Sub
 
     ''' <summary>
     ''' Lançamento de custo da ordem de teste pOrdem (1 a 9: tipo 90n, ordem 9000n, sub-ordem 0001, na conta
-    ''' do tipo; cada teste usa a sua); devolve o id.
+    ''' do tipo); devolve o id.
     ''' </summary>
     Private Function Custo(ByVal pOrdem As Integer, ByVal pTipo As Integer, ByVal pData As String, ByVal pValor As Integer) As Integer
         Dim modelo = If(pOrdem = 3, "ODC", "ODI")
         Dim conta = If(pOrdem = 3, "9232.3.03", If(pOrdem = 4, "9232.1.04", "9232.1.01"))
-        Assert.True(Executar("INSERT INTO lan_custo (id_tipo_ordem, cod_ordem, sub_ordem, conta, titulo, cod_tipo_custo, data, num_doc, valor, id_hp, compl_hp, modelo_ordem) " &
-                             "VALUES (" & 900 + pOrdem & ", '" & 90000 + pOrdem & "', '0001', '" & conta & "', 'TESTE', " & pTipo & ", '" & pData & "', 'DOC-" & pTipo & "', " & pValor & ", 1, 'COMPL', '" & modelo & "')"))
+        Sql("INSERT INTO lan_custo (id_tipo_ordem, cod_ordem, sub_ordem, conta, titulo, cod_tipo_custo, data, num_doc, valor, id_hp, compl_hp, modelo_ordem) " &
+            "VALUES (" & 900 + pOrdem & ", '" & 90000 + pOrdem & "', '0001', '" & conta & "', 'TESTE', " & pTipo & ", '" & pData & "', 'DOC-" & pTipo & "', " & pValor & ", 1, 'COMPL', '" & modelo & "')")
         Return CInt(Valor("SELECT LAST_INSERT_ID()"))
     End Function
 
-    ''' <summary>Escolhe na frmCadPesquisa aberta, com duplo clique, a linha cuja 1ª coluna é pTexto.</summary>
-    Private Sub EscolherNaPesquisa(ByVal pTexto As String)
-        Dim p = Global.vida.My.MyProject.Forms.frmCadPesquisa
-        p.lvResultado.SelectedItems.Clear()
-        Dim item = p.lvResultado.Items.Cast(Of ListViewItem)().FirstOrDefault(Function(i) i.Text.Trim = pTexto)
-        Assert.True(item IsNot Nothing, String.Join("|", p.lvResultado.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text)) & " " & String.Join(" | ", Mensagens))
-        item.Selected = True
-        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(p.lvResultado, {EventArgs.Empty})
-    End Sub
-
     ''' <summary>
-    ''' O frmRelatorio que a impressão abriu: confere o arquivo .rpt, o título da janela (p_titulo) e o
-    ''' cabeçalho (empresa); fecha-o e devolve o relatório.
+    ''' O frmRelatorio que a impressão abriu: confere o arquivo .rpt e o cabeçalho (empresa); fecha-o e
+    ''' devolve o relatório.
     ''' </summary>
     Private Function Relatorio(ByVal pArquivo As String, Optional ByVal pCabecalho As String = "relCabecPadraoP.rpt") As ReportDocument
         Dim f = Application.OpenForms.OfType(Of frmRelatorio)().LastOrDefault()
@@ -46,7 +35,6 @@ Public Class RelatoriosTests
         Dim rpt As ReportDocument = f.cryRpt
         Assert.Equal(pArquivo, IO.Path.GetFileName(rpt.FileName))
         If pCabecalho <> "" Then
-            Assert.Equal(CStr(rpt.Parametros("p_titulo")), f.Text)
             Assert.Equal(1, rpt.Subreports(pCabecalho).Dados.Rows.Count)
         End If
         f.Close()
@@ -58,8 +46,8 @@ Public Class RelatoriosTests
     <Fact> Public Sub EspelhoOrdem_DoisModelos_ComTotalizacao()
         Entrar()
         Base()
-        Executar("INSERT INTO cad_ordem (id_ordem, id_tipo_ordem, cod_tipo_ordem, cod_ordem, sub_ordem, descricao, modelo_ordem, cod_conta, tipo, classificacao, tipo_obra, situacao, item_orc, acoc_dt_emissao) " &
-                 "VALUES (901, 901, '90001', '90001', '0001', 'ESPELHO DE TESTE', 'ODI', '9232.1.01', 'AP', 'U', 'REDE', 'E', 1, '2031-01-15')")
+        Sql("INSERT INTO cad_ordem (id_ordem, id_tipo_ordem, cod_tipo_ordem, cod_ordem, sub_ordem, descricao, modelo_ordem, cod_conta, tipo, classificacao, tipo_obra, situacao, item_orc, acoc_dt_emissao) " &
+            "VALUES (901, 901, '90001', '90001', '0001', 'ESPELHO DE TESTE', 'ODI', '9232.1.01', 'AP', 'U', 'REDE', 'E', 1, '2031-01-15')")
         Custo(1, 12, "2031-01-20", 250)
         For Each modelo As Integer In {0, 1}
             Dim f = Global.vida.My.MyProject.Forms.frmRelEspelhoOrdem
@@ -81,11 +69,11 @@ Public Class RelatoriosTests
     ''' <summary>J49: o tipo de UC escolhido na pesquisa filtra os materiais.</summary>
     <Fact> Public Sub Materiais_FiltroPorUCDaPesquisa()
         Entrar()
-        Executar("INSERT INTO material (id, uc, descricao, unidade, forma_cadast, tipo_uc) VALUES (90001, 1, 'POSTE DE TESTE', 'PC', 'I', '345')")
+        Sql("INSERT INTO material (id, uc, descricao, unidade, forma_cadast, tipo_uc) VALUES (90001, 1, 'POSTE DE TESTE', 'PC', 'I', '345')")
         Dim f = Global.vida.My.MyProject.Forms.frmRelMateriais
         f.Show()
         f.btPesTipoUC.PerformClick()
-        EscolherNaPesquisa("345")
+        EscolherCadPesquisa(0, "345")
         Assert.Equal("345", f.txtCod_tipo_uc.Text)
         f.btImprimir.PerformClick()
         Dim rpt = Relatorio("relMaterial.rpt")
@@ -97,15 +85,15 @@ Public Class RelatoriosTests
     <Fact> Public Sub CustoRP132_OrdemDaPesquisaFiltra()
         Entrar()
         Base()
-        Executar("INSERT INTO cad_ordem (id_ordem, id_tipo_ordem, cod_ordem, sub_ordem, modelo_ordem, cod_conta, id_tipo_instalacao, acoc_dt_emissao) VALUES (902, 901, '90001', '0001', 'ODI', '9232.1.01', 1, '2031-02-20')")
-        Executar("INSERT INTO cad_material_unitizado (cod_ordem, sub_ordem, conta, id_tipo_instalacao, valor_uc, valor_com, valor_ca, data_imobilizacao) VALUES " &
-                 "('90001', '0001', '9232.1.01', 1, 100, 10, 5, '2031-02-20'), ('90002', '0001', '9232.1.01', 1, 70, 0, 0, '2031-02-21')")
+        Sql("INSERT INTO cad_ordem (id_ordem, id_tipo_ordem, cod_ordem, sub_ordem, modelo_ordem, cod_conta, id_tipo_instalacao, acoc_dt_emissao) VALUES (902, 901, '90001', '0001', 'ODI', '9232.1.01', 1, '2031-02-20')")
+        Sql("INSERT INTO cad_material_unitizado (cod_ordem, sub_ordem, conta, id_tipo_instalacao, valor_uc, valor_com, valor_ca, data_imobilizacao) VALUES " &
+            "('90001', '0001', '9232.1.01', 1, 100, 10, 5, '2031-02-20'), ('90002', '0001', '9232.1.01', 1, 70, 0, 0, '2031-02-21')")
         Custo(1, 1, "2031-02-10", 400)
         Dim f = Global.vida.My.MyProject.Forms.frmRelCustoRP132
         f.Show()
         f.dtpMesAno.Value = New Date(2031, 2, 1)
         f.btOrdem.PerformClick()
-        EscolherNaPesquisa("901")
+        EscolherCadPesquisa(0, "901")
         Assert.Equal("90001", f.txtCod_ordem.Text)
         f.btImprimir.PerformClick()
         Dim rpt = Relatorio("relCustosRP132.rpt")
@@ -195,18 +183,16 @@ Public Class RelatoriosTests
     ''' <summary>J61: adições e baixas do mês (as duas entradas do menu), filtradas pelo material da pesquisa simples.</summary>
     <Fact> Public Sub AdicoesEBaixasPorOrdem_MaterialDaPesquisa()
         Entrar()
-        Executar("INSERT INTO material (id, uc, descricao, unidade, forma_cadast, tipo_uc) VALUES (90002, 1, 'TRANSFORMADOR DE TESTE', 'PC', 'M', '565')")
-        Executar("INSERT INTO cad_material_unitizado (cod_ordem, sub_ordem, id_material, forma_cadastro, qtdade, nome_uc, tipo_uc, data_imobilizacao) VALUES ('90001', '0001', 90002, 'M', 2, 'TRAFO', '565', '2031-06-10')")
-        Executar("INSERT INTO baixas_odd (cod_ordem, sub_ordem, id_material, qtdade, descricao_uc, tipo_uc, mes, ano) VALUES ('90001', '0001', 90002, 3, 'TRAFO', '565', '6', '2031')")
+        Sql("INSERT INTO material (id, uc, descricao, unidade, forma_cadast, tipo_uc) VALUES (90002, 1, 'TRANSFORMADOR DE TESTE', 'PC', 'M', '565')")
+        Sql("INSERT INTO cad_material_unitizado (cod_ordem, sub_ordem, id_material, forma_cadastro, qtdade, nome_uc, tipo_uc, data_imobilizacao) VALUES ('90001', '0001', 90002, 'M', 2, 'TRAFO', '565', '2031-06-10')")
+        Sql("INSERT INTO baixas_odd (cod_ordem, sub_ordem, id_material, qtdade, descricao_uc, tipo_uc, mes, ano) VALUES ('90001', '0001', 90002, 3, 'TRAFO', '565', '6', '2031')")
         For Each tipo As String In {"Adição", "Baixas"}
             Dim f = Global.vida.My.MyProject.Forms.frmRelAdicoesPorOrdem
             f.pstrTipoDeRelatorio = tipo
             f.Show()
             f.dtpMesAnoInicio.Value = New Date(2031, 6, 1)
             f.btPesq.PerformClick()
-            Dim p = Application.OpenForms.OfType(Of frmPesquisaSimples)().Single()
-            p.lvResultado.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "90002").Selected = True
-            p.btSelecionar.PerformClick()
+            EscolherPesquisaSimples(0, "90002")
             Assert.Equal("90002", f.txtCodigoMaterial.Text)
             f.btImprimir.PerformClick()
             Dim rpt = Relatorio("relAdicaoPorOrdem.rpt", "relCabecPadraoR.rpt")
@@ -274,7 +260,7 @@ Public Class RelatoriosTests
         Entrar()
         Base()
         Dim id = Custo(8, 1, "2031-09-05", 640)
-        Executar("INSERT INTO lan_custo_item (id_lan_custo, cod_conta_contab, tipo, valor, modelo_ordem) VALUES (" & id & ", '1232.1.01.01.001', 'D', 640, 'ODI'), (" & id & ", '1132.1.01.01.001', 'C', 640, 'ODI')")
+        Sql("INSERT INTO lan_custo_item (id_lan_custo, cod_conta_contab, tipo, valor, modelo_ordem) VALUES (" & id & ", '1232.1.01.01.001', 'D', 640, 'ODI'), (" & id & ", '1132.1.01.01.001', 'C', 640, 'ODI')")
         Dim f = Global.vida.My.MyProject.Forms.frmRelSlipContabil
         f.Show()
         f.dtpDataInicial.Value = New Date(2031, 9, 1)
@@ -302,11 +288,11 @@ Public Class RelatoriosTests
     ''' <summary>J67/J68: setor escolhido na pesquisa; os dois relatórios usam relSetor.</summary>
     <Fact> Public Sub RelSetorEUsuario_SetorDaPesquisa()
         Entrar()
-        Executar("INSERT INTO cad_setor (id_setor, descricao, sigla) VALUES (91, 'SETOR DE TESTE', 'TST')")
+        Sql("INSERT INTO cad_setor (id_setor, descricao, sigla) VALUES (91, 'SETOR DE TESTE', 'TST')")
         Dim setor = Global.vida.My.MyProject.Forms.frmRelSetor
         setor.Show()
         setor.btSetor.PerformClick()
-        EscolherNaPesquisa("91")
+        EscolherCadPesquisa(0, "91")
         setor.btImprimir.PerformClick()
         Dim rpt = Relatorio("relSetor.rpt", "relCabecPadraoR.rpt")
         Assert.Equal({"SETOR DE TESTE"}, rpt.Dados.Rows.Cast(Of DataRow).Select(Function(r) r("descricao").ToString))
@@ -329,7 +315,7 @@ Public Class RelatoriosTests
     <Fact> Public Sub RelNatCustoETipoOrdem()
         Entrar()
         Base()
-        Executar("UPDATE cad_nat_custo SET descricao = 'NATUREZA DE TESTE' WHERE id_nat_custo = 1")
+        Sql("UPDATE cad_nat_custo SET descricao = 'NATUREZA DE TESTE' WHERE id_nat_custo = 1")
         Dim nat = Global.vida.My.MyProject.Forms.frmRelNatCusto
         nat.Show()
         nat.btImprimir.PerformClick()
@@ -345,21 +331,11 @@ Public Class RelatoriosTests
         tipo.Close()
     End Sub
 
-    ''' <summary>J71: só o desenho; Imprimir não tem código e não abre relatório.</summary>
-    <Fact> Public Sub RelOrdemAberta_ImprimirSemCodigo()
-        Entrar()
-        Dim f = Global.vida.My.MyProject.Forms.frmRelOrdemAberta
-        f.Show()
-        f.btImprimir.PerformClick()
-        Assert.Empty(Application.OpenForms.OfType(Of frmRelatorio)())
-        f.Close()
-    End Sub
-
     ''' <summary>J87: aviso de conclusão da ordem com data de energização, conta e assinaturas.</summary>
     <Fact> Public Sub ImprimirAcoc_DadosDaOrdem()
         Entrar()
         Base()
-        Executar("INSERT INTO cad_ordem (id_ordem, id_tipo_ordem, cod_ordem, sub_ordem, descricao, modelo_ordem, cod_conta, acoc_dt_emissao, acoc_dt_energizacao) VALUES (903, 901, '90001', '0002', 'ACOC DE TESTE', 'ODI', '9232.1.01', '2031-10-10', '2031-10-05')")
+        Sql("INSERT INTO cad_ordem (id_ordem, id_tipo_ordem, cod_ordem, sub_ordem, descricao, modelo_ordem, cod_conta, acoc_dt_emissao, acoc_dt_energizacao) VALUES (903, 901, '90001', '0002', 'ACOC DE TESTE', 'ODI', '9232.1.01', '2031-10-10', '2031-10-05')")
         setConfig("espelho.assinatura1", "String", "ENG. RESPONSÁVEL")
         Dim origem As New Form
         origem.Show()

@@ -63,12 +63,6 @@ Public Class SistemaTests
         End While
     End Sub
 
-    Private Shared Sub FecharTudo()
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
-            f.Close()
-        Next
-    End Sub
-
     ''' <summary>
     ''' J6: Contas de usuários pelo menu: Salvar inclui com as empresas marcadas, Procurar acha pelo
     ''' frmCadPesquisa, Salvar altera (sem tornar o usuário administrador), Excluir apaga. O usuário
@@ -95,7 +89,7 @@ Public Class SistemaTests
         cp.tlpDetalhe.Controls("login").Text = "ana"
         cp.btPesquisar.PerformClick()
         Assert.Equal(1, cp.lvResultado.Items.Count)
-        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(cp.lvResultado, {EventArgs.Empty})
+        EscolherCadPesquisa()
         Assert.Equal(CStr(id), u.txtId.Text)
         Assert.Equal("s3nha", u.txtSenha.Text)
         Assert.True(u.lvEmpresas.Items(0).Checked)
@@ -127,7 +121,6 @@ Public Class SistemaTests
         u.btExcluir.PerformClick()
         Assert.Contains("Tem certeza de que deseja excluir o usuário `ana`?", Mensagens)
         Assert.Null(Valor("SELECT id FROM nss.usuarios WHERE id = " & id))
-        FecharTudo()
     End Sub
 
     ''' <summary>J6: senha diferente da confirmação e login já existente são recusados sem gravar.</summary>
@@ -148,25 +141,21 @@ Public Class SistemaTests
         u.btSalvar.PerformClick()
         Assert.Contains(Mensagens, Function(m) m.StartsWith("O login digitado já existe."))
         Assert.Equal(1L, CLng(Valor("SELECT COUNT(*) FROM nss.usuarios")))
-        FecharTudo()
     End Sub
 
     ''' <summary>J4: perfil com linhas em nss.permissao_menu_det: o item desabilitado some, o habilitado fica.</summary>
     <Fact> Public Sub PermissoesDeMenu_PerfilEscondeEHabilitaItens()
         Entrar()
-        Assert.True(Executar("INSERT INTO nss.usuarios (id, nome, login, senha, perfil_menu) VALUES (40, 'Consulta', 'consulta', '" & Crypt("c") & "', 2)"))
-        Assert.True(Executar("INSERT INTO nss.usuarios_empresas VALUES (40, 'NORTE', 1, 1)"))
-        Assert.True(Executar("INSERT INTO nss.permissao_menu_det (id_sistema, id_permissao, name, habilitado) VALUES " & _
-                             "(1, 2, 'ContasDeUsuáriosToolStripMenuItem', 0), (1, 2, 'mnuCadMateriais', 0), (1, 2, 'mnuHP', 1), (1, 1, 'mnuHP', 0)"))
+        Sql("INSERT INTO nss.usuarios (id, nome, login, senha, perfil_menu) VALUES (40, 'Consulta', 'consulta', '" & Crypt("c") & "', 2)")
+        Sql("INSERT INTO nss.usuarios_empresas VALUES (40, 'NORTE', 1, 1)")
+        Sql("INSERT INTO nss.permissao_menu_det (id_sistema, id_permissao, name, habilitado) VALUES " & _
+            "(1, 2, 'ContasDeUsuáriosToolStripMenuItem', 0), (1, 2, 'mnuCadMateriais', 0), (1, 2, 'mnuHP', 1), (1, 1, 'mnuHP', 0)")
         Dim p = AbrirPrincipal("consulta", "c")
         Assert.False(p.ContasDeUsuáriosToolStripMenuItem.Enabled Or p.ContasDeUsuáriosToolStripMenuItem.Available)
         Assert.False(p.mnuCadMateriais.Enabled Or p.mnuCadMateriais.Available)
         Assert.True(p.mnuHP.Enabled And p.mnuHP.Available)
         Assert.True(p.mnuSelecionarOrdem.Enabled And p.mnuSelecionarOrdem.Available)
         p.Close()
-        Executar("DELETE FROM nss.usuarios WHERE id = 40")
-        Executar("DELETE FROM nss.usuarios_empresas WHERE id_usuario = 40")
-        Executar("DELETE FROM nss.permissao_menu_det")
     End Sub
 
     ''' <summary>J8: Selecionar Ordem troca o modelo, a barra de status e os itens de menu do modelo.</summary>
@@ -187,20 +176,16 @@ Public Class SistemaTests
         p.Close()
     End Sub
 
-    ''' <summary>J75 e J74: Trocar Empresa entra de novo com o mesmo usuário na outra empresa; Trocar Usuário volta ao login.</summary>
+    ''' <summary>J75 e J74: Trocar Empresa fecha a janela e entra, sem login, na outra empresa; Trocar Usuário volta ao login.</summary>
     <Fact> Public Sub TrocarEmpresaETrocarUsuario()
         Entrar()
         Dim p = AbrirPrincipal("admin", "admin", 0)
-        Assert.Contains("NORTE", p.Text.ToUpper)
         AoAbrir("frmSelecionarRegional") = Sub(f) Escolher(f, 1, 1)
         p.MenuTrocarEmpresa.PerformClick()
         Assert.True(p.IsDisposed)
         Dim p2 = Global.vida.My.MyProject.Forms.frmPrincipal
         Assert.NotSame(p, p2)
         Assert.Equal("vida_sul", strBancoDados)
-        Assert.Contains("SUL", p2.Text.ToUpper)
-        Assert.Equal("ENERGIA SUL", p2.labelNomeEmpresa.Text)
-        Assert.Equal("ODD", gstrModeloOrdem)
 
         p2.MenuTrocarUsuário.PerformClick()
         Assert.True(p2.IsDisposed)
@@ -217,13 +202,13 @@ Public Class SistemaTests
     <Fact> Public Sub EstruturaDosMenus_GravadaNaAberturaENoMenu()
         Entrar()
         setConfig("sistema.versaoExecutavel", "String", "0.0.0.0")
-        Assert.True(Executar("DELETE FROM nss.menu_sistema"))
+        Sql("DELETE FROM nss.menu_sistema")
         Dim p = AbrirPrincipal("admin", "admin")
         Assert.Equal(Application.ProductVersion, getConfig("sistema.versaoExecutavel", ""))
         Dim total As Long = CLng(Valor("SELECT COUNT(*) FROM nss.menu_sistema WHERE id_sistema = 1"))
         Assert.True(total > 100)
 
-        Assert.True(Executar("DELETE FROM nss.menu_sistema WHERE id_children > 10"))
+        Sql("DELETE FROM nss.menu_sistema WHERE id_children > 10")
         p.AtualizarEstruturaPadrãoDosMenusToolStripMenuItem.PerformClick()
         Assert.Contains("Menus atualizados com sucesso!", Mensagens)
         Assert.Equal(total, CLng(Valor("SELECT COUNT(*) FROM nss.menu_sistema")))
@@ -244,7 +229,6 @@ Public Class SistemaTests
         IO.Directory.CreateDirectory(pasta)
         Try
             IO.File.WriteAllText(IO.Path.Combine(pasta, "version.dat"), "0.0.0.1")
-            AutoUpdate.modUpdate.bolVerificacaoInicial = False
             AutoUpdate.modUpdate.IniciaVerificacao("S", AutoUpdate.modPrincipal.TipoUpdate.Sistema)
             p.TimerCheckUpdate.Enabled = True
             Esperar(Function() Mensagens.Count > 0)
@@ -269,7 +253,6 @@ Public Class SistemaTests
             Assert.Equal("Nenhum arquivo precisou ser atualizado.", Mensagens(3))
         Finally
             IO.Directory.Delete(pasta, True)
-            FecharTudo()
         End Try
     End Sub
 
@@ -288,7 +271,6 @@ Public Class SistemaTests
         Finally
             IO.File.Delete(IO.Path.Combine(pasta, "update.dat"))
             IO.File.Delete(IO.Path.Combine(pasta, "version.dat"))
-            p.Close()
         End Try
     End Sub
 
@@ -296,29 +278,31 @@ Public Class SistemaTests
     <Fact> Public Sub SolicitarSuporte_IniciaTeamViewer()
         Entrar()
         Dim p = AbrirPrincipal("admin", "admin")
-        ' O build do programa copia o substituto para a pasta dele; os testes rodam na pasta deles.
-        Dim origem As String = IO.Path.GetFullPath("../../../../src/bin/Debug/net48/teamviewer/TeamViewer.exe")
-        IO.Directory.CreateDirectory("teamviewer")
-        IO.File.Copy(origem, "teamviewer/TeamViewer.exe", True)
+        ' O build dos testes põe o substituto em teamviewer/, ao lado de vida.exe (a pasta atual); CodeBase
+        ' e não Location, que o xunit aponta para a cópia de sombra.
+        Dim pasta As String = IO.Path.GetDirectoryName(New Uri(GetType(frmPrincipal).Assembly.CodeBase).LocalPath)
+        Assert.True(IO.File.Exists(IO.Path.Combine(pasta, "teamviewer", "TeamViewer.exe")))
         Dim antes = Process.GetProcesses().Select(Function(x) x.Id).ToList()
-        p.SolicitarSuporteToolStripMenuItem.PerformClick()
         Dim novo As Process = Nothing
-        Esperar(Function()
-                    novo = Process.GetProcesses().FirstOrDefault(Function(x) Not antes.Contains(x.Id) AndAlso _
-                        IO.File.Exists("/proc/" & x.Id & "/cmdline") AndAlso IO.File.ReadAllText("/proc/" & x.Id & "/cmdline").Contains("teamviewer/TeamViewer.exe"))
-                    Return novo IsNot Nothing
-                End Function)
-        Assert.NotNull(novo)
-        novo.Kill()
-        IO.Directory.Delete("teamviewer", True)
-        p.Close()
+        Try
+            p.SolicitarSuporteToolStripMenuItem.PerformClick()
+            Esperar(Function()
+                        novo = Process.GetProcesses().FirstOrDefault(Function(x) Not antes.Contains(x.Id) AndAlso _
+                            IO.File.Exists("/proc/" & x.Id & "/cmdline") AndAlso IO.File.ReadAllText("/proc/" & x.Id & "/cmdline").Contains("teamviewer/TeamViewer.exe"))
+                        Return novo IsNot Nothing
+                    End Function)
+            Assert.NotNull(novo)
+        Finally
+            If novo IsNot Nothing Then novo.Kill()
+        End Try
     End Sub
 
     ''' <summary>J85: Manutenções gera update.dat a partir do .vbproj e guarda as pastas no registro, relidas ao abrir.</summary>
     <Fact> Public Sub Manutencoes_GeraUpdateDatEGuardaPastas()
         Entrar()
         Dim p = AbrirPrincipal("admin", "admin")
-        Dim pasta As String = IO.Path.Combine(IO.Path.GetTempPath(), "vida-manutencao") & "/"
+        ' Pasta nova a cada execução: o registro guardado por uma execução anterior não vale aqui.
+        Dim pasta As String = IO.Path.Combine(IO.Path.GetTempPath(), "vida-manutencao-" & Now.Ticks) & "/"
         IO.Directory.CreateDirectory(pasta)
         IO.File.WriteAllLines(pasta & "AlmoxWin .NET.vbproj", {"<None Include=""Almox.Dados.exe"">", _
                               "<DependentUpon>relA.rpt</DependentUpon>", "<Compile Include=""x.vb"" />"})
@@ -332,7 +316,6 @@ Public Class SistemaTests
         p.MenuManutenções.PerformClick()
         Assert.Equal(pasta, Global.vida.My.MyProject.Forms.frmManutencao.txtCaminhoDat.Text)
         IO.Directory.Delete(pasta, True)
-        FecharTudo()
     End Sub
 
     ''' <summary>

@@ -5,7 +5,6 @@
 ' caminho relativo|tamanho|md5), both written by MontaUpdateDat.
 Imports System.Configuration
 Imports System.IO
-Imports System.Linq
 Imports System.Net
 Imports System.Reflection
 Imports System.Security.Cryptography

@@ -153,8 +153,6 @@ Namespace CrystalDecisions.CrystalReports.Engine
     ''' <summary>A report's subreports, by name. The layouts can't be read here, so any name is
     ''' accepted and its document is made the first time it is asked for.</summary>
     Public Class Subreports
-        Implements IEnumerable(Of ReportDocument)
-
         Private mLista As New List(Of ReportDocument)
 
         Default Public ReadOnly Property Item(ByVal name As String) As ReportDocument
@@ -167,20 +165,6 @@ Namespace CrystalDecisions.CrystalReports.Engine
                 Return novo
             End Get
         End Property
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return mLista.Count
-            End Get
-        End Property
-
-        Public Function GetEnumerator() As IEnumerator(Of ReportDocument) Implements IEnumerable(Of ReportDocument).GetEnumerator
-            Return mLista.GetEnumerator()
-        End Function
-
-        Private Function GetEnumerator1() As System.Collections.IEnumerator Implements System.Collections.IEnumerable.GetEnumerator
-            Return mLista.GetEnumerator()
-        End Function
     End Class
 
 End Namespace

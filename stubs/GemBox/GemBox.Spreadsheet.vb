@@ -1,7 +1,6 @@
 ' Stand-in for GemBox.Spreadsheet (a paid library that can't be had here). Only the members the
 ' program calls: the workbook is kept in memory and SaveXls writes a real .xls (BIFF8) through
 ' NPOI, with sheets, values, merges, fonts, solid fills, number formats and fitted column widths.
-Imports System.Drawing
 Imports System.IO
 Imports NPOI.HSSF.UserModel
 Imports NPOI.SS.UserModel
