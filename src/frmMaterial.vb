@@ -45,9 +45,10 @@ Public Class frmMaterial
         txtTitulo.Text = rs.Fields("descricao").Value.ToString
         rs.Close()
 
-        ' Aplicados: material unitizado na ordem; valor é o total das quantidades.
+        ' Aplicados: material unitizado na ordem; valor é o total das quantidades. Como no relatório de
+        ' Adições por Ordem, só as linhas de um material cadastrado (a lista é por código de material).
         If ConsultarParametros("SELECT id_material, unidade, qtdade, valor FROM cad_material_unitizado " & _
-                               "WHERE id_ordem = ? ORDER BY id_material, id_material_unitizado", rs, intIdOrdem) Then
+                               "WHERE id_ordem = ? AND id_material IN (SELECT id FROM material) ORDER BY id_material, id_material_unitizado", rs, intIdOrdem) Then
             Do Until rs.EOF
                 Dim dblQtdade As Double = Val(rs.Fields("qtdade").Value.ToString.Replace(",", "."))
                 Dim dblValor As Double = Val(rs.Fields("valor").Value.ToString.Replace(",", "."))
@@ -58,9 +59,9 @@ Public Class frmMaterial
             rs.Close()
         End If
 
-        ' Retirados: baixas da ordem (sem valor).
+        ' Retirados: baixas da ordem (sem valor), também só as de um material cadastrado.
         If ConsultarParametros("SELECT b.id_material, (SELECT m.unidade FROM material AS m WHERE m.id = b.id_material LIMIT 1) AS unidade, b.qtdade " & _
-                               "FROM baixas_odd AS b WHERE b.cod_ordem = ? AND b.sub_ordem = ? ORDER BY b.id_material, b.id", _
+                               "FROM baixas_odd AS b WHERE b.cod_ordem = ? AND b.sub_ordem = ? AND b.id_material IN (SELECT id FROM material) ORDER BY b.id_material, b.id", _
                                rs, ordem, subordem) Then
             Do Until rs.EOF
                 AdicionarMaterial(rs.Fields("id_material").Value.ToString, rs.Fields("unidade").Value.ToString, _

@@ -60,12 +60,13 @@ Public Class frmRelHP
         End If
 
         sql = "SELECT id_hp, descricao "
-        sql &= "FROM cad_hp limit 25 "
+        sql &= "FROM cad_hp" & Order_by & strCrescente & " limit 25 "
 
         If Consultar(sql, Rst, True, False) Then
             ' The viewer opens only when at least one record exists.
             If Rst.RecordCount > 0 Then
                 cryRpt.Load(Application.StartupPath & "\rel\exemplo.rpt")
+                cryRpt.SetDataSource(Rst)
                 Dim tela As New frmRelatorio
                 tela.cryRpt = cryRpt
                 tela.Show(Me)

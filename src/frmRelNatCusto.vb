@@ -15,7 +15,7 @@ Public Class frmRelNatCusto
 
         setProgressBar(pgbStatus)
 
-        pstrSQL = "SELECT id_nat_custo, descricao FROM cad_nat_custo where id_nat_custo = 1"
+        pstrSQL = "SELECT id_nat_custo, descricao FROM cad_nat_custo"
 
         pstrSQL &= " order by id_nat_custo"
 
@@ -44,6 +44,10 @@ Public Class frmRelNatCusto
             End If
         End If
         rs.Close()
+    End Sub
+
+    Private Sub btFechar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFechar.Click
+        Me.Close()
     End Sub
 
     Private Sub frmRelNatCusto_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

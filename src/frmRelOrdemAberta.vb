@@ -1,5 +1,9 @@
 Public Class frmRelOrdemAberta
 
+    Private Sub btFechar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFechar.Click
+        Me.Close()
+    End Sub
+
     ''' <summary>
     ''' KeyPreview on the form lets this run before the focused control gets the key.
     ''' </summary>

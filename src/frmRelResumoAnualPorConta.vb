@@ -244,11 +244,9 @@ Public Class frmRelResumoAnualPorConta
                 End If
                 If objRs2.State = 1 Then objRs2.Close()
 
-                ' The row at position 1 keeps the running value without adding its own month. Each
-                ' later row adds debit minus credit: balance 300, debit 100, credit 40 gives 360.
-                If objRsRelat.AbsolutePosition <> 1 Then
-                    dblAnterior -= (dblCredito - dblDebito)
-                End If
+                ' Every row adds its month's debit minus credit: balance 300, debit 100, credit 40
+                ' gives 360.
+                dblAnterior -= (dblCredito - dblDebito)
 
                 pstrSQL = "UPDATE rel_ano SET "
                 pstrSQL &= "  debito = " & Replace(dblDebito, ",", ".") & ", "

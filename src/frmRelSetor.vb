@@ -102,6 +102,10 @@ Public Class frmRelSetor
         LimparCamposDoForm(Me, txtId_setor)
     End Sub
 
+    Private Sub btFechar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFechar.Click
+        Me.Close()
+    End Sub
+
     Private Sub frmRelSetor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()

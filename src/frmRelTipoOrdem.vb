@@ -55,6 +55,10 @@ Public Class frmRelTipoOrdem
 
     End Sub
 
+    Private Sub btFechar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFechar.Click
+        Me.Close()
+    End Sub
+
     Private Sub frmRelTipoOrdem_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         If e.KeyCode = Keys.Escape Then

@@ -112,7 +112,6 @@ Partial Class frmRelUsuario
         '
         'btImprimir
         '
-        Me.btImprimir.Enabled = False
         Me.btImprimir.Image = CType(resources.GetObject("btImprimir.Image"), System.Drawing.Image)
         Me.btImprimir.ImageTransparentColor = System.Drawing.Color.Silver
         Me.btImprimir.Name = "btImprimir"

@@ -44,6 +44,7 @@ Public Class frmTransfereCusto
     Private Sub Transferir()
 
         pstrSQL = "UPDATE lan_custo SET " & _
+                  "id_ordem = """ & EscaparSQL(txtId_ordem_destino.Text) & """, " & _
                   "id_tipo_ordem = """ & EscaparSQL(txtIdTipoOrdem.Text) & """, " & _
                   "cod_ordem = """ & EscaparSQL(txtCod_tipo_ordem_destino.Text) & """, " & _
                   "sub_ordem = """ & EscaparSQL(txtSub_ordem_destino.Text) & """, " & _

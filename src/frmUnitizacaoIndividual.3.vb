@@ -87,9 +87,10 @@ Partial Public Class frmUnitizacaoIndividual
             ValidarCampoObrigatorio(txtNum_patrimonial, "Número patrimonial deve ser informado", "")
         End If
 
-        ' The result is kept, and the warnings below still appear even when fields are missing.
-        ' Only the final check decides whether to save.
+        ' With a field missing the message is shown and nothing is saved; the warnings below come
+        ' only when every field is filled.
         ValidarForm = MostrarCamposNaoPreenchidos()
+        If Not ValidarForm Then Exit Function
 
         'VERIFICA SE TENTA LANÇAR UM BEM INDIVIDUAL COM QUANTIDADE MAIOR QUE 1, APENAS PARA AVISAR O USUÁRIO
         If ((CType(cbxForma_cadast.SelectedItem, clsMeuItemData).pobjValor = "I" And CDbl(txtQtdade.Text) > 1)) Then

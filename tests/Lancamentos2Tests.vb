@@ -2,10 +2,14 @@
 ' ODA (J33, J35), rateio da administração central (J36) e JOA (J37), no mês contábil 12/2026.
 Public Class Lancamentos2Tests
 
-    ''' <summary>Material 10001 na ordem: 10 aplicados a 45,00 e 3 retirados.</summary>
+    ''' <summary>
+    ''' Material 10001 na ordem: 10 aplicados a 45,00 e 3 retirados; e uma linha de cada sem material
+    ''' (como a Unitização e a Baixa Individual gravam), que não entra na lista.
+    ''' </summary>
     Private Function AbrirMateriais(ByVal pIdOrdem As Integer, ByVal pSubOrdem As String) As frmMaterial
         Sql("INSERT INTO cad_material_unitizado (id_ordem, cod_ordem, sub_ordem, id_material, unidade, qtdade, valor) VALUES (" & pIdOrdem & ", '1000" & pIdOrdem & "', '" & pSubOrdem & "', 10001, 'PC', 10, 450)")
-        Sql("INSERT INTO baixas_odd (cod_ordem, sub_ordem, id_material, qtdade) VALUES ('1000" & pIdOrdem & "', '" & pSubOrdem & "', 10001, 3)")
+        Sql("INSERT INTO baixas_odd (cod_ordem, sub_ordem, id_material, qtdade) VALUES ('1000" & pIdOrdem & "', '" & pSubOrdem & "', 10001, 3), ('1000" & pIdOrdem & "', '" & pSubOrdem & "', NULL, 1)")
+        Sql("INSERT INTO cad_material_unitizado (id_ordem, cod_ordem, sub_ordem, unidade, qtdade, valor) VALUES (" & pIdOrdem & ", '1000" & pIdOrdem & "', '" & pSubOrdem & "', 'PC', 1, 300)")
         Dim f = Global.vida.My.MyProject.Forms.frmMaterial
         f.Show()
         f.BuscaDadosOrdem("1000" & pIdOrdem, pSubOrdem)

@@ -22,7 +22,7 @@ Public Class LancamentosTests
 
     ' ------------------------------------------------------------------ J30
 
-    ''' <summary>J30: o custo achado na pesquisa passa para a ordem 10002/0001 na data informada.</summary>
+    ''' <summary>J30: o custo achado na pesquisa passa para a ordem 10002/0001 (id 2) na data informada.</summary>
     <Fact> Public Sub Transferencia_CustoAchado_VaiParaOutraOrdemEData()
         Entrar()
         NovaObra("0030")
@@ -36,8 +36,8 @@ Public Class LancamentosTests
         f.txtData.Text = "15/12/2026"
         f.btTransferir.PerformClick()
         Assert.Contains("Custos transferidos com sucesso.", Mensagens)
-        Assert.Equal("10002|0001|2|REFORÇO DE REDE RURAL - SÍTIO ALTO|2026-12-15|TRANSF. DE RECLASSIFICAÇÃO DE CUSTO DA ODI 010001-0030 NA DATA DE 15/12/2026", _
-                     Texto("SELECT CONCAT_WS('|', cod_ordem, sub_ordem, id_tipo_ordem, titulo, data, compl_hp) FROM lan_custo WHERE id_lan_custo = " & strId))
+        Assert.Equal("2|10002|0001|2|REFORÇO DE REDE RURAL - SÍTIO ALTO|2026-12-15|TRANSF. DE RECLASSIFICAÇÃO DE CUSTO DA ODI 010001-0030 NA DATA DE 15/12/2026", _
+                     Texto("SELECT CONCAT_WS('|', id_ordem, cod_ordem, sub_ordem, id_tipo_ordem, titulo, data, compl_hp) FROM lan_custo WHERE id_lan_custo = " & strId))
         f.Close()
     End Sub
 
@@ -128,8 +128,8 @@ Public Class LancamentosTests
     End Sub
 
     ''' <summary>
-    ''' Depois de Novo: documento faltando é recusado; número patrimonial que já existe no imob pede
-    ''' confirmação (Não deixa sem gravar, Sim grava).
+    ''' Depois de Novo: a quantidade vazia e o documento faltando são avisados e nada é gravado; número
+    ''' patrimonial que já existe no imob pede confirmação (Não deixa sem gravar, Sim grava).
     ''' </summary>
     <Fact> Public Sub Unitizacao_FaltaDocumentoOuPatrimonioNoImob_SoGravaConfirmado()
         Entrar()
@@ -137,6 +137,9 @@ Public Class LancamentosTests
         Dim f = Global.vida.My.MyProject.Forms.frmUnitizacaoIndividual
         f.Show()
         f.btNovo.PerformClick()
+        f.btSalvar.PerformClick()
+        Assert.True(Mensagens.Any(Function(m) m.Contains("Quantidade deve ser informada")))
+        Assert.True(f.Visible)
         PreencherUnitizacao(f, "0035")
         f.txtDocto.Text = ""
         f.btSalvar.PerformClick()

@@ -105,7 +105,7 @@ Public Class RelatoriosTests
         f.Close()
     End Sub
 
-    ''' <summary>J57: totais por tipo de custo no mês e o saldo anterior da conta (débitos - créditos antes do período).</summary>
+    ''' <summary>J57: totais por tipo de custo no mês; o saldo atual é o anterior da conta (débitos - créditos antes do período) mais o mês.</summary>
     <Fact> Public Sub ResumoAnualPorConta_SaldoAnteriorDaConta()
         Entrar()
         Base()
@@ -121,7 +121,7 @@ Public Class RelatoriosTests
         Dim rpt = Relatorio("relResumoAnualPorConta.rpt")
         Assert.Equal(1, rpt.Dados.Rows.Count)
         Dim r = rpt.Dados.Rows(0)
-        Assert.Equal({"03", "2031", "50", "50", "0", "200"}, {r("mes"), r("ano"), r("3").ToString, r("debito").ToString, r("credito").ToString, r("atual").ToString})
+        Assert.Equal({"03", "2031", "50", "50", "0", "250"}, {r("mes"), r("ano"), r("3").ToString, r("debito").ToString, r("credito").ToString, r("atual").ToString})
         Assert.Equal("ODI", rpt.Parametros("p_modelo_ordem"))
         f.Close()
     End Sub
@@ -273,14 +273,16 @@ Public Class RelatoriosTests
         f.Close()
     End Sub
 
-    ''' <summary>J66: o exemplo abre sem dados; Fechar fecha.</summary>
-    <Fact> Public Sub RelHP_AbreExemplo()
+    ''' <summary>J66: os históricos vão para o exemplo na ordem escolhida (descrição, decrescente); Fechar fecha.</summary>
+    <Fact> Public Sub RelHP_HistoricosNaOrdemEscolhida()
         Entrar()
         Dim f = Global.vida.My.MyProject.Forms.frmRelHP
         f.Show()
+        f.cbxOrdCampo.SelectedIndex = 1
+        f.cbxClassifCampo.SelectedIndex = 1
         f.btImprimir.PerformClick()
         Dim rpt = Relatorio("exemplo.rpt", "")
-        Assert.Null(rpt.Dados)
+        Assert.Equal({"3", "1", "2"}, rpt.Dados.Rows.Cast(Of DataRow).Select(Function(r) r("id_hp").ToString))
         f.btFechar.PerformClick()
         Assert.False(f.Visible)
     End Sub
@@ -297,11 +299,13 @@ Public Class RelatoriosTests
         Dim rpt = Relatorio("relSetor.rpt", "relCabecPadraoR.rpt")
         Assert.Equal({"SETOR DE TESTE"}, rpt.Dados.Rows.Cast(Of DataRow).Select(Function(r) r("descricao").ToString))
         Assert.Equal("Relatório de Setor", rpt.Parametros("p_titulo"))
-        setor.Close()
+        setor.btFechar.PerformClick()
+        Assert.False(setor.Visible)
 
         Dim usuario = Global.vida.My.MyProject.Forms.frmRelUsuario
         usuario.Show()
         usuario.txtId_setor.Text = "91"
+        Assert.True(usuario.btImprimir.Enabled)
         usuario.btImprimir.PerformClick()
         rpt = Relatorio("relSetor.rpt", "relCabecPadraoR.rpt")
         Assert.Equal(1, rpt.Dados.Rows.Count)
@@ -311,38 +315,54 @@ Public Class RelatoriosTests
         usuario.Close()
     End Sub
 
-    ''' <summary>J69/J70: natureza de custo 1 e tipos de ordem com a descrição da conta.</summary>
+    ''' <summary>J69/J70/J71: todas as naturezas de custo e tipos de ordem com a descrição da conta; Fechar fecha as telas.</summary>
     <Fact> Public Sub RelNatCustoETipoOrdem()
         Entrar()
         Base()
-        Sql("UPDATE cad_nat_custo SET descricao = 'NATUREZA DE TESTE' WHERE id_nat_custo = 1")
+        Sql("INSERT INTO cad_nat_custo (id_nat_custo, descricao) VALUES (2, 'NATUREZA DE TESTE')")
         Dim nat = Global.vida.My.MyProject.Forms.frmRelNatCusto
         nat.Show()
         nat.btImprimir.PerformClick()
         Dim rpt = Relatorio("relNatCusto.rpt", "relCabecPadraoR.rpt")
-        Assert.Equal({"NATUREZA DE TESTE"}, rpt.Dados.Rows.Cast(Of DataRow).Select(Function(r) r("descricao").ToString))
-        nat.Close()
+        Assert.Equal({"CUSTO DIRETO", "NATUREZA DE TESTE"}, rpt.Dados.Rows.Cast(Of DataRow).Select(Function(r) r("descricao").ToString))
+        nat.btFechar.PerformClick()
+        Assert.False(nat.Visible)
 
         Dim tipo = Global.vida.My.MyProject.Forms.frmRelTipoOrdem
         tipo.Show()
         tipo.btImprimir.PerformClick()
         rpt = Relatorio("relTipoOrdem.rpt", "relCabecPadraoR.rpt")
         Assert.Contains("90001 CONTA DE TESTE", rpt.Dados.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("cod_tipo_ordem") & " " & r("desc_conta"))))
-        tipo.Close()
+        tipo.btFechar.PerformClick()
+        Assert.False(tipo.Visible)
+
+        Dim aberta = Global.vida.My.MyProject.Forms.frmRelOrdemAberta
+        aberta.Show()
+        aberta.btFechar.PerformClick()
+        Assert.False(aberta.Visible)
     End Sub
 
-    ''' <summary>J87: aviso de conclusão da ordem com data de energização, conta e assinaturas.</summary>
+    ''' <summary>
+    ''' J10/J87: na tela do ACOC, ordem desconhecida é avisada; a ordem digitada imprime o aviso com
+    ''' data de energização, conta e assinaturas.
+    ''' </summary>
     <Fact> Public Sub ImprimirAcoc_DadosDaOrdem()
         Entrar()
         Base()
         Sql("INSERT INTO cad_ordem (id_ordem, id_tipo_ordem, cod_ordem, sub_ordem, descricao, modelo_ordem, cod_conta, acoc_dt_emissao, acoc_dt_energizacao) VALUES (903, 901, '90001', '0002', 'ACOC DE TESTE', 'ODI', '9232.1.01', '2031-10-10', '2031-10-05')")
         setConfig("espelho.assinatura1", "String", "ENG. RESPONSÁVEL")
-        Dim origem As New Form
-        origem.Show()
-        ImprimirAcoc(origem, 903)
+        Dim acoc = Global.vida.My.MyProject.Forms.frmCadAcoc
+        acoc.Show()
+        acoc.txtCod_ordem.Text = "90001"
+        acoc.txtSub_ordem.Text = "0099"
+        acoc.btImprimir.PerformClick()
+        Assert.Contains("Ordem 90001 / 0099 não encontrada!", Mensagens)
+        acoc.txtSub_ordem.Text = "0002"
+        SairDoCampo(acoc.txtSub_ordem)
+        acoc.btImprimir.PerformClick()
         Dim rpt = Relatorio("relEmissaoACOC.rpt", "relCabecPadraoR.rpt")
         Assert.Equal({"90001", "ACOC DE TESTE"}, {rpt.Dados.Rows(0)("cod_tipo_ordem"), rpt.Dados.Rows(0)("descricao")})
         Assert.Equal({"05/10/2031", "9232.1.01", "ENG. RESPONSÁVEL"}, {rpt.Parametros("pDataEnergizacao"), rpt.Parametros("conta"), rpt.Parametros("assinatura1")})
-        origem.Close()
+        acoc.Close()
     End Sub
 End Class
