@@ -285,6 +285,18 @@ Partial Public Class frmPrincipal
         Me.Close()
     End Sub
 
+    Private Sub frmPrincipal_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        ' o Mono só esconde as telas que esta janela possui (e as que elas possuem); fechadas, o programa termina
+        FecharPossuidas(Me)
+    End Sub
+
+    Private Sub FecharPossuidas(ByVal frm As Form)
+        For Each possuida As Form In frm.OwnedForms
+            FecharPossuidas(possuida)
+            possuida.Close()
+        Next
+    End Sub
+
     Private Sub mnuCadClassificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCadClassificar.Click
         Try
             My.Forms.frmCadClassificacao.Show(Me)

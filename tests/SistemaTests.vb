@@ -195,6 +195,19 @@ Public Class SistemaTests
         login.Close()
     End Sub
 
+    ''' <summary>Issue 19: Sair fecha, não só esconde, as telas da janela principal e as que elas abriram.</summary>
+    <Fact> Public Sub Sair_FechaAsTelasAbertas()
+        Entrar()
+        Dim p = AbrirPrincipal("admin", "admin")
+        p.mnuCadAcoc.PerformClick()
+        Dim acoc = Global.vida.My.MyProject.Forms.frmCadAcoc
+        acoc.btPesOrdem.PerformClick()
+        Dim pesquisa = Application.OpenForms.OfType(Of frmPesquisaSimples)().Last()
+        p.mnuSair.PerformClick()
+        Assert.True(acoc.IsDisposed)
+        Assert.True(pesquisa.IsDisposed)
+    End Sub
+
     ''' <summary>
     ''' J82 e a etapa de versão na abertura: versão gravada mais velha reescreve nss.menu_sistema e
     ''' grava a versão; "Atualizar Estrutura Padrão dos Menus" a reescreve a partir da árvore de menus.
