@@ -153,7 +153,7 @@ Public Class Form1
 
                             If Consultar(strSQL, rstCusto, True, False) = True Then
                                 ProgressBarEx2.Minimum = 0
-                                ProgressBarEx2.Maximum = rstCusto.RecordCount
+                                ProgressBarEx2.Maximum = rstUC.RecordCount
                                 ProgressBarEx2.Value = 0
 
                                 If rstCusto.RecordCount > 0 Then
