@@ -109,7 +109,7 @@ Public Class FrmExportarContabilidade
                     " FROM `" & istrBD_Contabil & "`.`diario`" & _
                     " WHERE `data` BETWEEN '" & TratarData(Txt_Dt_Inicio.Text) & "'" & _
                     " AND '" & TratarData(Txt_Dt_Fim.Text) & "' " & _
-                    "  AND `id_string_lote` = '" & Txt_Cod_Lote.Text & "' " & _
+                    "  AND `id_string_lote` = '" & EscaparSql(Txt_Cod_Lote.Text) & "' " & _
                     "   AND `id_origem` = 4" & _
                     "   AND `descricao_origem` = 'VIDA'" & _
                     "   AND `string_origem` LIKE '" & gstrModeloOrdem & "%'"
@@ -173,8 +173,12 @@ Public Class FrmExportarContabilidade
 
                         End If 'Registros retornados
                         .Close()
+                    Else
+                        bln_OK = False
                     End If
                 End With
+            Else
+                bln_OK = False
             End If 'Consulta
 
             Return bln_OK
@@ -189,20 +193,21 @@ Sair:
     Private Function Verifica_Lote_Integer_v2015(ByVal Col_Lotes As Collection) As Boolean
         Dim b_Tudo_Aberto As Boolean = True
         Dim str_Lcto_Com_Problema As String = String.Empty
-        Dim int_Enumerador As Integer = (Col_Lotes.Count - 1)
+        Dim int_Enumerador As Integer = 0
         Dim str_Lote_Str1 As String = String.Empty
+
+        For Each int_Lote As Integer In Col_Lotes
+            If Not Lotes_Abertos_Integer_v2015(int_Lote) Then
+                str_Lcto_Com_Problema = str_Lcto_Com_Problema & " - " & int_Lote.ToString & vbNewLine
+                int_Enumerador += 1
+            End If
+        Next
 
         If int_Enumerador <= 1 Then
             str_Lote_Str1 = "O lote abaixo está fechado no sistema contábil:"
         Else
             str_Lote_Str1 = "Os lotes abaixo estão fechados no sistema contábil:"
         End If
-
-        For Each int_Lote As Integer In Col_Lotes
-            If Not Lotes_Abertos_Integer_v2015(int_Lote) Then
-                str_Lcto_Com_Problema = str_Lcto_Com_Problema & " - " & int_Lote.ToString & vbNewLine
-            End If
-        Next
 
         If str_Lcto_Com_Problema.Trim.Length = 0 Then
             b_Tudo_Aberto = True
@@ -395,13 +400,16 @@ Sair:
 
 
                                         'Grava o detalhe
-                                        Set_Detalhe(int_id_lancamento_contabil, _
+                                        If Not Set_Detalhe(int_id_lancamento_contabil, _
                                                     str_conta_contabil, _
                                                     Replace(Replace(UCase(str_complemento), Chr(34), ""), "'", ""), _
                                                     dbl_valor, _
                                                     str_deb_cred, _
                                                     dbl_conta_debito_id, _
-                                                    str_conta_debito_descricao)
+                                                    str_conta_debito_descricao) Then
+                                            bln_continuar = False
+                                            Exit Do
+                                        End If
                                     End If 'verifica contabilidade
 
 vai:                                'Proximo registro
@@ -429,6 +437,7 @@ vai:                                'Proximo registro
 
 Sair:
         Catch ex As Exception
+            MessageBox.Show("Erro: " & Chr(13) & Chr(10) & ex.Message, gstrTituloMensagem, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         Finally
             rs = Nothing
@@ -490,11 +499,12 @@ Sair:
                      " `descricao_historico_padrao` = '" & EscaparSql(Desc_Hp.ToUpper) & "'," & _
                      " `deb_cred` = '" & EscaparSql(strDeb_Cred) & "'"
 
-            Executar(strSql, True, 0, "")
+            blnOK = Executar(strSql, True, 0, "")
             Set_Detalhe = blnOK
 
         Catch ex As Exception
 
+            MessageBox.Show("Erro: " & Chr(13) & Chr(10) & ex.Message, gstrTituloMensagem, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Set_Detalhe = False
 
         End Try
@@ -514,7 +524,7 @@ Sair:
         Try
             strSqlBuffer = "SELECT `status`" & _
                     " FROM `" & istrBD_Contabil & "`.`lote`" & _
-                    " WHERE `id_string` = '" & Lote & "' "
+                    " WHERE `id_string` = '" & EscaparSql(Lote) & "' "
 
             If Consultar(strSqlBuffer, rs, False, False) Then
                 With rs
@@ -526,7 +536,7 @@ Sair:
                         Else
                             strSqlBuffer = "INSERT INTO `" & istrBD_Contabil & "`.`lote`" & _
                                   " SET " & _
-                                  " `id_string` = '" & Lote & "'," & _
+                                  " `id_string` = '" & EscaparSql(Lote) & "'," & _
                                   " `descricao` = 'LANÇAMENTOS " & gstrModeloOrdem & " DO MÊS'," & _
                                   " `anomes` = " & istr_Ano_Contabil & istr_Mes_Contabil.PadLeft(2, "0"c) & "," & _
                                   " `status`= 'A'," & _
@@ -633,7 +643,7 @@ Sair:
             strSqlBuffer = "SELECT `id`, `id_string`, `descricao` " & _
                 " FROM `" & istrBD_Contabil & "`.`lote`" & _
                 " WHERE `anomes` = " & Ano_Mes & _
-                " AND `id_string` = '" & Id_String & "' "
+                " AND `id_string` = '" & EscaparSql(Id_String) & "' "
 
             If Consultar(strSqlBuffer, rs, True, False) Then
                 With rs
