@@ -211,7 +211,7 @@ Public Class frmRelMateriais
             End If
         End If
 
-        rst.Close()
+        If rst.State = ADODB.ObjectStateEnum.adStateOpen Then rst.Close()
         Me.Enabled = True
         frmAguarde.Close()
 
@@ -308,7 +308,14 @@ Public Class frmRelMateriais
                     txtA6.Enabled = False
 
                 Else
-                    txtDescri_uc.Text = ""
+                    Select Case astrTabela
+                        Case "uc"
+                            txtDescri_uc.Text = ""
+                        Case "uc2"
+                            txtDescri_uc2.Text = ""
+                        Case "uc3"
+                            txtDescri_uc3.Text = ""
+                    End Select
                 End If
 
                 ' Runs after any successful query, hit or miss, so a changed UC always requires
@@ -327,8 +334,9 @@ Public Class frmRelMateriais
     End Sub
 
     Private Sub txtId_tipo_uc_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCod_tipo_uc.LostFocus
-        If Len(Trim(txtCod_tipo_uc.Text)) > 0 Then
-            BuscaDadosUC(txtCod_tipo_uc.Text, "uc")
+        Dim intCodigo As Integer
+        If Len(Trim(txtCod_tipo_uc.Text)) > 0 AndAlso Integer.TryParse(txtCod_tipo_uc.Text, intCodigo) Then
+            BuscaDadosUC(intCodigo, "uc")
         Else
             txtDescri_uc.Text = ""
             txtCod_tipo_bem.Text = ""
@@ -337,8 +345,9 @@ Public Class frmRelMateriais
     End Sub
 
     Private Sub txtId_tipo_uc2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCod_tipo_uc2.LostFocus
-        If Len(Trim(txtCod_tipo_uc2.Text)) > 0 Then
-            BuscaDadosUC(txtCod_tipo_uc2.Text, "uc2")
+        Dim intCodigo As Integer
+        If Len(Trim(txtCod_tipo_uc2.Text)) > 0 AndAlso Integer.TryParse(txtCod_tipo_uc2.Text, intCodigo) Then
+            BuscaDadosUC(intCodigo, "uc2")
         Else
             txtDescri_uc2.Text = ""
             txtCod_tipo_bem.Text = ""
@@ -347,8 +356,9 @@ Public Class frmRelMateriais
     End Sub
 
     Private Sub txtId_tipo_uc3_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCod_tipo_uc3.LostFocus
-        If Len(Trim(txtCod_tipo_uc3.Text)) > 0 Then
-            BuscaDadosUC(txtCod_tipo_uc3.Text, "uc3")
+        Dim intCodigo As Integer
+        If Len(Trim(txtCod_tipo_uc3.Text)) > 0 AndAlso Integer.TryParse(txtCod_tipo_uc3.Text, intCodigo) Then
+            BuscaDadosUC(intCodigo, "uc3")
         Else
             txtDescri_uc3.Text = ""
             txtCod_tipo_bem.Text = ""
@@ -618,40 +628,45 @@ Public Class frmRelMateriais
     End Sub
 
     Private Sub txtA2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtA2.LostFocus
-        If Len(Trim(txtA2.Text)) > 0 Then
-            BuscaDadosAtributos(CInt(txtA2.Text), "A2")
+        Dim intCodigo As Integer
+        If Len(Trim(txtA2.Text)) > 0 AndAlso Integer.TryParse(txtA2.Text, intCodigo) Then
+            BuscaDadosAtributos(intCodigo, "A2")
         Else
             txtDescri_a2.Text = ""
         End If
     End Sub
 
     Private Sub txtA3_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtA3.LostFocus
-        If Len(Trim(txtA3.Text)) > 0 Then
-            BuscaDadosAtributos(CInt(txtA3.Text), "A3")
+        Dim intCodigo As Integer
+        If Len(Trim(txtA3.Text)) > 0 AndAlso Integer.TryParse(txtA3.Text, intCodigo) Then
+            BuscaDadosAtributos(intCodigo, "A3")
         Else
             txtDescri_a3.Text = ""
         End If
     End Sub
 
     Private Sub txtA4_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtA4.LostFocus
-        If Len(Trim(txtA4.Text)) > 0 Then
-            BuscaDadosAtributos(CInt(txtA4.Text), "A4")
+        Dim intCodigo As Integer
+        If Len(Trim(txtA4.Text)) > 0 AndAlso Integer.TryParse(txtA4.Text, intCodigo) Then
+            BuscaDadosAtributos(intCodigo, "A4")
         Else
             txtDescri_a4.Text = ""
         End If
     End Sub
 
     Private Sub txtA5_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtA5.LostFocus
-        If Len(Trim(txtA5.Text)) > 0 Then
-            BuscaDadosAtributos(CInt(txtA5.Text), "A5")
+        Dim intCodigo As Integer
+        If Len(Trim(txtA5.Text)) > 0 AndAlso Integer.TryParse(txtA5.Text, intCodigo) Then
+            BuscaDadosAtributos(intCodigo, "A5")
         Else
             txtDescri_a5.Text = ""
         End If
     End Sub
 
     Private Sub txtA6_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtA6.LostFocus
-        If Len(Trim(txtA6.Text)) > 0 Then
-            BuscaDadosAtributos(CInt(txtA6.Text), "A6")
+        Dim intCodigo As Integer
+        If Len(Trim(txtA6.Text)) > 0 AndAlso Integer.TryParse(txtA6.Text, intCodigo) Then
+            BuscaDadosAtributos(intCodigo, "A6")
         Else
             txtDescri_a6.Text = ""
         End If
@@ -682,7 +697,7 @@ Public Class frmRelMateriais
 
                     ' An empty id_uar goes to Formatar as "".
                     txtId_uar.Text = (Formatar(IIf(String.IsNullOrEmpty(.Fields("id_uar").Value.ToString), "", .Fields("id_uar").Value.ToString), "##", True))
-                    txtDescri_uar.Text = (IIf(String.IsNullOrEmpty(.Fields("descricao").Value.ToString), "0", .Fields("descricao").Value.ToString))
+                    txtDescri_uar.Text = (IIf(String.IsNullOrEmpty(.Fields("descricao").Value.ToString), "", .Fields("descricao").Value.ToString))
 
                 Else
                     txtDescri_uar.Text = ""
