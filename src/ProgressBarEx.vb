@@ -250,11 +250,11 @@ Public Class ProgressBarEx
 
         ' Calculate drawable width of progress bar
         ' Subtract growable values to set right margin of the progress bar so that the bar doesn't go over the control's edge.
-        Dim widthRatio As Single = (Me.ClientSize.Width + 1) / (Me.Maximum - Me.Minimum)
+        Dim widthRatio As Single = Me.ClientSize.Width / (Me.Maximum - Me.Minimum)
         Dim barWidth As Single = widthRatio * (Me.Value - Me.Minimum)
 
         ' Fill the background
-        e.Graphics.FillRectangle(New SolidBrush(Color.LightGray), 0, 0, w, h)
+        FillWithColor(e.Graphics, Color.LightGray, 0, 0, w, h)
 
         ' Draw the progress bar
         ' Branch based upon progress bar color mode 
@@ -301,10 +301,10 @@ Public Class ProgressBarEx
             cB += cB_inc
 
             ' Main Draw
-            e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(cR, cG, cB)), 0, 0, barWidth, h)
+            FillWithColor(e.Graphics, Color.FromArgb(cR, cG, cB), 0, 0, barWidth, h)
         Else
             ' Normal Mode
-            e.Graphics.FillRectangle(New SolidBrush(Me.clrBgColor), 0, 0, barWidth, h)
+            FillWithColor(e.Graphics, Me.clrBgColor, 0, 0, barWidth, h)
         End If
 
         ' Draw the reflection
@@ -313,31 +313,42 @@ Public Class ProgressBarEx
             ' strip covers (h-2)/2, which is 10.5 px for h=23.
             If h < 13 Then
                 ' Draw full white overlay
-                e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(150, 255, 255, 255)), 0, 0, w, 3)
-                e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(125, 255, 255, 255)), 0, 3, w, 3)
+                FillWithColor(e.Graphics, Color.FromArgb(150, 255, 255, 255), 0, 0, w, 3)
+                FillWithColor(e.Graphics, Color.FromArgb(125, 255, 255, 255), 0, 3, w, 3)
             Else
                 ' Draw single white overlay
-                e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(150, 255, 255, 255)), 0, 0, w, CSng((h - 2) / 2))
+                FillWithColor(e.Graphics, Color.FromArgb(150, 255, 255, 255), 0, 0, w, CSng((h - 2) / 2))
             End If
         End If
 
         ' Draw the text overlay
         If Me.ShowProgressText = True Then
-            ' The percentage comes from the drawn width, truncated. 49.5 of 98 px gives 50.51,
-            ' shown as "50%".
+            ' The percentage comes from the drawn width, truncated. 49 of 98 px gives "50%".
             Dim percent As Double = Math.Truncate(CDbl(100 * barWidth / Me.ClientSize.Width))
             Dim str As String = percent.ToString & "%"
             ' The measured size centres the text, raised by 1 px.
             Me.textSize = e.Graphics.MeasureString(str, Me.Font)
             If Me.blnRainbowMode = True Then
                 ' Inverting each channel keeps the text in contrast with the current bar colour.
-                e.Graphics.DrawString(str, Me.Font, New SolidBrush(Color.FromArgb(255 - cR, 255 - cG, 255 - cB)), w / 2 - Me.textSize.Width / 2, h / 2 - Me.textSize.Height / 2 - 1)
+                DrawTextWithColor(e.Graphics, str, Color.FromArgb(255 - cR, 255 - cG, 255 - cB), w / 2 - Me.textSize.Width / 2, h / 2 - Me.textSize.Height / 2 - 1)
             Else
-                e.Graphics.DrawString(str, Me.Font, New SolidBrush(Me.clrProgressTextColor), w / 2 - Me.textSize.Width / 2, h / 2 - Me.textSize.Height / 2 - 1)
+                DrawTextWithColor(e.Graphics, str, Me.clrProgressTextColor, w / 2 - Me.textSize.Width / 2, h / 2 - Me.textSize.Height / 2 - 1)
 
             End If
         End If
 
+    End Sub
+
+    Private Sub FillWithColor(ByVal g As Graphics, ByVal c As Color, ByVal x As Single, ByVal y As Single, ByVal width As Single, ByVal height As Single)
+        Using b As New SolidBrush(c)
+            g.FillRectangle(b, x, y, width, height)
+        End Using
+    End Sub
+
+    Private Sub DrawTextWithColor(ByVal g As Graphics, ByVal s As String, ByVal c As Color, ByVal x As Single, ByVal y As Single)
+        Using b As New SolidBrush(c)
+            g.DrawString(s, Me.Font, b, x, y)
+        End Using
     End Sub
 
     ''' <summary>
