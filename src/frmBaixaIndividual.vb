@@ -53,7 +53,6 @@ Public Class frmBaixaIndividual
 
 	Private Sub btExcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btExcluir.Click
 		Excluir()
-		LimparCamposLocal()
 	End Sub
 
 	Private Sub btPesquisar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btPesquisar.Click
@@ -133,9 +132,9 @@ Public Class frmBaixaIndividual
            pstrSQL &= "id_uar = " & IIf(Len(Trim(txtId_uar.Text)) = 0, "NULL", """" & EscaparTexto(txtId_uar.Text) & """") & ", "
            pstrSQL &= "descricao_uar = """ & EscaparTexto(txtDescri_uar.Text) & """, "
            pstrSQL &= "id_tipo_instalacao = " & IIf(Len(Trim(txtId_tipo_instalacao.Text)) = 0, "NULL", """" & EscaparTexto(txtId_tipo_instalacao.Text) & """") & ", "
-           pstrSQL &= "id_cm1 = " & IIf(Len(Trim(txtCM1.Text)) = 0, "9", txtCM1.Text) & ", "
-           pstrSQL &= "id_cm2 = " & IIf(Len(Trim(txtCM2.Text)) = 0, "9", txtCM2.Text) & ", "
-		pstrSQL &= "id_cm3 = " & IIf(Len(Trim(txtCM3.Text)) = 0, "9", txtCM3.Text) & ", "
+           pstrSQL &= "id_cm1 = " & IIf(Len(Trim(txtCM1.Text)) = 0, "9", """" & EscaparTexto(txtCM1.Text) & """") & ", "
+           pstrSQL &= "id_cm2 = " & IIf(Len(Trim(txtCM2.Text)) = 0, "9", """" & EscaparTexto(txtCM2.Text) & """") & ", "
+		pstrSQL &= "id_cm3 = " & IIf(Len(Trim(txtCM3.Text)) = 0, "9", """" & EscaparTexto(txtCM3.Text) & """") & ", "
 
 		pstrSQL &= "individual = '1', "
            pstrSQL &= "mes = '" & lstrMes & "', "
@@ -286,6 +285,7 @@ Public Class frmBaixaIndividual
 				pstrSQL &= "WHERE id = " & txtIdBaixa.Text
 
 				Executar(pstrSQL, True, 0, "")
+				LimparCamposLocal()
 			End If
 		End If
 	End Sub
@@ -520,6 +520,7 @@ Public Class frmBaixaIndividual
 			Else
 				LocalizarTabela = ""
 			End If
+			If lrs.State = 1 Then lrs.Close()
 		Else
 			LocalizarTabela = ""
 		End If
@@ -630,9 +631,7 @@ Public Class frmBaixaIndividual
                    If .RecordCount > 0 Then
                        txtCod_ordem.Text = IIf(String.IsNullOrEmpty(.Fields("cod_ordem").Value.ToString()), "0", .Fields("cod_ordem").Value.ToString())
                        txtSub_ordem.Text = IIf(String.IsNullOrEmpty(.Fields("sub_ordem").Value.ToString()), "", .Fields("sub_ordem").Value.ToString())
-                       If cbxConta.Items.Count = 0 Then
-                           PreencherComboConta()
-                       End If
+                       PreencherComboConta()
                        cbxConta.Text = IIf(String.IsNullOrEmpty(.Fields("cod_conta").Value.ToString()), "", .Fields("cod_conta").Value.ToString())
                        txtDescr_ordem.Text = IIf(String.IsNullOrEmpty(.Fields("descricao").Value.ToString()), "", .Fields("descricao").Value.ToString())
                        txtId_tipo_instalacao.Text = IIf(String.IsNullOrEmpty(.Fields("id_tipo_instalacao").Value.ToString()), "", .Fields("id_tipo_instalacao").Value.ToString)
