@@ -92,6 +92,7 @@ Public Class frmCadClassificacao
                         MsgBox("Não é possível salvar a ordem, ela já foi relacionada em outra classificação!", MsgBoxStyle.Exclamation, gstrTituloMensagem)
                         result = False
                     End If
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
                 End With
             End If
         End If
@@ -128,7 +129,10 @@ Public Class frmCadClassificacao
         If Len(Trim(txtId_classificacao.Text)) = 0 Then
             ' The new key is read back as the highest id_classificacao in the table, taken right
             ' after the insert.
-            sql = "SELECT MAX(id_classificacao) AS id_classificacao FROM cad_classificacao"
+            sql = "SELECT MAX(id_classificacao) AS id_classificacao FROM cad_classificacao " & _
+                  "WHERE cod_ordem = """ & EscaparSql(txtCod_tipo_ordem.Text) & """ " & _
+                  "  AND sub_ordem = """ & EscaparSql(txtSub_ordem.Text) & """ " & _
+                  "  AND modelo_ordem = """ & EscaparSql(gstrModeloOrdem) & """ "
             If Consultar(sql, rs, True, False) Then
                 With rs
                     intPK = IIf(String.IsNullOrEmpty(.Fields("id_classificacao").Value.ToString), "", .Fields("id_classificacao").Value.ToString)
@@ -214,6 +218,11 @@ Public Class frmCadClassificacao
                     txtCod_tipo_ordem.Text = IIf(String.IsNullOrEmpty(.Fields("cod_ordem").Value.ToString), "", .Fields("cod_ordem").Value.ToString)
                     txtSub_ordem.Text = IIf(String.IsNullOrEmpty(.Fields("sub_ordem").Value.ToString), "", .Fields("sub_ordem").Value.ToString)
                     txtTitulo.Text = IIf(String.IsNullOrEmpty(.Fields("titulo").Value.ToString), "", .Fields("titulo").Value.ToString)
+                    txtId_tipo_ordem.Text = ""
+                    If ConsultarParametros("SELECT id_tipo_ordem FROM cad_ordem WHERE id_ordem = ?", rsDesc, txtId_ordem.Text) Then
+                        If rsDesc.RecordCount > 0 Then txtId_tipo_ordem.Text = Formatar(IIf(String.IsNullOrEmpty(rsDesc.Fields("id_tipo_ordem").Value.ToString), "0", rsDesc.Fields("id_tipo_ordem").Value.ToString), "#####", True)
+                        If rsDesc.State = ADODB.ObjectStateEnum.adStateOpen Then rsDesc.Close()
+                    End If
                     'Buscando descrição da cad_tipo_ordem
                     sql = "SELECT * FROM cad_tipo_ordem WHERE id_tipo_ordem = """ & EscaparSql(txtId_tipo_ordem.Text) & """ "
                     Consultar(sql, rsDesc, True, False)
@@ -301,11 +310,11 @@ Public Class frmCadClassificacao
                             ' it.
                             lvItensContas = lvContas.Items.Add(strCodConta, 0)
                             lvItensContas.SubItems.Add(strDescricao)
-                            .MoveNext()
                         End If
+                        .MoveNext()
                     Loop
-                    If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
                 End If
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
     End Sub
