@@ -27,7 +27,6 @@ Public Class frmCadConsorcio
 
     Private Sub btExcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btExcluir.Click
         Excluir()
-        LimparCamposLocal()
     End Sub
 
     Private Sub btPesquisar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btPesquisar.Click
@@ -123,8 +122,8 @@ Public Class frmCadConsorcio
 
                         .MoveNext()
                     Loop
-                    If .State = 1 Then .Close()
                 End If
+                If .State = 1 Then .Close()
             End With
         End If
     End Sub
@@ -137,6 +136,7 @@ Public Class frmCadConsorcio
             'DELETE
             pstrSQL = "DELETE FROM cad_consorcio WHERE id_consorcio = " & txtId_consorcio.Text
             Executar(pstrSQL)
+            LimparCamposLocal()
         End If
     End Sub
 
