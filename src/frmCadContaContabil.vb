@@ -26,7 +26,6 @@ Public Class frmCadContaContabil
 
     Private Sub btnExcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btExcluir.Click
         Excluir()
-        LimparCamposLocal()
     End Sub
 
     Private Sub btnPesquisar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btPesquisar.Click
@@ -97,6 +96,7 @@ Public Class frmCadContaContabil
                 pstrSQL = "DELETE FROM ctb_plano_contas " & _
                       "WHERE conta = """ & EscaparTexto(txtCod_conta.Text) & """ "
                 Executar(pstrSQL, True, 0, "")
+                LimparCamposLocal()
             End If
         End If
     End Sub
