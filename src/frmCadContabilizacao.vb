@@ -111,7 +111,7 @@ Public Class frmCadContabilizacao
     End Sub
 
     Private Sub IniciarValores()
-        cbxTipo_custo.SelectedIndex = 0
+        If cbxTipo_custo.Items.Count > 0 Then cbxTipo_custo.SelectedIndex = 0
         cbxTipo.SelectedIndex = 0
         btExcluirCredito.Enabled = False
         btExcluirDebito.Enabled = False
@@ -134,7 +134,6 @@ Public Class frmCadContabilizacao
 
     Private Sub btExcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btExcluir.Click
         Excluir()
-        LimparCamposLocal()
     End Sub
 
     Private Sub btPesquisar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btPesquisar.Click
@@ -215,8 +214,8 @@ Public Class frmCadContabilizacao
 
         pstrSQL &= "modelo_ordem     = """ & gstrModeloOrdem & """, "
         pstrSQL &= "id_tipo_ordem    = """ & txtId_tipo_ordem.Text & """, "
-        pstrSQL &= "cod_tipo_ordem   = """ & txtCod_ordem.Text & """, "
-        pstrSQL &= "cod_conta        = """ & txtConta.Text & """, "
+        pstrSQL &= "cod_tipo_ordem   = """ & EscaparTexto(txtCod_ordem.Text) & """, "
+        pstrSQL &= "cod_conta        = """ & EscaparTexto(txtConta.Text) & """, "
         pstrSQL &= "cod_tipo_custo   = """ & CType(cbxTipo_custo.SelectedItem, clsMeuItemData).pobjValor & """, "
         pstrSQL &= "id_hp            = " & IIf(Len(Trim(Replace(txtId_hp.Text, "0", ""))) = 0, "NULL", """" & EscaparTexto(txtId_hp.Text) & """") & ", "
         pstrSQL &= "data_hora_usuario = """ & Format(Now, "yyyy-MM-dd HH:mm:ss") & """, "
@@ -292,7 +291,16 @@ Public Class frmCadContabilizacao
                     txtId.Text = Formatar(IIf(String.IsNullOrEmpty(.Fields("id").Value.ToString), "", .Fields("id").Value.ToString), "######", True)
                     txtId_tipo_ordem.Text = IIf(String.IsNullOrEmpty(.Fields("id_tipo_ordem").Value.ToString), "", .Fields("id_tipo_ordem").Value.ToString)
                     txtCod_ordem.Text = IIf(String.IsNullOrEmpty(.Fields("cod_tipo_ordem").Value.ToString), "", .Fields("cod_tipo_ordem").Value.ToString)
-                    cbxTipo_custo.SelectedIndex = IIf(String.IsNullOrEmpty(.Fields("cod_tipo_custo").Value.ToString), "", .Fields("cod_tipo_custo").Value.ToString) - 1
+                    Dim lstrTipoCusto As String = .Fields("cod_tipo_custo").Value.ToString
+                    cbxTipo_custo.SelectedIndex = -1
+                    If Not String.IsNullOrEmpty(lstrTipoCusto) Then
+                        For lintIndice As Integer = 0 To cbxTipo_custo.Items.Count - 1
+                            If CInt(CType(cbxTipo_custo.Items(lintIndice), clsMeuItemData).pobjValor) = CInt(lstrTipoCusto) Then
+                                cbxTipo_custo.SelectedIndex = lintIndice
+                                Exit For
+                            End If
+                        Next
+                    End If
                     txtId_hp.Text = IIf(String.IsNullOrEmpty(.Fields("id_hp").Value.ToString), 0, .Fields("id_hp").Value.ToString)
 
                     If CInt(txtId_hp.Text) > 0 Then
@@ -361,6 +369,7 @@ Public Class frmCadContabilizacao
                 pstrSQL = "DELETE FROM cad_custo_contab_item WHERE id_custo_contab = " & txtId.Text
                 Executar(pstrSQL, True, 0, "")
 
+                LimparCamposLocal()
             End If
         End If
     End Sub
@@ -434,7 +443,7 @@ Public Class frmCadContabilizacao
 
         End If
 
-        Me.cbxTipo_custo.SelectedIndex = 0
+        If Me.cbxTipo_custo.Items.Count > 0 Then Me.cbxTipo_custo.SelectedIndex = 0
 
     End Sub
 
@@ -479,7 +488,7 @@ Public Class frmCadContabilizacao
 
                 End If
 
-                If rs.RecordCount > 0 Then rs.Close()
+                If .State = 1 Then .Close()
             End With
 
         End If
