@@ -20,7 +20,6 @@ Public Class frmCadContrato
     End Sub
     Private Sub btExcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btExcluir.Click
         Call Excluir()
-        Call LimparCamposLocal()
     End Sub
     Private Sub btPesquisar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btPesquisar.Click
         Dim objPesquisa As New frmPesquisaSimples
@@ -84,9 +83,9 @@ Public Class frmCadContrato
                         txtDescricao.Text = IIf(String.IsNullOrEmpty(.Fields("descricao").Value.ToString), "", .Fields("descricao").Value.ToString)
                         .MoveNext()
                     End While
-                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
-                        .Close()
-                    End If
+                End If
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
+                    .Close()
                 End If
             End With
         End If
@@ -100,6 +99,7 @@ Public Class frmCadContrato
             If vstrRet = Microsoft.VisualBasic.MsgBoxResult.Yes Then
                 pstrSQL = "DELETE FROM cad_contrato WHERE id_contrato = " & txtId_contrato.Text
                 Call Executar(pstrSQL, True, 0, "")
+                Call LimparCamposLocal()
             End If
         End If
     End Sub
