@@ -31,7 +31,6 @@ Public Class frmCadHP
 
     Private Sub btExcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btExcluir.Click
         Call Excluir()
-        Call LimparCamposLocal()
     End Sub
 
     Private Sub btPesquisar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btPesquisar.Click
@@ -108,6 +107,7 @@ Public Class frmCadHP
 
         pstrSQL = "DELETE FROM cad_hp WHERE id_hp = " & txtId_hp.Text
         Call modMySQL.Executar(pstrSQL, True, 0, "")
+        Call LimparCamposLocal()
         Return
     End Sub
 
