@@ -36,7 +36,6 @@ Public Class frmCadItemOrc
 
     Private Sub btExcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btExcluir.Click
         Excluir()
-        LimparCamposLocal()
     End Sub
 
     Private Sub btPesquisar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btPesquisar.Click
@@ -118,8 +117,8 @@ Public Class frmCadItemOrc
                             "", .Fields("descricao").Value.ToString)
                         .MoveNext()
                     Loop
-                    If .State = 1 Then .Close()
                 End If
+                If .State = 1 Then .Close()
             End With
         End If
     End Sub
@@ -134,6 +133,7 @@ Public Class frmCadItemOrc
         gstrTituloMensagem) = MsgBoxResult.Yes Then
             pstrSQL = "DELETE FROM cad_item_orc WHERE id_item_orc = " & txtId_item_orc.Text
             Call Executar(pstrSQL)
+            Call LimparCamposLocal()
         End If
     End Sub
 
