@@ -257,7 +257,7 @@ Public Class frmCadPesquisa
                 While Not .EOF
 
                     strCabecalho = IIf(String.IsNullOrEmpty(.Fields("descricao").Value.ToString) = True, "", .Fields("descricao").Value.ToString)
-                    intTamanho_Coluna = IIf(String.IsNullOrEmpty(.Fields("tamanho_coluna").Value.ToString) = True, "", .Fields("tamanho_coluna").Value.ToString)
+                    intTamanho_Coluna = IIf(String.IsNullOrEmpty(.Fields("tamanho_coluna").Value.ToString) = True, 0, .Fields("tamanho_coluna").Value.ToString)
                     strAlinhamento = IIf(String.IsNullOrEmpty(.Fields("alinhamento").Value.ToString) = True, "", .Fields("alinhamento").Value.ToString)
 
                     ' "C" centres and "E" aligns left. Any other value, empty included, aligns
@@ -413,7 +413,7 @@ Public Class frmCadPesquisa
                 'Material apenas tem um CheckBox (baixado) onde mostro só os ativos. se estivar checado mostra baixados
                 'Considerando que campo vazio na tabela material é igual a mostrar apenas os ativos
                 If pstrTabelaDePesquisa = "material" Then
-                    If (objControles.checked = True) Then
+                    If (objControles.checked = False) Then
                         lstrFiltro = lstrFiltro & "(" & objControles.Name & " IS NULL OR " & objControles.Name & " = '') AND "
                         intControle = intControle + 1
                     End If
