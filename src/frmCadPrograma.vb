@@ -29,7 +29,6 @@ Public Class frmCadPrograma
         ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btExcluir.Click
 
         Excluir()
-        LimparCamposLocal()
     End Sub
 
     Private Sub btnPesquisar_Click( _
@@ -101,10 +100,10 @@ Public Class frmCadPrograma
                         txtDescricao.Text = IIf(String.IsNullOrEmpty(.Fields("descricao").Value.ToString), "", .Fields("descricao").Value.ToString)
                         .MoveNext()
                     End While
+                End If
 
-                    If .State = 1 Then
-                        .Close()
-                    End If
+                If .State = 1 Then
+                    .Close()
                 End If
 
             End With
@@ -123,6 +122,7 @@ Public Class frmCadPrograma
                     "WHERE id_programa = " & txtId_programa.Text
 
                 Executar(pstrSQL, True, 0, "")
+                LimparCamposLocal()
             End If
         End If
     End Sub
