@@ -156,10 +156,10 @@ Public Class frmCadSetor
                                                     "######", True)
                         .MoveNext()
                     End While
+                End If
 
-                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
-                        .Close()
-                    End If
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
+                    .Close()
                 End If
             End With
         End If
