@@ -31,7 +31,6 @@ Public Class frmCadTipoOrdem
 
     Private Sub btnExcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btExcluir.Click
         Excluir()
-        LimparCamposLocal()
     End Sub
 
     Private Sub btnPesquisar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btPesquisar.Click
@@ -75,7 +74,8 @@ Public Class frmCadTipoOrdem
             pstrSQL &= "  AND cod_conta = """ & TextoSQL(txtCod_conta.Text.Trim) & """ "
             pstrSQL &= "  AND modelo_ordem = """ & gstrModeloOrdem & """ "
             Consultar(pstrSQL, rstDados, True, False)
-            If rstDados.RecordCount > 0 Then MsgBox("Tipo de ordem já cadastrado. Verifique!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, gstrTituloMensagem) : Exit Sub
+            If rstDados.RecordCount > 0 Then MsgBox("Tipo de ordem já cadastrado. Verifique!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, gstrTituloMensagem) : rstDados.Close() : Exit Sub
+            If rstDados.State = ADODB.ObjectStateEnum.adStateOpen Then rstDados.Close()
         End If
 
         If Len(Trim(txtId_tipo_ordem.Text)) = 0 Then
@@ -143,6 +143,7 @@ Public Class frmCadTipoOrdem
 
         pstrSQL = "DELETE FROM cad_tipo_ordem WHERE id_tipo_ordem = " & txtId_tipo_ordem.Text
         Executar(pstrSQL, True, 0, "")
+        LimparCamposLocal()
 
     End Sub
 
