@@ -14,6 +14,8 @@ Public Class frmDePara2015
         Dim loFormAguarde As New frmAguarde
 
         loFormAguarde.Show(Me)
+        Button1.Enabled = False
+        Try
 
         Dim lsCaminhoArquivoLog As String
         ' Relative name with no folder, so the log lands in the process working directory. The
@@ -92,7 +94,10 @@ Public Class frmDePara2015
             MsgBox("O arquivo de/para não pôde ser localizado!", MsgBoxStyle.Exclamation)
         End If
 
-        loFormAguarde.Close()
+        Finally
+            loFormAguarde.Close()
+            Button1.Enabled = True
+        End Try
     End Sub
 
     ''' <summary>
@@ -130,6 +135,7 @@ Public Class frmDePara2015
         End If
         lsSql &= " ORDER BY 1 "
 
+        Try
         If Consultar(lsSql, loRs) Then
             While Not loRs.EOF
                 Dim lbEncontrou As Boolean = False
@@ -151,9 +157,13 @@ Public Class frmDePara2015
                                 lsSql &= "AND " & pCriterioOpcional & " "
                             End If
                             If pColunaData <> "" Then
-                                ' Limits the UPDATE to the date of the current pair, written as
-                                ' yyyy-MM-dd.
-                                lsSql &= "AND `" & pColunaData & "` = '" & Format(loRs.Fields(pColunaData).Value, "yyyy-MM-dd") & "' "
+                                ' Limits the UPDATE to the day of the current pair, written as
+                                ' yyyy-MM-dd, or to NULL dates when the pair has none.
+                                If IsDBNull(loRs.Fields(pColunaData).Value) Then
+                                    lsSql &= "AND `" & pColunaData & "` IS NULL "
+                                Else
+                                    lsSql &= "AND DATE(`" & pColunaData & "`) = '" & Format(loRs.Fields(pColunaData).Value, "yyyy-MM-dd") & "' "
+                                End If
                             End If
 
                             ' Mid is 1-based. "1232.3.03.04" has "." at position 5, so such codes
@@ -183,6 +193,13 @@ Public Class frmDePara2015
             End While
             loRs.Close()
         End If
+        Catch
+            Executar("ROLLBACK;")
+            If FOREIGN_KEY_CHECKS = False Then
+                Executar("SET FOREIGN_KEY_CHECKS = 1;")
+            End If
+            Throw
+        End Try
 
         ' Checks come back on before COMMIT, inside the same session.
         If FOREIGN_KEY_CHECKS = False Then
@@ -211,6 +228,7 @@ Public Class frmDePara2015
         lsSql &= "GROUP BY 1, 2 "
         lsSql &= "ORDER BY 1, 2 "
 
+        Try
         If Consultar(lsSql, loRs) Then
             While Not loRs.EOF
                 Dim lbEncontrou As Boolean = False
@@ -254,6 +272,10 @@ Public Class frmDePara2015
             End While
             loRs.Close()
         End If
+        Catch
+            Executar("ROLLBACK;")
+            Throw
+        End Try
 
         Executar("COMMIT;")
     End Sub
