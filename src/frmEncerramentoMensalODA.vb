@@ -204,10 +204,10 @@ Public Class frmEncerramentoMensalODA
 
         Else
 
-            ' With a zero balance, the type and complement stay empty, and the steps below run
-            ' with these values.
+            ' With a zero balance, the type and complement stay empty and nothing is booked.
             strTipoCusto = ""
             strComplemento = ""
+            Exit Sub
 
         End If
 
@@ -237,13 +237,22 @@ Public Class frmEncerramentoMensalODA
         '-------------------------------------------------------------------------------------------------------------------------------------
         'BUSCAR ID_LAN_CUSTO
         '-------------------------------------------------------------------------------------------------------------------------------------
-        pstrSQL = "SELECT id_lan_custo FROM lan_custo ORDER BY id_lan_custo DESC LIMIT 1 "
+        pstrSQL = "SELECT id_lan_custo FROM lan_custo " & _
+                  "WHERE modelo_ordem = """ & TextoSql(gstrModeloOrdem) & """ " & _
+                  "  AND cod_ordem = """ & TextoSql(astrOrdem) & """ " & _
+                  "  AND sub_ordem = """ & TextoSql(astrSubOrdem) & """ " & _
+                  "  AND conta = """ & TextoSql(astrConta) & """ " & _
+                  "  AND cod_tipo_custo = """ & TextoSql(strTipoCusto) & """ " & _
+                  "  AND lancto_contab_custo = 1 " & _
+                  "  AND data = """ & TextoSql(pstrAnoContabil & "-" & pstrMesContabil & "-" & UltimoDiaMes(pstrMesContabil, pstrAnoContabil)) & """ " & _
+                  "ORDER BY id_lan_custo DESC LIMIT 1 "
         If Consultar(pstrSQL, rec, True, False) Then
             If rec.RecordCount > 0 Then
                 idLanCusto = IIf(String.IsNullOrEmpty(rec.Fields("id_lan_custo").Value.ToString), "1", rec.Fields("id_lan_custo").Value.ToString)
             End If
         End If
         If rec.State = 1 Then rec.Close()
+        If idLanCusto = 0 Then Exit Sub
 
         ' Accounts are looked up by order code, account, side and cost type. A side with no
         ' configured account is skipped on its own.
@@ -299,13 +308,14 @@ Public Class frmEncerramentoMensalODA
                   "  AND c.cod_tipo_custo = """ & TextoSql(astrTipoCusto) & """ "
         If Consultar(pstrSQL, rec, True, False) Then
             If rec.RecordCount > 0 Then
-                Return IIf(String.IsNullOrEmpty(rec.Fields("conta").Value.ToString), "", rec.Fields("conta").Value.ToString)
+                BuscarConta = IIf(String.IsNullOrEmpty(rec.Fields("conta").Value.ToString), "", rec.Fields("conta").Value.ToString)
             Else
-                Return ""
+                BuscarConta = ""
             End If
         Else
-            Return ""
+            BuscarConta = ""
         End If
+        If rec.State = 1 Then rec.Close()
 
     End Function
 
@@ -356,11 +366,11 @@ Public Class frmEncerramentoMensalODA
             ' reading the first row is enough. An order with no entries returns 0.
             If rec.RecordCount > 0 Then
 
-                Return IIf(String.IsNullOrEmpty(rec.Fields("saldo").Value.ToString), 0, rec.Fields("saldo").Value.ToString)
+                SaldoObra = IIf(String.IsNullOrEmpty(rec.Fields("saldo").Value.ToString), 0, rec.Fields("saldo").Value.ToString)
 
             Else
 
-                Return 0
+                SaldoObra = 0
 
             End If
 
@@ -372,6 +382,7 @@ Public Class frmEncerramentoMensalODA
             If rec.State = 1 Then rec.Close()
 
         End If
+        If rec.State = 1 Then rec.Close()
 
     End Function
 
