@@ -20,8 +20,8 @@ Public Class frmImportarCustosExcel
 
     Private Sub Importar()
         Dim oExcel As New Microsoft.Office.Interop.Excel.Application
-        Dim oBooks As Microsoft.Office.Interop.Excel.Workbook
-        Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet
+        Dim oBooks As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet = Nothing
         Dim rst1 As New ADODB.Recordset
         ' Data starts on sheet row 3; rows above it are never read.
         Dim LinhaPlanilha As Integer = 3
@@ -39,6 +39,7 @@ Public Class frmImportarCustosExcel
         Dim oRow As Object
 
 
+        Try
         ' Opens the workbook at the typed path.
         oBooks = GetObject(txtDiretorio.Text)
         lvAcao.Items.Clear()
@@ -207,6 +208,10 @@ Public Class frmImportarCustosExcel
         Next
 
         Call AtualizarAcao("Fim do processamento. Foi importado " & strImportados & " registro(s)!")
+        Finally
+            If oBooks IsNot Nothing Then oBooks.Close(False)
+            oExcel.Quit()
+        End Try
     End Sub
 
     ''' <summary>

@@ -27,6 +27,10 @@ Namespace Microsoft.Office.Interop.Excel
     <ComVisible(True), ProgId("Excel.Application")>
     Public Class Application
 
+        ''' <summary>Nada a encerrar: as pastas são lidas pelo NPOI, sem o programa Excel.</summary>
+        Public Sub Quit()
+        End Sub
+
     End Class
 
     Public Class Workbook
@@ -48,6 +52,11 @@ Namespace Microsoft.Office.Interop.Excel
                 Return New Sheets(Me)
             End Get
         End Property
+
+        ''' <summary>Fecha a pasta; o stand-in só lê, então nada é salvo.</summary>
+        Public Sub Close(Optional ByVal SaveChanges As Object = Nothing)
+            Pasta.Close()
+        End Sub
 
     End Class
 
