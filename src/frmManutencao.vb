@@ -77,13 +77,11 @@ Public Class frmManutencao
     End Function
 
     Private Sub btProcCaminhoVbproj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btProcCaminhoVbproj.Click
-        Me.FolderBD.ShowDialog()
-        Me.txtCaminhoVbproj.Text = Me.FolderBD.SelectedPath & "\"
+        If Me.FolderBD.ShowDialog() = DialogResult.OK Then Me.txtCaminhoVbproj.Text = Me.FolderBD.SelectedPath & "\"
     End Sub
 
     Private Sub btProcCaminhoDat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btProcCaminhoDat.Click
-        Me.FolderBD.ShowDialog()
-        Me.txtCaminhoDat.Text = Me.FolderBD.SelectedPath & "\"
+        If Me.FolderBD.ShowDialog() = DialogResult.OK Then Me.txtCaminhoDat.Text = Me.FolderBD.SelectedPath & "\"
     End Sub
 
     Private Sub frmManutencao_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
