@@ -101,9 +101,9 @@ Partial Public Class frmPrincipal
         ' checa se o numero da versão precisa atualizar os menus
         Dim sv As String = Application.ProductVersion
         Dim cv As String = getConfig("sistema.versaoExecutavel", "0.0.0.0")
-        ' The versions are compared as strings, and the block runs only when the running version
-        ' is greater than the stored one.
-        If sv > cv Then
+        ' The versions are compared part by part as numbers, and the block runs only when the
+        ' running version is greater than the stored one.
+        If New Version(sv).CompareTo(New Version(cv)) > 0 Then
             ' o número de versão utilizado ainda nao foi armazenado,
             ' logo, trata da atualização de menus
             Dim frmAguarde As New frmAguarde
@@ -143,6 +143,7 @@ Partial Public Class frmPrincipal
                 Call setMenuEnabled(mnuPrincipal, rs.Fields("name").Value, rs.Fields("habilitado").Value)
                 rs.MoveNext()
             End While
+            rs.Close()
         End If
     End Sub
 
