@@ -59,7 +59,7 @@ Public Class frmRelAdicoesPorOrdem
             pstrSQL = pstrSQL & "WHERE u.id_material = m.id "
             pstrSQL = pstrSQL & "  AND u.ano = " & Year(CDate(dtpMesAnoInicio.Text)) & " "
             pstrSQL = pstrSQL & "  AND u.mes = " & Month(CDate(dtpMesAnoInicio.Text)) & strOrdem & " "
-            pstrSQL = pstrSQL & "  GROUP BY id_material, qtdade"
+            pstrSQL = pstrSQL & "  GROUP BY u.cod_ordem, u.sub_ordem, id_material, m.descricao, qtdade, u.descricao_uc, u.tipo_uc, u.id_tipo_instalacao"
             pstrSQL = pstrSQL & "  ORDER BY u.cod_ordem, u.sub_ordem, m.id "
         End If
 
@@ -70,6 +70,7 @@ Public Class frmRelAdicoesPorOrdem
                         rel.Load(Application.StartupPath & "\rel\relAdicaoPorOrdem.rpt")
                     Catch ex As Exception
                         MsgBox("Não foi possível localizar o arquivo!" & Application.StartupPath & "\rel\relAdicaoPorOrdem.rpt", MsgBoxStyle.Critical)
+                        If .State = 1 Then .Close()
                         Me.Enabled = True
                         frmAguarde.Close()
                         Exit Sub
