@@ -99,6 +99,9 @@ Public Class frmRelConferenciaCusto
                         objRelatorio.Load(Application.StartupPath & "\rel\relConferenciaCusto.rpt")
                     Catch ex As Exception
                         MsgBox("Não foi possível localizar o arquivo!" & Application.StartupPath & "\rel\relConferenciaCusto.rpt", MsgBoxStyle.Critical)
+                        If .State = 1 Then
+                            .Close()
+                        End If
                         Me.Enabled = True
                         frmAguarde.Close()
                         Exit Sub
