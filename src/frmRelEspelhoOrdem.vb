@@ -136,17 +136,16 @@ Public Class frmRelEspelhoOrdem
                     pstrSQL &= "WHERE " & pstrFiltroDt & " BETWEEN '" & Format(Me.dtpDataInicial.Value, "yyyy-MM-dd") & "' AND '" & Format(Me.dtpDataFinal.Value, "yyyy-MM-dd") & "' " & pstrComplSitu
                     pstrSQL &= "  AND o.modelo_ordem = """ & EscaparSQL(gstrModeloOrdem) & """ "
                     pstrSQL &= "  GROUP BY o.tipo, o.classificacao "
-                    pstrSQL &= "  ORDER BY o.cod_ordem, o.sub_ordem "
+                    pstrSQL &= "  ORDER BY o.tipo, o.classificacao "
                     Consultar(pstrSQL, rsTemp, True, False)
                     If rsTemp.RecordCount > 0 Then
                         Do While Not rsTemp.EOF
 
                             pstrTipo = rsTemp.Fields("tipo").Value & ""
                             pstrClassif = rsTemp.Fields("classificacao").Value & ""
-                            ' Prefixing "0" makes a NULL sum read as 0 and leaves a number
-                            ' unchanged ("0" & 12.5 gives "012.5", which is 12.5). The text is
-                            ' converted with the current culture.
-                            pdblValor = (0 & rsTemp.Fields("valor").Value)
+                            ' A NULL sum reads as 0. Any other sum, negative or not, is taken
+                            ' as its numeric value.
+                            pdblValor = If(IsDBNull(rsTemp.Fields("valor").Value), 0, CDbl(rsTemp.Fields("valor").Value))
 
                             If pstrTipo = "AP" Then
                                 pstrTipo = "Ampliação"
@@ -211,14 +210,14 @@ Public Class frmRelEspelhoOrdem
                     pstrSQL &= "WHERE " & pstrFiltroDt & " BETWEEN '" & Format(Me.dtpDataInicial.Value, "yyyy-MM-dd") & "' AND '" & Format(Me.dtpDataFinal.Value, "yyyy-MM-dd") & "' " & pstrComplSitu
                     pstrSQL &= "  AND o.modelo_ordem = """ & EscaparSQL(gstrModeloOrdem) & """ "
                     pstrSQL &= "  GROUP BY o.tipo_obra, o.classificacao "
-                    pstrSQL &= "  ORDER BY o.cod_ordem, o.sub_ordem "
+                    pstrSQL &= "  ORDER BY o.tipo_obra, o.classificacao "
                     Consultar(pstrSQL, rsTemp, True, False)
                     If rsTemp.RecordCount > 0 Then
                         Do While Not rsTemp.EOF
 
                             pstrTipo = rsTemp.Fields("tipo_obra").Value & ""
                             pstrClassif = rsTemp.Fields("classificacao").Value & ""
-                            pdblValor = (0 & rsTemp.Fields("valor").Value)
+                            pdblValor = If(IsDBNull(rsTemp.Fields("valor").Value), 0, CDbl(rsTemp.Fields("valor").Value))
 
                             If pstrClassif = "R" Then
                                 pstrClassif = "Rural"
@@ -281,6 +280,8 @@ Public Class frmRelEspelhoOrdem
                         End If
                     Catch ex As Exception
                         MsgBox("Não foi possível localizar o arquivo .RPT!", MsgBoxStyle.Critical, gstrModeloOrdem)
+                        If .State = 1 Then .Close()
+                        pcryRelatorio.Dispose()
                         Me.Enabled = True
                         frmAguarde.Close()
                         Exit Sub

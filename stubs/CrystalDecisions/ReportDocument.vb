@@ -74,6 +74,12 @@ Namespace CrystalDecisions.CrystalReports.Engine
             mParametros(name) = val
         End Sub
 
+        ''' <summary>Releases the rows and parameters it was given.</summary>
+        Public Sub Dispose()
+            mDados = Nothing
+            mParametros.Clear()
+        End Sub
+
         Public ReadOnly Property Subreports As Subreports
             Get
                 Return mSubreports
