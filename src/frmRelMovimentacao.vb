@@ -114,6 +114,7 @@ Public Class frmRelMovimentacao
                         MsgBox("Não foi possível localizar o arquivo!" & Application.StartupPath & "\rel\relMovimentacao.rpt", MsgBoxStyle.Critical)
                         Me.Enabled = True
                         frmAguarde.Close()
+                        rptReport.Dispose()
                         Exit Sub
                     End Try
 
@@ -134,6 +135,7 @@ Public Class frmRelMovimentacao
 
                 Else
                     MsgBox("Nenhum resultado encontrado", vbInformation, "Atenção")
+                    rptReport.Dispose()
                 End If
                 If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
