@@ -92,7 +92,9 @@ Public Class frmRelRazaoPorConta
                 dblDTMov = IIf(String.IsNullOrEmpty(rst.Fields("anterior").Value.ToString()), 0, rst.Fields("anterior").Value.ToString())
             End If
         End If
-        rst.Close()
+        If rst.State = ADODB.ObjectStateEnum.adStateOpen Then
+            rst.Close()
+        End If
 
         pstrSQL = "SELECT id_lan_custo, debito, credito FROM tmp_razao_por_conta ORDER BY data, id_lan_custo "
         If Consultar(pstrSQL, rst, True, False) Then
@@ -128,6 +130,8 @@ Public Class frmRelRazaoPorConta
                         rpt.Load(Application.StartupPath & "\rel\relRazaoPorConta.rpt")
                     Catch exc As Exception
                         MsgBox("Não foi possível localizar o arquivo!" & Application.StartupPath & "\rel\relRazaoPorConta.rpt", MsgBoxStyle.Critical)
+                        If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
+                        rpt.Dispose()
                         Me.Enabled = True
                         frmAguarde.Close()
                         Exit Sub
