@@ -120,6 +120,6 @@ Public Class frmRelSetor
     End Sub
 
     Private Sub frmRelSetor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-
+        Me.KeyPreview = True
     End Sub
 End Class
