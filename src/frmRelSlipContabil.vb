@@ -14,8 +14,10 @@ Public Class frmRelSlipContabil
 
     Private Sub frmRelBalanceteMensal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        dtpDataInicial.Value = DateSerial(CInt(pstrAnoContabil), CInt(pstrMesContabil), 1)
-        dtpDataFinal.Value = DateSerial(CInt(pstrAnoContabil), CInt(pstrMesContabil), 1)
+        If IsNumeric(pstrAnoContabil) AndAlso IsNumeric(pstrMesContabil) Then
+            dtpDataInicial.Value = DateSerial(CInt(pstrAnoContabil), CInt(pstrMesContabil), 1)
+            dtpDataFinal.Value = DateSerial(CInt(pstrAnoContabil), CInt(pstrMesContabil), 1)
+        End If
 
         PreencherComboBox()
         PreencherComboBoxTipoCusto()
@@ -74,6 +76,8 @@ Public Class frmRelSlipContabil
                         MsgBox("Não foi possível localizar o arquivo!" & Application.StartupPath & "\rel\relSlipContabil.rpt", MsgBoxStyle.Critical)
                         Me.Enabled = True
                         frmAguarde.Close()
+                        .Close()
+                        objRelat.Dispose()
                         Exit Sub
                     End Try
 
@@ -88,6 +92,7 @@ Public Class frmRelSlipContabil
                     oFrm.Show(Me)
                 Else
                     MsgBox("Nenhum resultado encontrado", MsgBoxStyle.Information, "Atenção")
+                    objRelat.Dispose()
                 End If
                 If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     .Close()
