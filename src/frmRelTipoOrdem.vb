@@ -46,6 +46,7 @@ Public Class frmRelTipoOrdem
 
                 closeProgressBar()
                 MsgBox("Nenhum resultado encontrado", MsgBoxStyle.Information, "Atenção")
+                report.Dispose()
 
             End If
 
