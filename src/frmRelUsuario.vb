@@ -106,11 +106,14 @@ Public Class frmRelUsuario
             Else
                 closeProgressBar()
                 MsgBox("Nenhum resultado encontrado", vbInformation, "Atenção")
+                crpRelatorio.Dispose()
 
             End If
 
             rcsDadosRelat.Close()
 
+        Else
+            crpRelatorio.Dispose()
         End If
 
     End Sub
