@@ -93,8 +93,9 @@ Public Class frmSelecionarRegional
             Do While Not rsAux.EOF
                 ' Mid from length plus two drops the prefix and underscore, so "abc_filial1"
                 ' becomes the key "FILIAL1".
-                imgListEmpresa.Images.Add(UCase(Mid(rsAux("schema_name").Value, Len(strPrefixoTabelas) + 2)), _
-                                        getLogoEmpresa(Mid(rsAux("schema_name").Value, Len(strPrefixoTabelas) + 2)))
+                Dim imgLogo As Image = getLogoEmpresa(Mid(rsAux("schema_name").Value, Len(strPrefixoTabelas) + 2))
+                If imgLogo Is Nothing Then imgLogo = New Bitmap(imgListEmpresa.ImageSize.Width, imgListEmpresa.ImageSize.Height)
+                imgListEmpresa.Images.Add(UCase(Mid(rsAux("schema_name").Value, Len(strPrefixoTabelas) + 2)), imgLogo)
                 ' AbsolutePosition starts at 1, so subtracting 1 points at the image added just
                 ' above. This holds only while the image list starts empty.
                 lvEmpresas.Items.Add(UCase(Mid(rsAux("schema_name").Value, Len(strPrefixoTabelas) + 2)), rsAux.AbsolutePosition - 1)
@@ -124,15 +125,18 @@ Public Class frmSelecionarRegional
         Dim mstream As System.IO.MemoryStream
 
         sSQL = "SELECT `id_empresa`, `negocio`, `nome`, `logotipo` FROM `empresa` "
-        If Consultar(sSQL, rsAux, True, False) Then
-            Logotipo = rsAux.Fields("logotipo").Value
-            mstream = New System.IO.MemoryStream(Logotipo)
+        If Consultar(sSQL, rsAux, True, False) AndAlso rsAux.RecordCount > 0 Then
+            If Not IsDBNull(rsAux.Fields("logotipo").Value) Then
+                Logotipo = rsAux.Fields("logotipo").Value
+                mstream = New System.IO.MemoryStream(Logotipo)
+                frmPrincipal.PictureBox2.Image = Image.FromStream(mstream)
+            End If
 
             intIdEmpresa = rsAux.Fields("id_empresa").Value
             strRazaoSocial = rsAux.Fields("nome").Value.ToString
             frmPrincipal.Text = "Vida.NET - " + rsAux.Fields("nome").Value.ToString
-            frmPrincipal.PictureBox2.Image = Image.FromStream(mstream)
         End If
+        If rsAux.State = 1 Then rsAux.Close()
     End Sub
     Function getLogoEmpresa(ByVal nomeEmpresa As String) As Image
         Dim sSQL As String = ""
@@ -142,13 +146,14 @@ Public Class frmSelecionarRegional
         ' The table name is qualified with the schema because the default database is not switched
         ' while the list is built.
         sSQL = "SELECT logotipo FROM " & strPrefixoTabelas & "_" & nomeEmpresa & ".empresa "
-        If Consultar(sSQL, rsAux, True, False) Then
+        If Consultar(sSQL, rsAux, True, False) AndAlso rsAux.RecordCount > 0 AndAlso Not IsDBNull(rsAux.Fields("logotipo").Value) Then
             Logotipo = rsAux.Fields("logotipo").Value
             mstream = New System.IO.MemoryStream(Logotipo)
             getLogoEmpresa = Image.FromStream(mstream)
         Else
             getLogoEmpresa = Nothing
         End If
+        If rsAux.State = 1 Then rsAux.Close()
     End Function
 
     Private Sub lvEmpresas_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lvEmpresas.KeyDown
