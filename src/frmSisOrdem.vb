@@ -42,9 +42,9 @@ Public Class frmSisOrdem
 
                     .MoveNext()
                 Loop
-                ' State 1 means the recordset is open.
-                If .State = 1 Then .Close()
             End If
+            ' State 1 means the recordset is open.
+            If .State = 1 Then .Close()
         End With
 
         lvOrdens.Focus()
