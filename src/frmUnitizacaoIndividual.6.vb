@@ -231,7 +231,7 @@ Partial Public Class frmUnitizacaoIndividual
                     rs.MoveNext()
                 End While
             Else
-
+                If rs.State = 1 Then rs.Close()
                 Return 0
             End If
         Else
@@ -402,6 +402,7 @@ Partial Public Class frmUnitizacaoIndividual
                     LocalizarTabela = ""
                 End If
 
+                If .State = 1 Then .Close()
             End With
         Else
             LocalizarTabela = ""
