@@ -26,9 +26,9 @@ Partial Public Class frmUnitizacaoIndividual
                     ' as blank.
                     txtCod_ordem.Text = IIf(String.IsNullOrEmpty(.Fields("cod_ordem").Value.ToString()), "0", .Fields("cod_ordem").Value.ToString)
                     txtSub_ordem.Text = IIf(String.IsNullOrEmpty(.Fields("sub_ordem").Value.ToString()), "", .Fields("sub_ordem").Value.ToString)
-                    ' The account list is filled only on the first lookup. It runs after the order
+                    ' The account list is refilled on every lookup. It runs after the order
                     ' and sub-order boxes are set, because PreencherComboConta reads them.
-                    If cbxConta.Items.Count = 0 Then PreencherComboConta()
+                    PreencherComboConta()
 
                     cbxConta.Text = IIf(String.IsNullOrEmpty(.Fields("cod_conta").Value.ToString()), "", .Fields("cod_conta").Value.ToString)
                     txtDescr_ordem.Text = IIf(String.IsNullOrEmpty(.Fields("descricao").Value.ToString()), "", .Fields("descricao").Value.ToString)
@@ -254,7 +254,7 @@ Partial Public Class frmUnitizacaoIndividual
                   "  AND c.cod_conta = """ & EscaparSQL(cbxConta.Text) & """ " & _
                   "  AND c.cod_tipo_custo = '12' " & _
                   "  AND i.tipo = 'C'"
-        modMySQL.Consultar(pstrSQL, objRs, True, False)
+        If modMySQL.Consultar(pstrSQL, objRs, True, False) = True Then
         With objRs
             If .RecordCount > 0 Then
                 While Not .EOF
@@ -267,6 +267,7 @@ Partial Public Class frmUnitizacaoIndividual
             End If
             If .State = adStateOpen Then .Close()
         End With
+        End If
 
         ' When exactly one account is found, it is selected automatically. With several, the user
         ' must choose.
@@ -291,7 +292,7 @@ Partial Public Class frmUnitizacaoIndividual
                   "  AND cod_tipo_custo = '12' " & _
                   "  AND MONTH(data) = """ & EscaparSQL(Mid(txtData_imob.Text, 4, 2)) & """ " & _
                   "  AND YEAR(data) = """ & EscaparSQL(Microsoft.VisualBasic.Right(txtData_imob.Text, 4)) & """ "
-        modMySQL.Consultar(pstrSQL, objRs, True, False)
+        If modMySQL.Consultar(pstrSQL, objRs, True, False) = False Then Exit Sub
         If objRs.RecordCount > 0 Then
             itExiste = True
             ' The id is held as text here and converted implicitly to Integer; a missing value
@@ -329,13 +330,22 @@ Partial Public Class frmUnitizacaoIndividual
             Executar(pstrSQL, True, 0, "")
 
             ' PEGO O NÚMERO DO LANÇAMENTO CORRETO
-            pstrSQL = "SELECT id_lan_custo AS ultimo FROM lan_custo ORDER BY id_lan_custo DESC LIMIT 1 "
+            pstrSQL = "SELECT id_lan_custo AS ultimo FROM lan_custo WHERE cod_ordem = """ & EscaparSQL(txtCod_ordem.Text) & """ " & _
+                      "  AND sub_ordem = """ & EscaparSQL(txtSub_ordem.Text) & """ " & _
+                      "  AND conta = """ & EscaparSQL(cbxConta.Text) & """ " & _
+                      "  AND cod_tipo_custo = '12' " & _
+                      "  AND MONTH(data) = """ & EscaparSQL(Mid(txtData_imob.Text, 4, 2)) & """ " & _
+                      "  AND YEAR(data) = """ & EscaparSQL(Microsoft.VisualBasic.Right(txtData_imob.Text, 4)) & """ " & _
+                      "  AND modelo_ordem = """ & EscaparSQL(modPrincipal.gstrModeloOrdem) & """ " & _
+                      "  AND id_usuario = """ & usuario.id & """ " & _
+                      "ORDER BY id_lan_custo DESC LIMIT 1 "
             If modMySQL.Consultar(pstrSQL, objRs, True, False) = True Then
                 If objRs.RecordCount > 0 Then
                     id_lan_custo = IIf(String.IsNullOrEmpty(objRs.Fields("ultimo").Value.ToString()), "1", objRs.Fields("ultimo").Value.ToString)
                 End If
             End If
             If objRs.State = adStateOpen Then objRs.Close()
+            If id_lan_custo = 0 Then Exit Sub
 
             ' -----------------------------------------------
             ' :: INSERT lan_custo_item DÉBITO
