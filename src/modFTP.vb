@@ -15,7 +15,7 @@ Module modFTP
             Dim myReq As FtpWebRequest = WebRequest.Create(objArq)
             myReq.Method = WebRequestMethods.Ftp.UploadFile
             myReq.UseBinary = True
-            Dim fs As New System.IO.FileStream(arg_Path_Arquivo, System.IO.FileMode.Open)
+            Dim fs As New System.IO.FileStream(arg_Path_Arquivo, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             Dim br As New BinaryReader(fs)
             ' The whole file is read into memory so that ContentLength can be set before the
             ' request stream opens.
@@ -24,9 +24,9 @@ Module modFTP
             fs.Close()
             myReq.ContentLength = byteFile.Length
             myReq.Credentials = New System.Net.NetworkCredential(arg_Usuario, arg_Senha)
-            Dim SReqStream As Stream = myReq.GetRequestStream()
-            SReqStream.Write(byteFile, 0, byteFile.Length)
-            SReqStream.Close()
+            Using SReqStream As Stream = myReq.GetRequestStream()
+                SReqStream.Write(byteFile, 0, byteFile.Length)
+            End Using
             ' The transfer is confirmed only when GetResponse returns. Writing to the request
             ' stream alone does not finish it.
             Dim SResponse As FtpWebResponse = myReq.GetResponse
