@@ -152,6 +152,7 @@ Module modMySQL
 
         Exit Sub
 erro:
+        If connection IsNot Nothing Then connection.Close()
         MsgBox(Err.Description, MsgBoxStyle.Exclamation)
     End Sub
 
