@@ -34,9 +34,7 @@ Public Class frmCadClassificacao
     End Sub
 
     Private Sub btExcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btExcluir.Click
-        ' The fields are cleared whether or not the user confirmed the deletion.
         Excluir()
-        LimparCamposLocal()
     End Sub
 
     Private Sub btPesquisar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btPesquisar.Click
@@ -275,6 +273,7 @@ Public Class frmCadClassificacao
                 Executar(sql, True, 0, "")
                 sql = "DELETE FROM cad_classificacao WHERE id_classificacao = " & txtId_classificacao.Text
                 Executar(sql, True, 0, "")
+                LimparCamposLocal()
             End If
         End If
     End Sub

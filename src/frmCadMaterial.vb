@@ -85,12 +85,8 @@ Public Class frmCadMaterial
         Call ValidarForm()
     End Sub
 
-    ''' <summary>
-    ''' The form is cleared whether or not the deletion was confirmed.
-    ''' </summary>
     Private Sub btExcluir_Click(sender As System.Object, e As System.EventArgs) Handles btExcluir.Click
         Call Excluir()
-        Call LimparCamposLocal()
     End Sub
 
     ''' <summary>
@@ -357,6 +353,7 @@ Public Class frmCadMaterial
         If MsgBox("Tem certeza de que deseja excluir o Material `" & txtDescricao.Text & "`?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, gstrTituloMensagem) = vbYes Then
             pstrSQL = "DELETE FROM material WHERE id_auxiliar = " & txtIdAuxiliar.Text
             Call Executar(pstrSQL, True, 0, "")
+            Call LimparCamposLocal()
         End If
 
     End Sub

@@ -28,8 +28,6 @@ Public Class frmCadNatCusto
    End Sub
    Private Sub btnExcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btExcluir.Click
       Excluir()
-      ' Fields are cleared whether or not the deletion was confirmed.
-      LimparCamposLocal()
    End Sub
    Private Sub btnPesquisar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btPesquisar.Click
       frmCadPesquisa.SetarDadosPesquisa("cad_nat_custo", "", "", "")
@@ -99,6 +97,7 @@ Public Class frmCadNatCusto
              MsgBoxStyle.Question + MsgBoxStyle.YesNo, gstrTituloMensagem) = MsgBoxResult.Yes Then
             pstrSQL = "DELETE FROM cad_nat_custo WHERE id_nat_custo = " & Val(txtId_nat_custo.Text)
             Executar(pstrSQL, True, 0, "")
+            LimparCamposLocal()
          End If
       End If
    End Sub

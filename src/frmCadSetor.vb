@@ -50,8 +50,6 @@ Public Class frmCadSetor
                                  ByVal e As System.EventArgs) _
                                  Handles btExcluir.Click
         Call Excluir()
-        ' The fields are cleared whether or not the deletion was confirmed.
-        Call LimparCamposLocal()
     End Sub
 
     Private Sub btnPesquisar_Click(ByVal sender As System.Object, _
@@ -176,7 +174,7 @@ Public Class frmCadSetor
         If MsgBox("Tem certeza de que deseja excluir o Setor `" & txtDescricao.Text & "`?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, gstrTituloMensagem) = MsgBoxResult.Yes Then
             pstrSQL = "DELETE FROM cad_setor WHERE id_setor = " & txtId_setor.Text
             Call modMySQL.Executar(pstrSQL, True, 0, "")
-
+            Call LimparCamposLocal()
         End If
     End Sub
     ''' <summary>

@@ -270,6 +270,7 @@ Partial Public Class frmUnitizacaoIndividual
                     pstrSQL &= "AND lancto_manual = 0 "
                     Executar(pstrSQL, True, 0, "")
                 End If
+                LimparCamposLocal()
             End If
         End If
     End Sub
