@@ -37,9 +37,13 @@ Public Class Cadastros2Tests
         f.lvContas.Items(0).Checked = False
         f.btSalvar.PerformClick()
         Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM cad_classificacao_item WHERE id_classificacao = " & id)))
+        f.Close()
 
+        f = New frmCadClassificacao
+        f.Show()
         f.btPesquisar.PerformClick()
         EscolherPesquisaSimples(0, id.ToString)
+        Assert.Equal("MELHORIA DA REDE RURAL", f.txtDescr_ordem.Text)
         f.btExcluir.PerformClick()
         Assert.Null(Valor("SELECT id_classificacao FROM cad_classificacao WHERE id_classificacao = " & id))
         Assert.Empty(Erros)

@@ -132,6 +132,7 @@ Public Class CadastrosTests
         f.BuscaDados("1")
         f.btExcluir.PerformClick()
         Assert.Equal(1L, CLng(Valor("SELECT COUNT(*) FROM cad_setor WHERE id_setor = 1")))
+        Assert.NotEqual("", f.txtDescricao.Text)
         Assert.Empty(Erros)
         f.Close()
     End Sub

@@ -129,6 +129,10 @@ Public Class Lancamentos2Tests
         Sql("INSERT INTO lan_custo (cod_ordem, sub_ordem, conta, cod_tipo_custo, data, valor, modelo_ordem) VALUES ('30001', '0001', '1119.2.01', 1, '2026-12-03', 2000, 'ODA')")
         EncerrarODA()
         Assert.Equal("12 1500.00", Valor("SELECT GROUP_CONCAT(cod_tipo_custo, ' ', valor) FROM lan_custo WHERE cod_ordem = '30001' AND sub_ordem = '0001' AND cod_tipo_custo IN (11, 12)"))
+
+        Sql("INSERT INTO lan_custo (cod_ordem, sub_ordem, conta, cod_tipo_custo, data, valor, modelo_ordem) VALUES ('30001', '0001', '1119.2.01', 3, '2026-12-04', 1500, 'ODA')")
+        EncerrarODA()
+        Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM lan_custo WHERE cod_ordem = '30001' AND cod_tipo_custo NOT IN (1, 3)")))
     End Sub
 
     ''' <summary>J36: base de 800 (mão de obra da ordem classificada), despesas 1.000 e unidades 200: rateio de 80 repartido 60/40.</summary>

@@ -72,6 +72,8 @@ Public Class RelatoriosTests
         Sql("INSERT INTO material (id, uc, descricao, unidade, forma_cadast, tipo_uc) VALUES (90001, 1, 'POSTE DE TESTE', 'PC', 'I', '345')")
         Dim f = Global.vida.My.MyProject.Forms.frmRelMateriais
         f.Show()
+        f.txtCod_tipo_uc.Text = "abc"
+        SairDoCampo(f.txtCod_tipo_uc)
         f.btPesTipoUC.PerformClick()
         EscolherCadPesquisa(0, "345")
         Assert.Equal("345", f.txtCod_tipo_uc.Text)
@@ -185,7 +187,7 @@ Public Class RelatoriosTests
         Entrar()
         Sql("INSERT INTO material (id, uc, descricao, unidade, forma_cadast, tipo_uc) VALUES (90002, 1, 'TRANSFORMADOR DE TESTE', 'PC', 'M', '565')")
         Sql("INSERT INTO cad_material_unitizado (cod_ordem, sub_ordem, id_material, forma_cadastro, qtdade, nome_uc, tipo_uc, data_imobilizacao) VALUES ('90001', '0001', 90002, 'M', 2, 'TRAFO', '565', '2031-06-10')")
-        Sql("INSERT INTO baixas_odd (cod_ordem, sub_ordem, id_material, qtdade, descricao_uc, tipo_uc, mes, ano) VALUES ('90001', '0001', 90002, 3, 'TRAFO', '565', '6', '2031')")
+        Sql("INSERT INTO baixas_odd (cod_ordem, sub_ordem, id_material, qtdade, descricao_uc, tipo_uc, mes, ano) VALUES ('90001', '0001', 90002, 3, 'TRAFO', '565', '6', '2031'), ('90003', '0001', 90002, 3, 'TRAFO', '565', '6', '2031')")
         For Each tipo As String In {"Adição", "Baixas"}
             Dim f = Global.vida.My.MyProject.Forms.frmRelAdicoesPorOrdem
             f.pstrTipoDeRelatorio = tipo
@@ -196,7 +198,7 @@ Public Class RelatoriosTests
             Assert.Equal("90002", f.txtCodigoMaterial.Text)
             f.btImprimir.PerformClick()
             Dim rpt = Relatorio("relAdicaoPorOrdem.rpt", "relCabecPadraoR.rpt")
-            Assert.Equal({If(tipo = "Adição", "2", "3")}, rpt.Dados.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("qtdade")).ToString))
+            Assert.Equal(If(tipo = "Adição", {"2"}, {"3", "3"}), rpt.Dados.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("qtdade")).ToString))
             Assert.Equal(If(tipo = "Adição", "Adições por Ordem", "Baixas por Ordem"), rpt.Parametros("p_titulo"))
             f.Close()
         Next

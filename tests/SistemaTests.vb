@@ -3,6 +3,7 @@ Public Class SistemaTests
     ''' <summary>J1-J3: entrar com a senha certa abre a escolha de empresa e modelo e depois a janela principal.</summary>
     <Fact> Public Sub Entrar_EscolheEmpresaEModelo_AbreJanelaPrincipal()
         Entrar()
+        Sql("UPDATE vida_sul.empresa SET logotipo = NULL")
         AoAbrir("frmSelecionarRegional") = Sub(f)
                                                 Dim r As frmSelecionarRegional = f
                                                 r.lvEmpresas.Items(1).Selected = True
