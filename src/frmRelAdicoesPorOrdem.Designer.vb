@@ -214,6 +214,7 @@ Partial Class frmRelAdicoesPorOrdem
         Me.Controls.Add(Me.tsMenuPrincipal)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
+        Me.KeyPreview = True
         Me.Name = "frmRelAdicoesPorOrdem"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

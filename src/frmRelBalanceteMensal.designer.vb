@@ -259,6 +259,7 @@ Partial Class frmRelBalanceteMensal
         Me.Controls.Add(Me.tsMenuPrincipal)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
+        Me.KeyPreview = True
         Me.Name = "frmRelBalanceteMensal"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

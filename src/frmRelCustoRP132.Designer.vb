@@ -163,6 +163,7 @@ Partial Class frmRelCustoRP132
         Me.Controls.Add(Me.tsMenuPrincipal)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
+        Me.KeyPreview = True
         Me.Name = "frmRelCustoRP132"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

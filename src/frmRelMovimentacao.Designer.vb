@@ -235,6 +235,7 @@ Partial Class frmRelMovimentacao
         Me.Controls.Add(Me.tsMenuPrincipal)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
+        Me.KeyPreview = True
         Me.Name = "frmRelMovimentacao"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

@@ -111,6 +111,7 @@ Partial Class frmRelNatCusto
         Me.Controls.Add(Me.gbOpcoesImpressao)
         Me.Controls.Add(Me.tsMenuPrincipal)
         Me.MaximizeBox = False
+        Me.KeyPreview = True
         Me.Name = "frmRelNatCusto"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Relatório Natureza de Custo"

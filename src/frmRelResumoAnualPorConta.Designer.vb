@@ -161,6 +161,7 @@ Partial Class frmRelResumoAnualPorConta
       Me.Controls.Add(Me.tsMenuPrincipal)
       Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
       Me.MaximizeBox = False
+      Me.KeyPreview = True
       Me.Name = "frmRelResumoAnualPorConta"
       Me.ShowInTaskbar = False
       Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

@@ -111,6 +111,7 @@ Partial Class frmRelTipoOrdem
         Me.Controls.Add(Me.gbOpcoesImpressao)
         Me.Controls.Add(Me.tsMenuPrincipal)
         Me.MaximizeBox = False
+        Me.KeyPreview = True
         Me.Name = "frmRelTipoOrdem"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Relatório de Tipo de Ordem"

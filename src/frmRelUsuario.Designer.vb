@@ -157,6 +157,7 @@ Partial Class frmRelUsuario
         Me.ClientSize = New System.Drawing.Size(392, 198)
         Me.Controls.Add(Me.gbOpcoesImpressao)
         Me.Controls.Add(Me.tsMenuPrincipal)
+        Me.KeyPreview = True
         Me.Name = "frmRelUsuario"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Relatório de Usuários"
