@@ -1,5 +1,5 @@
-' Testes dos menus Auxiliares (Exportações, Importações) e das ferramentas de conversão (J38, J39,
-' J41, J44, J45, J81, J90). Arquivos que os testes escrevem são apagados no fim.
+' Testes dos menus Auxiliares (Exportações, Importações) e das ferramentas de conversão. Arquivos
+' que os testes escrevem são apagados no fim.
 Imports System.IO
 Imports NPOI.HSSF.UserModel
 
@@ -16,7 +16,7 @@ Public Class AuxiliaresTests
     End Sub
 
     ''' <summary>
-    ''' J38: os itens de custo do mês vão para o lote, o diário e o diario_det do banco contábil; uma
+    ''' Os itens de custo do mês vão para o lote, o diário e o diario_det do banco contábil; uma
     ''' nova exportação do mesmo lote estorna a anterior; com o lote fechado, é recusada.
     ''' </summary>
     <Fact> Public Sub ExportarContabilidade_LancaEstornaAnteriorERecusaLoteFechado()
@@ -42,7 +42,7 @@ Public Class AuxiliaresTests
         Assert.Equal(4, CInt(Valor("SELECT COUNT(*)" & DoSeed)))
     End Sub
 
-    ''' <summary>J38: uma conta que não está em ctb.plano_contas pergunta se cancela; Sim cancela.</summary>
+    ''' <summary>Uma conta que não está em ctb.plano_contas pergunta se cancela; Sim cancela.</summary>
     <Fact> Public Sub ExportarContabilidade_ContaForaDoPlano_PerguntaECancela()
         Entrar()
         Sql("INSERT INTO lan_custo_item (id_lan_custo, cod_conta_contab, tipo, valor, modelo_ordem) VALUES (1, '9999.9.99.99.999', 'D', 10, 'ODI')")
@@ -52,7 +52,7 @@ Public Class AuxiliaresTests
         Assert.DoesNotContain("Fim do processamento.", Mensagens)
     End Sub
 
-    ''' <summary>J38: mês contábil de um dígito (lote com anomes yyyyMM) e dois itens iguais do mesmo custo (os dois lançados).</summary>
+    ''' <summary>Mês contábil de um dígito (lote com anomes yyyyMM) e dois itens iguais do mesmo custo (os dois lançados).</summary>
     <Fact> Public Sub ExportarContabilidade_MesDeUmDigitoEItensIguais()
         Entrar("sul")
         Sql("UPDATE config SET valor = '3' WHERE chave = 'MES_CONTABIL'")
@@ -65,7 +65,7 @@ Public Class AuxiliaresTests
         Assert.Equal(200, Numero("SELECT SUM(valor) FROM contabil.diario_det WHERE deb_cred = 'C'"))
     End Sub
 
-    ''' <summary>J39: a planilha de quatro abas é gravada na pasta escolhida com os projetos unitizados do período.</summary>
+    ''' <summary>A planilha de quatro abas é gravada na pasta escolhida com os projetos unitizados do período.</summary>
     <Fact> Public Sub ExportarProjetosRealValor_GravaPlanilhaNaPasta()
         Entrar()
         ' A ordem 10002 tem ACOC emitida em 12/2026; sem descrição detalhada (NULL).
@@ -104,7 +104,7 @@ Public Class AuxiliaresTests
         End Try
     End Sub
 
-    ''' <summary>J44: a aba com o nome do modelo é importada; ordens não abertas ou não classificadas vão para o log; uma segunda importação substitui.</summary>
+    ''' <summary>A aba com o nome do modelo é importada; ordens não abertas ou não classificadas vão para o log; uma segunda importação substitui.</summary>
     <Fact> Public Sub ImportarCustosExcel_ImportaELogaRecusadas_SemDobrar()
         Entrar()
         Dim arquivo As String = IO.Path.Combine(IO.Path.GetTempPath(), "auxiliares_custos_" & Now.Ticks & ".xls")
@@ -143,7 +143,7 @@ Public Class AuxiliaresTests
         End Try
     End Sub
 
-    ''' <summary>J45: materiais do almoxarifado fora do cadastro; Classificar abre frmCadMaterial preenchido; salvo, sai da lista.</summary>
+    ''' <summary>Materiais do almoxarifado fora do cadastro; Classificar abre frmCadMaterial preenchido; salvo, sai da lista.</summary>
     <Fact> Public Sub ImportarMatAlmox_ClassificaERecarregaLista()
         Entrar()
         Dim f = Global.vida.My.MyProject.Forms.frmImportarMatAlmox
@@ -165,7 +165,7 @@ Public Class AuxiliaresTests
         f.Close()
     End Sub
 
-    ''' <summary>J41: os custos da ODC de mesmo código vão para a ordem do modelo atual, uma vez só.</summary>
+    ''' <summary>Os custos da ODC de mesmo código vão para a ordem do modelo atual, uma vez só.</summary>
     <Fact> Public Sub ImportarCustosODC_CopiaParaOrdemUmaVez()
         Entrar()
         Sql("INSERT INTO cad_ordem (id_ordem, id_tipo_ordem, cod_tipo_ordem, cod_ordem, sub_ordem, descricao, modelo_ordem, cod_conta) VALUES (60, 1, '10001', '40001', '0001', 'SUBESTAÇÃO NOVA', 'ODI', '1232.1.01')")
@@ -197,7 +197,7 @@ Public Class AuxiliaresTests
         Return File.ReadAllText(log)
     End Function
 
-    ''' <summary>J81: o arquivo de/para da empresa converte as contas das tabelas e o log registra o que faltou.</summary>
+    ''' <summary>O arquivo de/para da empresa converte as contas das tabelas e o log registra o que faltou.</summary>
     <Fact> Public Sub DePara2015_ConverteContasEGravaLog()
         Entrar()
         Dim inicio As Date = Now
@@ -223,7 +223,7 @@ Public Class AuxiliaresTests
         End Try
     End Sub
 
-    ''' <summary>J81: sem o arquivo da empresa, avisa e registra no log.</summary>
+    ''' <summary>Sem o arquivo da empresa, avisa e registra no log.</summary>
     <Fact> Public Sub DePara2015_SemArquivo_Avisa()
         Entrar("sul")
         Dim inicio As Date = Now
@@ -235,7 +235,7 @@ Public Class AuxiliaresTests
         Assert.Contains("Arquivo \ctbdp\dp_sul_2015.dat não encontrado", UltimoLog(inicio))
     End Sub
 
-    ''' <summary>J90: temp_rel_custos_unitizacao refeita; com vários tipos de UC, cada custo é rateado pelo total CA de cada tipo.</summary>
+    ''' <summary>Temp_rel_custos_unitizacao refeita; com vários tipos de UC, cada custo é rateado pelo total CA de cada tipo.</summary>
     <Fact> Public Sub Form1_RateiaCustosEntreTiposDeUC()
         Entrar("sul")
         Sql("INSERT INTO cad_material_unitizado (cod_ordem, sub_ordem, tipo_uc, valor_uc, valor_com, valor_ca, data_imobilizacao, id_tipo_instalacao, titulo, conta_debito) VALUES " &

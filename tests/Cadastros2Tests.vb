@@ -1,5 +1,5 @@
 ''' <summary>
-''' J11 Classificação, J18 Tipos de Ordens, J22 Materiais, J23 Contabilização e J25/J26 Conta
+''' Classificação, Tipos de Ordens, Materiais, Contabilização e Conta
 ''' Contábil: Novo, Salvar (inclusão e alteração), campo obrigatório, Pesquisar, Excluir e as
 ''' consultas de cada tela, pelos botões, como o usuário faz.
 ''' </summary>
@@ -9,7 +9,7 @@ Public Class Cadastros2Tests
         Return Mensagens.Any(Function(m) m.Contains(pTexto))
     End Function
 
-    ''' <summary>J11: ordem escolhida, conta marcada e salva; a ODI nova traz os custos da ODC; pesquisa, desmarca e exclui.</summary>
+    ''' <summary>Ordem escolhida, conta marcada e salva; a ODI nova traz os custos da ODC; pesquisa, desmarca e exclui.</summary>
     <Fact> Public Sub Classificacao_SalvaPesquisaAlteraExclui()
         Entrar()
         Sql("INSERT INTO lan_custo (cod_ordem, sub_ordem, cod_tipo_custo, data, valor, num_doc, compl_hp, modelo_ordem) " & _
@@ -50,7 +50,7 @@ Public Class Cadastros2Tests
         f.Close()
     End Sub
 
-    ''' <summary>J18: tipo de ordem incluído com a conta escolhida, achado, alterado e excluído.</summary>
+    ''' <summary>Tipo de ordem incluído com a conta escolhida, achado, alterado e excluído.</summary>
     <Fact> Public Sub TipoOrdem_SalvaPesquisaAlteraExclui()
         Entrar()
         Dim f As frmCadTipoOrdem = Global.vida.My.MyProject.Forms.frmCadTipoOrdem
@@ -83,7 +83,7 @@ Public Class Cadastros2Tests
         f.Close()
     End Sub
 
-    ''' <summary>J18: código+conta+modelo repetido e conta fora de cad_conta (do modelo) são recusados.</summary>
+    ''' <summary>Código+conta+modelo repetido e conta fora de cad_conta (do modelo) são recusados.</summary>
     <Fact> Public Sub TipoOrdem_RecusaRepetidoEContaInvalida()
         Entrar()
         Dim f As frmCadTipoOrdem = Global.vida.My.MyProject.Forms.frmCadTipoOrdem
@@ -101,7 +101,7 @@ Public Class Cadastros2Tests
         f.Close()
     End Sub
 
-    ''' <summary>J22: material com tipo de UC, bem, atributo e UAR escolhidos nas consultas; achado, alterado e excluído.</summary>
+    ''' <summary>Material com tipo de UC, bem, atributo e UAR escolhidos nas consultas; achado, alterado e excluído.</summary>
     <Fact> Public Sub Material_SalvaPesquisaAlteraExclui()
         Entrar()
         Dim f As frmCadMaterial = Global.vida.My.MyProject.Forms.frmCadMaterial
@@ -145,7 +145,7 @@ Public Class Cadastros2Tests
         f.Close()
     End Sub
 
-    ''' <summary>J22: código já cadastrado como UC é recusado; Enter no código traz o material desse código.</summary>
+    ''' <summary>Código já cadastrado como UC é recusado; Enter no código traz o material desse código.</summary>
     <Fact> Public Sub Material_RecusaRepetido_EnterNoCodigoBusca()
         Entrar()
         Dim f As frmCadMaterial = Global.vida.My.MyProject.Forms.frmCadMaterial
@@ -168,7 +168,7 @@ Public Class Cadastros2Tests
         f.Close()
     End Sub
 
-    ''' <summary>J23: tipo de ordem, tipo de custo e HP escolhidos, contas filtradas e marcadas D/C; achada, alterada e excluída.</summary>
+    ''' <summary>Tipo de ordem, tipo de custo e HP escolhidos, contas filtradas e marcadas D/C; achada, alterada e excluída.</summary>
     <Fact> Public Sub Contabilizacao_SalvaPesquisaAlteraExclui()
         Entrar()
         Dim f As frmCadContabilizacao = Global.vida.My.MyProject.Forms.frmCadContabilizacao
@@ -217,7 +217,7 @@ Public Class Cadastros2Tests
     End Sub
 
     ''' <summary>
-    ''' J23: a mesma ordem, tipo de custo e HP é recusada; sem integração contábil o filtro lê o plano
+    ''' A mesma ordem, tipo de custo e HP é recusada; sem integração contábil o filtro lê o plano
     ''' local; desmarcar uma conta não a põe na outra lista.
     ''' </summary>
     <Fact> Public Sub Contabilizacao_RecusaRepetido_FiltroLocal_Desmarcar()
@@ -246,7 +246,7 @@ Public Class Cadastros2Tests
         f.Close()
     End Sub
 
-    ''' <summary>J25/J26: conta do plano incluída (ativa), achada, alterada e excluída.</summary>
+    ''' <summary>Conta do plano incluída (ativa), achada, alterada e excluída.</summary>
     <Fact> Public Sub ContaContabil_SalvaPesquisaAlteraExclui()
         Entrar()
         Dim f As frmCadContaContabil = Global.vida.My.MyProject.Forms.frmCadContaContabil

@@ -1,5 +1,5 @@
 ''' <summary>
-''' J13-J17, J19, J20: os cadastros simples do menu Cadastros. Cada tela pelos botões, como o usuário:
+''' Os cadastros simples do menu Cadastros. Cada tela pelos botões, como o usuário:
 ''' Salvar inclui, Pesquisar acha e preenche, Salvar altera, Novo limpa, Excluir apaga; e as regras.
 ''' </summary>
 Public Class CadastrosTests
@@ -60,42 +60,42 @@ Public Class CadastrosTests
         f.Close()
     End Sub
 
-    ''' <summary>J13 Histórico Padrão (pesquisa simples).</summary>
+    ''' <summary>Histórico Padrão (pesquisa simples).</summary>
     <Fact> Public Sub HistoricoPadrao_IncluiAchaAlteraExclui()
         Entrar()
         Dim f As frmCadHP = Global.vida.My.MyProject.Forms.frmCadHP
         UsarCadastro(f, f.btNovo, f.btSalvar, f.btPesquisar, f.btExcluir, f.txtId_hp, f.txtDescricao, "cad_hp")
     End Sub
 
-    ''' <summary>J14 Itens Orçamentários (pesquisa simples).</summary>
+    ''' <summary>Itens Orçamentários (pesquisa simples).</summary>
     <Fact> Public Sub ItemOrcamentario_IncluiAchaAlteraExclui()
         Entrar()
         Dim f As frmCadItemOrc = Global.vida.My.MyProject.Forms.frmCadItemOrc
         UsarCadastro(f, f.btNovo, f.btSalvar, f.btPesquisar, f.btExcluir, f.txtId_item_orc, f.txtDescricao, "cad_item_orc")
     End Sub
 
-    ''' <summary>J15 Natureza de Custos (frmCadPesquisa).</summary>
+    ''' <summary>Natureza de Custos (frmCadPesquisa).</summary>
     <Fact> Public Sub NaturezaCusto_IncluiAchaAlteraExclui()
         Entrar()
         Dim f As frmCadNatCusto = Global.vida.My.MyProject.Forms.frmCadNatCusto
         UsarCadastro(f, f.btNovo, f.btSalvar, f.btPesquisar, f.btExcluir, f.txtId_nat_custo, f.txtDescricao, "cad_nat_custo")
     End Sub
 
-    ''' <summary>J16 Programas (frmCadPesquisa).</summary>
+    ''' <summary>Programas (frmCadPesquisa).</summary>
     <Fact> Public Sub Programa_IncluiAchaAlteraExclui()
         Entrar()
         Dim f As frmCadPrograma = Global.vida.My.MyProject.Forms.frmCadPrograma
         UsarCadastro(f, f.btNovo, f.btSalvar, f.btPesquisar, f.btExcluir, f.txtId_programa, f.txtDescricao, "cad_programa")
     End Sub
 
-    ''' <summary>J17 Contratos (pesquisa simples).</summary>
+    ''' <summary>Contratos (pesquisa simples).</summary>
     <Fact> Public Sub Contrato_IncluiAchaAlteraExclui()
         Entrar()
         Dim f As frmCadContrato = Global.vida.My.MyProject.Forms.frmCadContrato
         UsarCadastro(f, f.btNovo, f.btSalvar, f.btPesquisar, f.btExcluir, f.txtId_contrato, f.txtDescricao, "cad_contrato")
     End Sub
 
-    ''' <summary>J19 Setores (frmCadPesquisa), com a sigla.</summary>
+    ''' <summary>Setores (frmCadPesquisa), com a sigla.</summary>
     <Fact> Public Sub Setor_IncluiAchaAlteraExclui()
         Entrar()
         Dim f As frmCadSetor = Global.vida.My.MyProject.Forms.frmCadSetor
@@ -104,7 +104,7 @@ Public Class CadastrosTests
         Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM cad_setor WHERE sigla = 'TST'")))
     End Sub
 
-    ''' <summary>J20 Consórcios (pesquisa simples), com sigla, CNPJ e percentual.</summary>
+    ''' <summary>Consórcios (pesquisa simples), com sigla, CNPJ e percentual.</summary>
     <Fact> Public Sub Consorcio_IncluiAchaAlteraExclui()
         Entrar()
         Dim f As frmCadConsorcio = Global.vida.My.MyProject.Forms.frmCadConsorcio
@@ -137,7 +137,7 @@ Public Class CadastrosTests
         f.Close()
     End Sub
 
-    ''' <summary>J20: CNPJ com dígito errado é recusado; percentual acima de 100 vira 100,00 ao sair do campo.</summary>
+    ''' <summary>CNPJ com dígito errado é recusado; percentual acima de 100 vira 100,00 ao sair do campo.</summary>
     <Fact> Public Sub Consorcio_CnpjInvalido_Recusa_PercentualLimitadoA100()
         Entrar()
         Dim f As frmCadConsorcio = Global.vida.My.MyProject.Forms.frmCadConsorcio

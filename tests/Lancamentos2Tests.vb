@@ -1,5 +1,5 @@
-' Lançamentos: materiais aplicados/retirados e devolução (J28/J29), encerramentos mensais ODI e
-' ODA (J33, J35), rateio da administração central (J36) e JOA (J37), no mês contábil 12/2026.
+' Lançamentos: materiais aplicados/retirados e devolução, encerramentos mensais ODI e
+' ODA, rateio da administração central e JOA, no mês contábil 12/2026.
 Public Class Lancamentos2Tests
 
     ''' <summary>
@@ -22,7 +22,7 @@ Public Class Lancamentos2Tests
         Return Application.OpenForms.OfType(Of frmMaterialDev)().Single()
     End Function
 
-    ''' <summary>J28/J29: devolver 4 do saldo 7 acrescenta a linha "Devolvido" e o saldo fica 3.</summary>
+    ''' <summary>Devolver 4 do saldo 7 acrescenta a linha "Devolvido" e o saldo fica 3.</summary>
     <Fact> Public Sub Material_DevolucaoValida_AcrescentaDevolvidoERefazSaldo()
         Entrar()
         Dim f = AbrirMateriais(1, "0001")
@@ -56,7 +56,7 @@ Public Class Lancamentos2Tests
         Return dtg.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToList()
     End Function
 
-    ''' <summary>J33: obra com ACOC no mês e saldo 800 recebe a unitização (tipo 12) e suas partidas.</summary>
+    ''' <summary>Obra com ACOC no mês e saldo 800 recebe a unitização (tipo 12) e suas partidas.</summary>
     <Fact> Public Sub EncerramentoODI_ObraComAcoc_LancaUnitizacao()
         Entrar()
         Sql("UPDATE material SET tipo_uc = '295' WHERE COALESCE(tipo_uc, '') = ''")
@@ -74,7 +74,7 @@ Public Class Lancamentos2Tests
         Assert.True(f.IsDisposed)
     End Sub
 
-    ''' <summary>J33: material sem tipo de UC impede o encerramento; Classificar o leva ao frmCadMaterial e, salvo, sai da lista.</summary>
+    ''' <summary>Material sem tipo de UC impede o encerramento; Classificar o leva ao frmCadMaterial e, salvo, sai da lista.</summary>
     <Fact> Public Sub EncerramentoODI_MaterialNaoClassificado_ImpedeEClassificaPeloCadastro()
         Entrar()
         Sql("INSERT INTO material (id_auxiliar, id, uc, descricao, unidade) VALUES (50, 30030, 0, 'ARRUELA', 'PC')")
@@ -112,7 +112,7 @@ Public Class Lancamentos2Tests
     End Function
 
     ''' <summary>
-    ''' J35: ordem ODA com ACOC no mês e créditos maiores que débitos recebe lucro (tipo 11) e suas
+    ''' Ordem ODA com ACOC no mês e créditos maiores que débitos recebe lucro (tipo 11) e suas
     ''' partidas; uma nova execução apaga o lançamento automático do mês antes de apurar, e o saldo
     ''' devedor vira perda (tipo 12).
     ''' </summary>
@@ -135,7 +135,7 @@ Public Class Lancamentos2Tests
         Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM lan_custo WHERE cod_ordem = '30001' AND cod_tipo_custo NOT IN (1, 3)")))
     End Sub
 
-    ''' <summary>J36: base de 800 (mão de obra da ordem classificada), despesas 1.000 e unidades 200: rateio de 80 repartido 60/40.</summary>
+    ''' <summary>Base de 800 (mão de obra da ordem classificada), despesas 1.000 e unidades 200: rateio de 80 repartido 60/40.</summary>
     <Fact> Public Sub Rateio_VisualizarEProcessar_LancaParteDaOrdem()
         Entrar()
         Dim f = Global.vida.My.MyProject.Forms.frmLanRateio
@@ -173,7 +173,7 @@ Public Class Lancamentos2Tests
     End Sub
 
     ''' <summary>
-    ''' J37: ordem 9 (tipo de ordem 1) com 2.300 de débitos em dois custos recebe um JOA (tipo 8) de
+    ''' Ordem 9 (tipo de ordem 1) com 2.300 de débitos em dois custos recebe um JOA (tipo 8) de
     ''' 2.300 × (1,06^(1/12) − 1), com as partidas da contabilização do tipo 8.
     ''' </summary>
     <Fact> Public Sub Joa_Processar_LancaJurosDaOrdemComPartidas()
@@ -190,7 +190,7 @@ Public Class Lancamentos2Tests
         Assert.Equal("1232.1.01.01.003 D|2402.7.02 C", Valor("SELECT GROUP_CONCAT(conta, ' ', tipo ORDER BY tipo DESC SEPARATOR '|') FROM lan_contabil WHERE id_custo = " & id))
     End Sub
 
-    ''' <summary>J37: no JOA de 01/2027 entram os custos até o fim do mês, também os de meses maiores do ano anterior.</summary>
+    ''' <summary>No JOA de 01/2027 entram os custos até o fim do mês, também os de meses maiores do ano anterior.</summary>
     <Fact> Public Sub Joa_MesContabilJaneiro_SomaCustosDoAnoAnterior()
         Entrar()
         setConfig("MES_CONTABIL", "String", "01")

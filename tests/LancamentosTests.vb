@@ -1,5 +1,5 @@
 ''' <summary>
-''' J30 Transferência de Custos, J31 Unitização Individual e J32 Baixa Individual, pelos botões das
+''' Transferência de Custos, Unitização Individual e Baixa Individual, pelos botões das
 ''' telas e pelas pesquisas, como o usuário; confere as linhas gravadas. Os testes criam uma obra
 ''' ODI 10001 (12/2026).
 ''' </summary>
@@ -20,9 +20,9 @@ Public Class LancamentosTests
             "(" & strId & ", 1, '10001', '" & pSubOrdem & "', '1232.1.01', 3, '2026-12-10', 800, 'ODI')")
     End Sub
 
-    ' ------------------------------------------------------------------ J30
+    ' ------------------------------------------------------------------ Transferência de Custos
 
-    ''' <summary>J30: o custo achado na pesquisa passa para a ordem 10002/0001 (id 2) na data informada.</summary>
+    ''' <summary>O custo achado na pesquisa passa para a ordem 10002/0001 (id 2) na data informada.</summary>
     <Fact> Public Sub Transferencia_CustoAchado_VaiParaOutraOrdemEData()
         Entrar()
         NovaObra("0030")
@@ -56,7 +56,7 @@ Public Class LancamentosTests
         f.Close()
     End Sub
 
-    ' ------------------------------------------------------------------ J31
+    ' ------------------------------------------------------------------ Unitização Individual
 
     ''' <summary>Preenche o bem da obra: ordem, UC, bem, atributo e UAR pelas pesquisas; valores e documento.</summary>
     Private Shared Sub PreencherUnitizacao(ByVal f As frmUnitizacaoIndividual, ByVal pSubOrdem As String)
@@ -80,7 +80,7 @@ Public Class LancamentosTests
     End Sub
 
     ''' <summary>
-    ''' J31: o bem (300,00) e, como sua segunda UAR, outra de 100,00 gravam as sequências 1 e 2; o
+    ''' O bem (300,00) e, como sua segunda UAR, outra de 100,00 gravam as sequências 1 e 2; o
     ''' principal fica com 300 - 100, os valores de UC e CA são rateados pelos custos da obra (300/2300
     ''' de 1500 e de 800) e a transferência (tipo 12) de 300,00 é lançada com as partidas da
     ''' contabilização. Achado e salvo de novo, o bem continua o principal da sua segunda UAR (não o
@@ -156,7 +156,7 @@ Public Class LancamentosTests
         f.Close()
     End Sub
 
-    ' ------------------------------------------------------------------ J32
+    ' ------------------------------------------------------------------ Baixa Individual
 
     ''' <summary>Preenche a baixa: bem do imob pela frmLocalizarImob, ordem 10001/0001 pela pesquisa, UC e bem digitados.</summary>
     Private Shared Function AbrirBaixa(ByVal pPatrimonio As String) As frmBaixaIndividual
@@ -176,7 +176,7 @@ Public Class LancamentosTests
         Return f
     End Function
 
-    ''' <summary>J31: Atualizar UAR copia as UARs do banco do imob e a sessão segue utilizável.</summary>
+    ''' <summary>Atualizar UAR copia as UARs do banco do imob e a sessão segue utilizável.</summary>
     <Fact> Public Sub Unitizacao_AtualizarUAR_CopiaDoImob()
         Entrar()
         Dim f = Global.vida.My.MyProject.Forms.frmUnitizacaoIndividual
@@ -188,7 +188,7 @@ Public Class LancamentosTests
     End Sub
 
     ''' <summary>
-    ''' J32: a baixa do bem escolhido no imob é gravada, achada na pesquisa, salva de novo (guarda o
+    ''' A baixa do bem escolhido no imob é gravada, achada na pesquisa, salva de novo (guarda o
     ''' registro do imob que tinha) e excluída.
     ''' </summary>
     <Fact> Public Sub Baixa_BemDoImob_GravaAchaEExclui()

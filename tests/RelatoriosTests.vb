@@ -1,4 +1,4 @@
-' Relatórios (J48-J71, J87): cada teste grava os seus dados (ordens 9000x, conta 9232.1.01, ano
+' Relatórios: cada teste grava os seus dados (ordens 9000x, conta 9232.1.01, ano
 ' 2031), imprime pela tela e confere as linhas e os parâmetros entregues ao relatório.
 Imports CrystalDecisions.CrystalReports.Engine
 
@@ -42,7 +42,7 @@ Public Class RelatoriosTests
         Return rpt
     End Function
 
-    ''' <summary>J48: os dois modelos do espelho, com a totalização por tipo de trabalho e de obra.</summary>
+    ''' <summary>Os dois modelos do espelho, com a totalização por tipo de trabalho e de obra.</summary>
     <Fact> Public Sub EspelhoOrdem_DoisModelos_ComTotalizacao()
         Entrar()
         Base()
@@ -66,7 +66,7 @@ Public Class RelatoriosTests
         Next
     End Sub
 
-    ''' <summary>J49: o tipo de UC escolhido na pesquisa filtra os materiais.</summary>
+    ''' <summary>O tipo de UC escolhido na pesquisa filtra os materiais.</summary>
     <Fact> Public Sub Materiais_FiltroPorUCDaPesquisa()
         Entrar()
         Sql("INSERT INTO material (id, uc, descricao, unidade, forma_cadast, tipo_uc) VALUES (90001, 1, 'POSTE DE TESTE', 'PC', 'I', '345')")
@@ -83,7 +83,7 @@ Public Class RelatoriosTests
         f.Close()
     End Sub
 
-    ''' <summary>J55: custos por tipo da ordem unitizada no mês; a ordem escolhida na pesquisa filtra.</summary>
+    ''' <summary>Custos por tipo da ordem unitizada no mês; a ordem escolhida na pesquisa filtra.</summary>
     <Fact> Public Sub CustoRP132_OrdemDaPesquisaFiltra()
         Entrar()
         Base()
@@ -107,7 +107,7 @@ Public Class RelatoriosTests
         f.Close()
     End Sub
 
-    ''' <summary>J57: totais por tipo de custo no mês; o saldo atual é o anterior da conta (débitos - créditos antes do período) mais o mês.</summary>
+    ''' <summary>Totais por tipo de custo no mês; o saldo atual é o anterior da conta (débitos - créditos antes do período) mais o mês.</summary>
     <Fact> Public Sub ResumoAnualPorConta_SaldoAnteriorDaConta()
         Entrar()
         Base()
@@ -128,7 +128,7 @@ Public Class RelatoriosTests
         f.Close()
     End Sub
 
-    ''' <summary>J58: lançamentos da ordem no período, com tipo de custo e HP descritos.</summary>
+    ''' <summary>Lançamentos da ordem no período, com tipo de custo e HP descritos.</summary>
     <Fact> Public Sub ConferenciaCusto_LancamentosDaOrdem()
         Entrar()
         Base()
@@ -161,7 +161,7 @@ Public Class RelatoriosTests
         f.Close()
     End Sub
 
-    ''' <summary>J59: razão da conta com saldo acumulado a partir do saldo anterior.</summary>
+    ''' <summary>Razão da conta com saldo acumulado a partir do saldo anterior.</summary>
     <Fact> Public Sub RazaoPorConta_SaldoAcumulado()
         Entrar()
         Base()
@@ -182,7 +182,7 @@ Public Class RelatoriosTests
         f.Close()
     End Sub
 
-    ''' <summary>J61: adições e baixas do mês (as duas entradas do menu), filtradas pelo material da pesquisa simples.</summary>
+    ''' <summary>Adições e baixas do mês (as duas entradas do menu), filtradas pelo material da pesquisa simples.</summary>
     <Fact> Public Sub AdicoesEBaixasPorOrdem_MaterialDaPesquisa()
         Entrar()
         Sql("INSERT INTO material (id, uc, descricao, unidade, forma_cadast, tipo_uc) VALUES (90002, 1, 'TRANSFORMADOR DE TESTE', 'PC', 'M', '565')")
@@ -205,7 +205,7 @@ Public Class RelatoriosTests
     End Sub
 
     ''' <summary>
-    ''' J62: Conferência de Saldos Mensal (com resumo: o mês escolhido fecha a janela das datas, não
+    ''' Conferência de Saldos Mensal (com resumo: o mês escolhido fecha a janela das datas, não
     ''' o seletor final escondido) e por Período.
     ''' </summary>
     <Fact> Public Sub BalanceteMensal_MensalEPorPeriodo()
@@ -231,7 +231,7 @@ Public Class RelatoriosTests
         Next
     End Sub
 
-    ''' <summary>J63: movimentação por tipo de custo, no modelo geral e no da ODC.</summary>
+    ''' <summary>Movimentação por tipo de custo, no modelo geral e no da ODC.</summary>
     <Fact> Public Sub Movimentacao_DoisModelos()
         Entrar()
         Base()
@@ -257,7 +257,7 @@ Public Class RelatoriosTests
         Next
     End Sub
 
-    ''' <summary>J65: partidas contábeis dos lançamentos do período.</summary>
+    ''' <summary>Partidas contábeis dos lançamentos do período.</summary>
     <Fact> Public Sub SlipContabil_Partidas()
         Entrar()
         Base()
@@ -275,7 +275,7 @@ Public Class RelatoriosTests
         f.Close()
     End Sub
 
-    ''' <summary>J66: os históricos vão para o exemplo na ordem escolhida (descrição, decrescente); Fechar fecha.</summary>
+    ''' <summary>Os históricos vão para o exemplo na ordem escolhida (descrição, decrescente); Fechar fecha.</summary>
     <Fact> Public Sub RelHP_HistoricosNaOrdemEscolhida()
         Entrar()
         Dim f = Global.vida.My.MyProject.Forms.frmRelHP
@@ -289,7 +289,7 @@ Public Class RelatoriosTests
         Assert.False(f.Visible)
     End Sub
 
-    ''' <summary>J67/J68: setor escolhido na pesquisa; os dois relatórios usam relSetor.</summary>
+    ''' <summary>Setor escolhido na pesquisa; os dois relatórios usam relSetor.</summary>
     <Fact> Public Sub RelSetorEUsuario_SetorDaPesquisa()
         Entrar()
         Sql("INSERT INTO cad_setor (id_setor, descricao, sigla) VALUES (91, 'SETOR DE TESTE', 'TST')")
@@ -317,7 +317,7 @@ Public Class RelatoriosTests
         usuario.Close()
     End Sub
 
-    ''' <summary>J69/J70/J71: todas as naturezas de custo e tipos de ordem com a descrição da conta; Fechar fecha as telas.</summary>
+    ''' <summary>Todas as naturezas de custo e tipos de ordem com a descrição da conta; Fechar fecha as telas.</summary>
     <Fact> Public Sub RelNatCustoETipoOrdem()
         Entrar()
         Base()
@@ -345,7 +345,7 @@ Public Class RelatoriosTests
     End Sub
 
     ''' <summary>
-    ''' J10/J87: na tela do ACOC, ordem desconhecida é avisada; a ordem digitada imprime o aviso com
+    ''' Na tela do ACOC, ordem desconhecida é avisada; a ordem digitada imprime o aviso com
     ''' data de energização, conta e assinaturas.
     ''' </summary>
     <Fact> Public Sub ImprimirAcoc_DadosDaOrdem()

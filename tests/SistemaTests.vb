@@ -1,6 +1,6 @@
 Public Class SistemaTests
 
-    ''' <summary>J1-J3: entrar com a senha certa abre a escolha de empresa e modelo e depois a janela principal.</summary>
+    ''' <summary>Entrar com a senha certa abre a escolha de empresa e modelo e depois a janela principal.</summary>
     <Fact> Public Sub Entrar_EscolheEmpresaEModelo_AbreJanelaPrincipal()
         Entrar()
         Sql("UPDATE vida_sul.empresa SET logotipo = NULL")
@@ -65,9 +65,9 @@ Public Class SistemaTests
     End Sub
 
     ''' <summary>
-    ''' J6: Contas de usuários pelo menu: Salvar inclui com as empresas marcadas, Procurar acha pelo
+    ''' Contas de usuários pelo menu: Salvar inclui com as empresas marcadas, Procurar acha pelo
     ''' frmCadPesquisa, Salvar altera (sem tornar o usuário administrador), Excluir apaga. O usuário
-    ''' gravado entra, mas só na empresa marcada (J3: checagem em nss.usuarios_empresas).
+    ''' gravado entra, mas só na empresa marcada (checagem em nss.usuarios_empresas).
     ''' </summary>
     <Fact> Public Sub ContasDeUsuarios_IncluiAchaAlteraExclui_EUsuarioEntraSoNaEmpresaMarcada()
         Entrar()
@@ -124,7 +124,7 @@ Public Class SistemaTests
         Assert.Null(Valor("SELECT id FROM nss.usuarios WHERE id = " & id))
     End Sub
 
-    ''' <summary>J6: senha diferente da confirmação e login já existente são recusados sem gravar.</summary>
+    ''' <summary>Senha diferente da confirmação e login já existente são recusados sem gravar.</summary>
     <Fact> Public Sub ContasDeUsuarios_SenhaDiferenteELoginRepetido_Recusa()
         Entrar()
         Dim u As New frmCadastroUsuarios
@@ -144,7 +144,7 @@ Public Class SistemaTests
         Assert.Equal(1L, CLng(Valor("SELECT COUNT(*) FROM nss.usuarios")))
     End Sub
 
-    ''' <summary>J4: perfil com linhas em nss.permissao_menu_det: o item desabilitado some, o habilitado fica.</summary>
+    ''' <summary>Perfil com linhas em nss.permissao_menu_det: o item desabilitado some, o habilitado fica.</summary>
     <Fact> Public Sub PermissoesDeMenu_PerfilEscondeEHabilitaItens()
         Entrar()
         Sql("INSERT INTO nss.usuarios (id, nome, login, senha, perfil_menu) VALUES (40, 'Consulta', 'consulta', '" & Crypt("c") & "', 2)")
@@ -159,7 +159,7 @@ Public Class SistemaTests
         p.Close()
     End Sub
 
-    ''' <summary>J8: Selecionar Ordem troca o modelo, a barra de status e os itens de menu do modelo.</summary>
+    ''' <summary>Selecionar Ordem troca o modelo, a barra de status e os itens de menu do modelo.</summary>
     <Fact> Public Sub SelecionarOrdem_TrocaModeloBarraEMenus()
         Entrar()
         Dim p = AbrirPrincipal("admin", "admin")
@@ -177,7 +177,7 @@ Public Class SistemaTests
         p.Close()
     End Sub
 
-    ''' <summary>J75 e J74: Trocar Empresa fecha a janela e entra, sem login, na outra empresa; Trocar Usuário volta ao login.</summary>
+    ''' <summary>Trocar Empresa fecha a janela e entra, sem login, na outra empresa; Trocar Usuário volta ao login.</summary>
     <Fact> Public Sub TrocarEmpresaETrocarUsuario()
         Entrar()
         Dim p = AbrirPrincipal("admin", "admin", 0)
@@ -210,7 +210,7 @@ Public Class SistemaTests
     End Sub
 
     ''' <summary>
-    ''' J82 e a etapa de versão na abertura: versão gravada mais velha reescreve nss.menu_sistema e
+    ''' E a etapa de versão na abertura: versão gravada mais velha reescreve nss.menu_sistema e
     ''' grava a versão; "Atualizar Estrutura Padrão dos Menus" a reescreve a partir da árvore de menus.
     ''' </summary>
     <Fact> Public Sub EstruturaDosMenus_GravadaNaAberturaENoMenu()
@@ -232,7 +232,7 @@ Public Class SistemaTests
     End Sub
 
     ''' <summary>
-    ''' J5/J77/J86: o resultado da verificação (pasta de atualização do AutoUpdate) chega ao timer da
+    ''' O resultado da verificação (pasta de atualização do AutoUpdate) chega ao timer da
     ''' janela principal: "N" pedido pelo menu avisa que está atualizado; "S" pergunta ao admin (Não
     ''' deixa como está) e, para outro usuário, atualiza direto (nada a copiar).
     ''' </summary>
@@ -270,7 +270,7 @@ Public Class SistemaTests
         End Try
     End Sub
 
-    ''' <summary>J76: Gerar Arquivo para Atualização escreve update.dat (arquivo|tamanho|md5) e version.dat na pasta do programa.</summary>
+    ''' <summary>Gerar Arquivo para Atualização escreve update.dat (arquivo|tamanho|md5) e version.dat na pasta do programa.</summary>
     <Fact> Public Sub GerarArquivoParaAtualizacao_EscreveUpdateDatEVersionDat()
         Entrar()
         Dim p = AbrirPrincipal("admin", "admin")
@@ -288,7 +288,7 @@ Public Class SistemaTests
         End Try
     End Sub
 
-    ''' <summary>J78: Solicitar Suporte inicia teamviewer/TeamViewer.exe (o substituto) a partir da pasta atual.</summary>
+    ''' <summary>Solicitar Suporte inicia teamviewer/TeamViewer.exe (o substituto) a partir da pasta atual.</summary>
     <Fact> Public Sub SolicitarSuporte_IniciaTeamViewer()
         Entrar()
         Dim p = AbrirPrincipal("admin", "admin")
@@ -311,7 +311,7 @@ Public Class SistemaTests
         End Try
     End Sub
 
-    ''' <summary>J85: Manutenções gera update.dat a partir do .vbproj e guarda as pastas no registro, relidas ao abrir.</summary>
+    ''' <summary>Manutenções gera update.dat a partir do .vbproj e guarda as pastas no registro, relidas ao abrir.</summary>
     <Fact> Public Sub Manutencoes_GeraUpdateDatEGuardaPastas()
         Entrar()
         Dim p = AbrirPrincipal("admin", "admin")
