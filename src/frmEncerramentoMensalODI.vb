@@ -1,368 +1,176 @@
-Imports excel = Microsoft.Office.Interop.Excel
-Imports vb = Microsoft.VisualBasic
-Imports System.Collections.Generic
-Imports System.Data.OleDb
-
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmEncerramentoMensalODI
     Inherits System.Windows.Forms.Form
 
+#Region "Private Methods"
+    Private Sub lvMaterial_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dtgProdutos.MouseDoubleClick
+        ClassificarMaterial()
+    End Sub
+
+    Private Sub ClassificarMaterial()
+        frmCadMaterial.Show(Me)
+        frmCadMaterial.quem_chama = "frmEncerramentoMensal"
+        ' Finds the id_auxiliar column by name, so column order doesn't matter, then loads the
+        ' material whose id is in the current row.
+        frmCadMaterial.BuscaDados(CInt(dtgProdutos.Item(dtgProdutos.Columns("id_auxiliar").Index, dtgProdutos.CurrentRow.Index).Value))
+    End Sub
+#End Region
+    Private Sub btClassificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btClassificar.Click
+        ' Classifies only when at least one grid row is selected.
+        If dtgProdutos.SelectedRows.Count > 0 Then
+            ClassificarMaterial()
+        End If
+    End Sub
+
+    Private Sub frmEncerramentoMensalODI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ListarMateriaisNaoClassificados()
+    End Sub
+
+    Private Sub btFechar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFechar.Click
+        Me.Close()
+    End Sub
+
     ''' <summary>
-    ''' These values are read once, when the form is constructed, so settings changed while the
-    ''' screen is open are not seen until it is reopened.
+    ''' KeyPreview está ligado: Esc fecha e Ctrl+U encerra, com o foco em qualquer controle.
     ''' </summary>
-    Dim mes_contabil As String = modPrincipal.getConfig("mes_contabil", "")
-    Dim ano_contabil As String = modPrincipal.getConfig("ano_contabil", "")
-    Dim banco_almox As String = modPrincipal.getConfig("integracao.bd.almox", "")
-    Dim calculo_unitizacao As String = modPrincipal.getConfig("calculo_unitizacao", "")
-    Dim imgOK As System.Drawing.Image = My.Resources.accept_mini
-    Dim imgErro As System.Drawing.Image = My.Resources.remove_mini
-    Dim erro_processamento As Boolean = False
+    Private Sub ExecutarKeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+        If e.KeyCode = Keys.Escape Then
+            Me.Close()
+        ElseIf e.Control And e.KeyCode = Keys.U Then
+            btEncerrar.PerformClick()
+        End If
+    End Sub
 
     ''' <summary>
-    ''' Field initializers run before this body, so they must not touch controls, which do not exist
-    ''' until InitializeComponent returns.
+    ''' Materiais sem tipo de UC, que o frmCadMaterial exige. Chamado também por ele depois de salvar.
     ''' </summary>
-    Public Sub New()
-        InitializeComponent()
+    Public Sub ListarMateriaisNaoClassificados()
+        Dim rec As New ADODB.Recordset
+        dtgProdutos.Rows.Clear()
+        If Consultar("SELECT id_auxiliar, id, descricao, unidade, uc FROM material WHERE COALESCE(tipo_uc, '') = '' ORDER BY id", rec, True, False) Then
+            While Not rec.EOF
+                ' uc 1 é unidade de cadastro (UC); os demais, componente menor (COM).
+                dtgProdutos.Rows.Add(rec("id_auxiliar").Value.ToString, rec("id").Value.ToString, rec("descricao").Value.ToString, rec("unidade").Value.ToString, IIf(rec("uc").Value.ToString = "1", "UC", "COM"))
+                rec.MoveNext()
+            End While
+        End If
+        If rec.State = 1 Then rec.Close()
     End Sub
 
-    'Form overrides dispose to clean up the component list.
-    <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        Try
-            ' InitializeComponent never assigns components, so this check keeps Dispose from
-            ' failing on Nothing.
-            If disposing AndAlso components IsNot Nothing Then
-                components.Dispose()
-            End If
-        Finally
-            ' Kept in Finally so the base form is disposed even if disposing the components
-            ' throws.
-            MyBase.Dispose(disposing)
-        End Try
+    Private Sub AtualizarAcao(ByVal Texto As String, ByVal Imagem As System.Drawing.Image)
+        dtgAcao.Rows.Add(Texto, Imagem)
+        dtgAcao.FirstDisplayedScrollingRowIndex = dtgAcao.Rows.Count - 1
+        dtgAcao.Refresh()
     End Sub
 
-    'Required by the Windows Form Designer
-    Private components As System.ComponentModel.IContainer
+    ''' <summary>
+    ''' Unitiza o saldo de cada obra do modelo com ACOC emitida no mês/ano contábil (tipo de custo 12),
+    ''' como o frmEncerramentoMensalODA faz com perdas e lucros. Os materiais precisam estar classificados.
+    ''' </summary>
+    Private Sub btEncerrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btEncerrar.Click
+        Dim rec As New ADODB.Recordset
 
-    'NOTE: The following procedure is required by the Windows Form Designer
-    'It can be modified using the Windows Form Designer.  
-    'Do not modify it using the code editor.
-    <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponent()
-        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmEncerramentoMensalODI))
-        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Dim DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Dim DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Dim DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Dim DataGridViewCellStyle10 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Me.gbxAcoes = New System.Windows.Forms.GroupBox()
-        Me.dtgAcao = New System.Windows.Forms.DataGridView()
-        Me.Column1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.Column2 = New System.Windows.Forms.DataGridViewImageColumn()
-        Me.tstPrincipalForm = New System.Windows.Forms.ToolStrip()
-        Me.btEncerrar = New System.Windows.Forms.ToolStripButton()
-        Me.menuSeparador1 = New System.Windows.Forms.ToolStripSeparator()
-        Me.btFechar = New System.Windows.Forms.ToolStripButton()
-        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
-        Me.dtgProdutos = New System.Windows.Forms.DataGridView()
-        Me.id_auxiliar = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.id_material = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.descricao = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.unidade = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.tipo = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.btClassificar = New System.Windows.Forms.Button()
-        Me.btnImprimir = New System.Windows.Forms.ToolStripButton()
-        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
-        Me.gbxAcoes.SuspendLayout()
-        CType(Me.dtgAcao, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.tstPrincipalForm.SuspendLayout()
-        Me.GroupBox1.SuspendLayout()
-        CType(Me.dtgProdutos, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.SuspendLayout()
-        '
-        'gbxAcoes
-        '
-        Me.gbxAcoes.Controls.Add(Me.dtgAcao)
-        Me.gbxAcoes.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.gbxAcoes.Location = New System.Drawing.Point(12, 57)
-        Me.gbxAcoes.Name = "gbxAcoes"
-        Me.gbxAcoes.Size = New System.Drawing.Size(404, 383)
-        Me.gbxAcoes.TabIndex = 11
-        Me.gbxAcoes.TabStop = False
-        Me.gbxAcoes.Text = "Avisos"
-        '
-        'dtgAcao
-        '
-        Me.dtgAcao.AllowUserToAddRows = False
-        Me.dtgAcao.AllowUserToDeleteRows = False
-        Me.dtgAcao.AllowUserToResizeRows = False
-        Me.dtgAcao.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
-            Or System.Windows.Forms.AnchorStyles.Left) _
-            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.dtgAcao.BackgroundColor = System.Drawing.SystemColors.Window
-        Me.dtgAcao.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.dtgAcao.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.None
-        Me.dtgAcao.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.None
-        DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.Control
-        DataGridViewCellStyle1.Font = New System.Drawing.Font("Tahoma", 8.25!)
-        DataGridViewCellStyle1.ForeColor = System.Drawing.SystemColors.WindowText
-        DataGridViewCellStyle1.SelectionBackColor = System.Drawing.SystemColors.Highlight
-        DataGridViewCellStyle1.SelectionForeColor = System.Drawing.SystemColors.HighlightText
-        Me.dtgAcao.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
-        Me.dtgAcao.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1, Me.Column2})
-        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
-        DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Window
-        DataGridViewCellStyle2.Font = New System.Drawing.Font("Tahoma", 8.25!)
-        DataGridViewCellStyle2.ForeColor = System.Drawing.SystemColors.ControlText
-        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
-        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
-        DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.dtgAcao.DefaultCellStyle = DataGridViewCellStyle2
-        Me.dtgAcao.GridColor = System.Drawing.SystemColors.Window
-        Me.dtgAcao.Location = New System.Drawing.Point(3, 19)
-        Me.dtgAcao.Margin = New System.Windows.Forms.Padding(0)
-        Me.dtgAcao.MultiSelect = False
-        Me.dtgAcao.Name = "dtgAcao"
-        Me.dtgAcao.ReadOnly = True
-        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
-        DataGridViewCellStyle3.BackColor = System.Drawing.SystemColors.Control
-        DataGridViewCellStyle3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        DataGridViewCellStyle3.ForeColor = System.Drawing.SystemColors.WindowText
-        DataGridViewCellStyle3.SelectionBackColor = System.Drawing.SystemColors.Highlight
-        DataGridViewCellStyle3.SelectionForeColor = System.Drawing.SystemColors.HighlightText
-        DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.dtgAcao.RowHeadersDefaultCellStyle = DataGridViewCellStyle3
-        Me.dtgAcao.RowHeadersVisible = False
-        DataGridViewCellStyle4.NullValue = Nothing
-        Me.dtgAcao.RowsDefaultCellStyle = DataGridViewCellStyle4
-        Me.dtgAcao.RowTemplate.DefaultCellStyle.Font = New System.Drawing.Font("Tahoma", 8.25!)
-        Me.dtgAcao.RowTemplate.DefaultCellStyle.Format = "N2"
-        Me.dtgAcao.RowTemplate.DefaultCellStyle.NullValue = "0"
-        Me.dtgAcao.RowTemplate.Height = 17
-        Me.dtgAcao.ScrollBars = System.Windows.Forms.ScrollBars.None
-        Me.dtgAcao.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.dtgAcao.Size = New System.Drawing.Size(395, 357)
-        Me.dtgAcao.StandardTab = True
-        Me.dtgAcao.TabIndex = 17
-        '
-        'Column1
-        '
-        Me.Column1.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
-        Me.Column1.HeaderText = "Ação"
-        Me.Column1.Name = "Column1"
-        Me.Column1.ReadOnly = True
-        '
-        'Column2
-        '
-        Me.Column2.HeaderText = ""
-        Me.Column2.Name = "Column2"
-        Me.Column2.ReadOnly = True
-        Me.Column2.Width = 20
-        '
-        'tstPrincipalForm
-        '
-        Me.tstPrincipalForm.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btEncerrar, Me.menuSeparador1, Me.btnImprimir, Me.ToolStripSeparator1, Me.btFechar})
-        Me.tstPrincipalForm.Location = New System.Drawing.Point(0, 0)
-        Me.tstPrincipalForm.Name = "tstPrincipalForm"
-        Me.tstPrincipalForm.Size = New System.Drawing.Size(881, 54)
-        Me.tstPrincipalForm.TabIndex = 12
-        Me.tstPrincipalForm.Text = "ToolStrip1"
-        '
-        'btEncerrar
-        '
-        Me.btEncerrar.Image = CType(resources.GetObject("btEncerrar.Image"), System.Drawing.Image)
-        Me.btEncerrar.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.btEncerrar.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.btEncerrar.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.btEncerrar.Name = "btEncerrar"
-        Me.btEncerrar.Size = New System.Drawing.Size(54, 51)
-        Me.btEncerrar.Text = "&Encerrar"
-        Me.btEncerrar.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.btEncerrar.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
-        '
-        'menuSeparador1
-        '
-        Me.menuSeparador1.Name = "menuSeparador1"
-        Me.menuSeparador1.Size = New System.Drawing.Size(6, 54)
-        '
-        'btFechar
-        '
-        Me.btFechar.Image = CType(resources.GetObject("btFechar.Image"), System.Drawing.Image)
-        Me.btFechar.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.btFechar.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.btFechar.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.btFechar.Name = "btFechar"
-        Me.btFechar.Size = New System.Drawing.Size(46, 51)
-        Me.btFechar.Text = "&Fechar"
-        Me.btFechar.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.btFechar.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
-        '
-        'GroupBox1
-        '
-        Me.GroupBox1.Controls.Add(Me.dtgProdutos)
-        Me.GroupBox1.Controls.Add(Me.btClassificar)
-        Me.GroupBox1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GroupBox1.Location = New System.Drawing.Point(422, 57)
-        Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(446, 383)
-        Me.GroupBox1.TabIndex = 13
-        Me.GroupBox1.TabStop = False
-        Me.GroupBox1.Text = "Materiais para serem classificados"
-        '
-        'dtgProdutos
-        '
-        Me.dtgProdutos.AllowUserToAddRows = False
-        Me.dtgProdutos.AllowUserToDeleteRows = False
-        Me.dtgProdutos.AllowUserToResizeRows = False
-        DataGridViewCellStyle5.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.dtgProdutos.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle5
-        Me.dtgProdutos.BackgroundColor = System.Drawing.SystemColors.Window
-        Me.dtgProdutos.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.dtgProdutos.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.None
-        Me.dtgProdutos.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.None
-        DataGridViewCellStyle6.BackColor = System.Drawing.SystemColors.Control
-        DataGridViewCellStyle6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        DataGridViewCellStyle6.ForeColor = System.Drawing.SystemColors.WindowText
-        DataGridViewCellStyle6.SelectionBackColor = System.Drawing.SystemColors.Highlight
-        DataGridViewCellStyle6.SelectionForeColor = System.Drawing.SystemColors.HighlightText
-        Me.dtgProdutos.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle6
-        Me.dtgProdutos.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.id_auxiliar, Me.id_material, Me.descricao, Me.unidade, Me.tipo})
-        Me.dtgProdutos.GridColor = System.Drawing.SystemColors.Window
-        Me.dtgProdutos.Location = New System.Drawing.Point(6, 19)
-        Me.dtgProdutos.Margin = New System.Windows.Forms.Padding(0)
-        Me.dtgProdutos.MultiSelect = False
-        Me.dtgProdutos.Name = "dtgProdutos"
-        Me.dtgProdutos.ReadOnly = True
-        Me.dtgProdutos.RowHeadersVisible = False
-        DataGridViewCellStyle7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        DataGridViewCellStyle7.NullValue = Nothing
-        Me.dtgProdutos.RowsDefaultCellStyle = DataGridViewCellStyle7
-        Me.dtgProdutos.RowTemplate.DefaultCellStyle.Font = New System.Drawing.Font("Tahoma", 8.25!)
-        Me.dtgProdutos.RowTemplate.DefaultCellStyle.Format = "N2"
-        Me.dtgProdutos.RowTemplate.DefaultCellStyle.NullValue = "0"
-        Me.dtgProdutos.RowTemplate.Height = 17
-        Me.dtgProdutos.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.dtgProdutos.Size = New System.Drawing.Size(434, 330)
-        Me.dtgProdutos.StandardTab = True
-        Me.dtgProdutos.TabIndex = 15
-        '
-        'id_auxiliar
-        '
-        Me.id_auxiliar.HeaderText = "id_auxiliar"
-        Me.id_auxiliar.Name = "id_auxiliar"
-        Me.id_auxiliar.ReadOnly = True
-        Me.id_auxiliar.Visible = False
-        '
-        'id_material
-        '
-        DataGridViewCellStyle8.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
-        Me.id_material.DefaultCellStyle = DataGridViewCellStyle8
-        Me.id_material.HeaderText = "Id"
-        Me.id_material.Name = "id_material"
-        Me.id_material.ReadOnly = True
-        Me.id_material.Width = 55
-        '
-        'descricao
-        '
-        Me.descricao.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
-        Me.descricao.HeaderText = "Descrição"
-        Me.descricao.Name = "descricao"
-        Me.descricao.ReadOnly = True
-        '
-        'unidade
-        '
-        DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
-        Me.unidade.DefaultCellStyle = DataGridViewCellStyle9
-        Me.unidade.HeaderText = "Und"
-        Me.unidade.Name = "unidade"
-        Me.unidade.ReadOnly = True
-        Me.unidade.Width = 40
-        '
-        'tipo
-        '
-        DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
-        Me.tipo.DefaultCellStyle = DataGridViewCellStyle10
-        Me.tipo.HeaderText = "Tipo"
-        Me.tipo.Name = "tipo"
-        Me.tipo.ReadOnly = True
-        Me.tipo.Width = 35
-        '
-        'btClassificar
-        '
-        Me.btClassificar.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btClassificar.Location = New System.Drawing.Point(343, 352)
-        Me.btClassificar.Name = "btClassificar"
-        Me.btClassificar.Size = New System.Drawing.Size(97, 24)
-        Me.btClassificar.TabIndex = 14
-        Me.btClassificar.Text = "&Classificar"
-        Me.btClassificar.UseVisualStyleBackColor = True
-        '
-        'btnImprimir
-        '
-        Me.btnImprimir.Image = CType(resources.GetObject("btnImprimir.Image"), System.Drawing.Image)
-        Me.btnImprimir.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.btnImprimir.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.btnImprimir.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.btnImprimir.Name = "btnImprimir"
-        Me.btnImprimir.Size = New System.Drawing.Size(94, 51)
-        Me.btnImprimir.Text = "&Imprimir Avisos"
-        Me.btnImprimir.TextAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.btnImprimir.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
-        '
-        'ToolStripSeparator1
-        '
-        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
-        Me.ToolStripSeparator1.Size = New System.Drawing.Size(6, 54)
-        '
-        'frmEncerramentoMensalODI
-        '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(881, 446)
-        Me.Controls.Add(Me.GroupBox1)
-        Me.Controls.Add(Me.tstPrincipalForm)
-        Me.Controls.Add(Me.gbxAcoes)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
-        Me.KeyPreview = True
-        Me.MaximizeBox = False
-        Me.Name = "frmEncerramentoMensalODI"
-        Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "Encerramento Mensal"
-        Me.gbxAcoes.ResumeLayout(False)
-        CType(Me.dtgAcao, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.tstPrincipalForm.ResumeLayout(False)
-        Me.tstPrincipalForm.PerformLayout()
-        Me.GroupBox1.ResumeLayout(False)
-        CType(Me.dtgProdutos, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.ResumeLayout(False)
-        Me.PerformLayout()
+        If MsgBox("Deseja processar o encerramento mensal da ODI?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, gstrTituloMensagem) <> MsgBoxResult.Yes Then Exit Sub
 
+        erro_processamento = False
+        AtualizarAcao("Início do processamento;", imgOK)
+
+        ListarMateriaisNaoClassificados()
+        If dtgProdutos.Rows.Count > 0 Then
+            AtualizarAcao("Existem materiais para serem classificados;", imgErro)
+            erro_processamento = True
+        ElseIf ConsultarParametros("SELECT cod_ordem, sub_ordem, cod_conta, id_tipo_ordem, descricao FROM cad_ordem " & _
+                                   "WHERE MONTH(acoc_dt_emissao) = ? AND YEAR(acoc_dt_emissao) = ? AND modelo_ordem = ?", _
+                                   rec, mes_contabil, ano_contabil, gstrModeloOrdem) Then
+            If rec.RecordCount = 0 Then AtualizarAcao("Não existe obras encerradas no mês e ano contábil;", imgOK)
+            While Not rec.EOF
+                Try
+                    UnitizarObra(rec("cod_ordem").Value.ToString, rec("sub_ordem").Value.ToString, rec("cod_conta").Value.ToString, _
+                                 rec("id_tipo_ordem").Value, rec("descricao").Value.ToString)
+                Catch ex As Exception
+                    AtualizarAcao("Erro na obra: Ordem: " & rec("cod_ordem").Value.ToString & " SubOrdem: " & rec("sub_ordem").Value.ToString & ": " & ex.Message, imgErro)
+                    erro_processamento = True
+                End Try
+                rec.MoveNext()
+            End While
+        Else
+            erro_processamento = True
+        End If
+        If rec.State = 1 Then rec.Close()
+
+        If erro_processamento Then
+            AtualizarAcao("Fim do processamento com erros;", imgErro)
+        Else
+            AtualizarAcao("Fim do processamento;", imgOK)
+        End If
     End Sub
-    Friend WithEvents gbxAcoes As System.Windows.Forms.GroupBox
-    Friend WithEvents tstPrincipalForm As System.Windows.Forms.ToolStrip
-    Friend WithEvents btEncerrar As System.Windows.Forms.ToolStripButton
-    Friend WithEvents menuSeparador1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents btFechar As System.Windows.Forms.ToolStripButton
-    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
-    Friend WithEvents btClassificar As System.Windows.Forms.Button
-    Private WithEvents dtgProdutos As System.Windows.Forms.DataGridView
-    Friend WithEvents id_auxiliar As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents id_material As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents descricao As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents unidade As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents tipo As System.Windows.Forms.DataGridViewTextBoxColumn
-    Private WithEvents dtgAcao As System.Windows.Forms.DataGridView
-    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewImageColumn
-    Friend WithEvents btnImprimir As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
 
+    ''' <summary>
+    ''' Refaz o lançamento automático de unitização da obra no mês: apaga o anterior (lancto_manual = 0),
+    ''' apura o saldo (custos D menos C até o fim do mês) e lança-o com os itens de débito e crédito.
+    ''' </summary>
+    Private Sub UnitizarObra(ByVal strOrdem As String, ByVal strSubOrdem As String, ByVal strConta As String, ByVal objIdTipoOrdem As Object, ByVal strTitulo As String)
+        Dim rec As New ADODB.Recordset
+        Dim dblSaldo As Double = 0
+        Dim strData As String = Format(DateSerial(ano_contabil, mes_contabil, UltimoDiaMes(mes_contabil, ano_contabil)), "yyyy-MM-dd")
+        Dim strObra As String = "Ordem: " & strOrdem & " SubOrdem: " & strSubOrdem
+        Dim strFiltro As String = "cod_tipo_custo = 12 AND lancto_manual = 0 AND modelo_ordem = ? AND MONTH(data) = ? AND YEAR(data) = ? " & _
+                                  "AND cod_ordem = ? AND sub_ordem = ? AND conta = ?"
+
+        ExecutarParametros("DELETE FROM lan_custo_item WHERE id_lan_custo IN (SELECT id_lan_custo FROM lan_custo WHERE " & strFiltro & ")", _
+                           gstrModeloOrdem, mes_contabil, ano_contabil, strOrdem, strSubOrdem, strConta)
+        ExecutarParametros("DELETE FROM lan_custo WHERE " & strFiltro, gstrModeloOrdem, mes_contabil, ano_contabil, strOrdem, strSubOrdem, strConta)
+
+        If ConsultarParametros("SELECT COALESCE(SUM(IF(t.tipo = 'D', c.valor, -c.valor)), 0) AS saldo FROM lan_custo AS c, cad_tipo_custo AS t " & _
+                               "WHERE t.cod_tipo_custo = c.cod_tipo_custo AND t.modelo_ordem = c.modelo_ordem AND c.modelo_ordem = ? " & _
+                               "AND c.cod_ordem = ? AND c.sub_ordem = ? AND c.conta = ? AND c.data <= ?", _
+                               rec, gstrModeloOrdem, strOrdem, strSubOrdem, strConta, strData) Then
+            dblSaldo = CDbl(rec("saldo").Value)
+        End If
+        If rec.State = 1 Then rec.Close()
+
+        If dblSaldo = 0 Then
+            AtualizarAcao("Obra sem saldo a unitizar: " & strObra & ";", imgOK)
+            Exit Sub
+        ElseIf dblSaldo < 0 Then
+            AtualizarAcao("Saldo negativo na obra: " & strObra & ";", imgErro)
+            erro_processamento = True
+            Exit Sub
+        End If
+
+        Dim strContaD As String = BuscarConta(strOrdem, strConta, "D")
+        Dim strContaC As String = BuscarConta(strOrdem, strConta, "C")
+        If strContaD = "" Or strContaC = "" Then
+            AtualizarAcao("Contas da unitização não cadastradas na contabilização: " & strObra & ";", imgErro)
+            erro_processamento = True
+            Exit Sub
+        End If
+
+        ExecutarParametros("INSERT INTO lan_custo SET id_tipo_ordem = ?, cod_ordem = ?, sub_ordem = ?, conta = ?, titulo = ?, cod_tipo_custo = 12, " & _
+                           "data = ?, num_doc = ?, valor = ?, compl_hp = ?, lancto_contab_custo = 1, lancto_manual = 0, modelo_ordem = ?, " & _
+                           "data_hora_usuario = NOW(), id_usuario = ?", _
+                           objIdTipoOrdem, strOrdem, strSubOrdem, strConta, strTitulo, strData, mes_contabil & "/" & ano_contabil, dblSaldo, _
+                           "VALOR REFERENTE A UNITIZAÇÃO DO MÊS/ANO: " & mes_contabil & "/" & ano_contabil & " ORDEM: " & strOrdem & " SUBORDEM: " & strSubOrdem, _
+                           gstrModeloOrdem, usuario.id)
+        Dim idLanCusto As Integer = getLastInsertID("lan_custo")
+        For Each strItem As String() In {New String() {"D", strContaD}, New String() {"C", strContaC}}
+            ExecutarParametros("INSERT INTO lan_custo_item SET id_lan_custo = ?, cod_conta_contab = ?, tipo = ?, valor = ?, modelo_ordem = ?", _
+                               idLanCusto, strItem(1), strItem(0), dblSaldo, gstrModeloOrdem)
+        Next
+
+        AtualizarAcao("Unitizada a obra: " & strObra & ";", imgOK)
+    End Sub
+
+    ''' <summary>
+    ''' Conta do lado pedido ("D" ou "C") para o tipo de custo 12 da obra em cad_custo_contab; "" se não houver.
+    ''' </summary>
+    Private Function BuscarConta(ByVal strOrdem As String, ByVal strConta As String, ByVal strTipo As String) As String
+        Dim rec As New ADODB.Recordset
+        BuscarConta = ""
+        If ConsultarParametros("SELECT i.conta FROM cad_custo_contab AS c, cad_custo_contab_item AS i WHERE c.id = i.id_custo_contab " & _
+                               "AND c.modelo_ordem = ? AND c.cod_tipo_ordem = ? AND c.cod_conta = ? AND i.tipo = ? AND c.cod_tipo_custo = 12", _
+                               rec, gstrModeloOrdem, strOrdem, strConta, strTipo) Then
+            If Not rec.EOF Then BuscarConta = rec("conta").Value.ToString
+        End If
+        If rec.State = 1 Then rec.Close()
+    End Function
 End Class
