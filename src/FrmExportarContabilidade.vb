@@ -87,7 +87,7 @@ Public Class FrmExportarContabilidade
                 MessageBox.Show("Processamento cancelado", gstrTituloMensagem, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
         Catch ex As Exception
-            MessageBox.Show("Erro: " & Chr(13) & Chr(10) & ex.Message, gstrTituloMensagem, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Erro: " & vbCrLf & ex.Message, gstrTituloMensagem, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Function Apaga_Todas_Exportacoes_Contabil() As Boolean
@@ -116,7 +116,7 @@ Public Class FrmExportarContabilidade
 
             If Consultar(strSql, rs, True, False) Then
                 With rs
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
 
                             If MessageBox.Show("Existem lançamentos de " & gstrModeloOrdem & " no período e lote informados." & vbNewLine & vbNewLine & _
@@ -233,7 +233,7 @@ Sair:
 
             If Consultar(strSqlBuffer, rs, False, False) Then
                 With rs
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             ' A NULL status counts as open ("A"). When no row is found for the id,
                             ' the lot counts as closed.
@@ -309,7 +309,7 @@ Sair:
 
                 If Consultar(strSql, rs, True, False) Then
                     With rs
-                        If .State = 1 Then
+                        If .State = ADODB.ObjectStateEnum.adStateOpen Then
                             If .RecordCount > 0 Then
                                 ' The bar maximum is the number of records, so each record must
                                 ' step it exactly once.
@@ -402,7 +402,7 @@ Sair:
                                         'Grava o detalhe
                                         If Not Set_Detalhe(int_id_lancamento_contabil, _
                                                     str_conta_contabil, _
-                                                    Replace(Replace(UCase(str_complemento), Chr(34), ""), "'", ""), _
+                                                    Replace(Replace(UCase(str_complemento), ControlChars.Quote, ""), "'", ""), _
                                                     dbl_valor, _
                                                     str_deb_cred, _
                                                     dbl_conta_debito_id, _
@@ -437,7 +437,7 @@ vai:                                'Proximo registro
 
 Sair:
         Catch ex As Exception
-            MessageBox.Show("Erro: " & Chr(13) & Chr(10) & ex.Message, gstrTituloMensagem, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Erro: " & vbCrLf & ex.Message, gstrTituloMensagem, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         Finally
             rs = Nothing
@@ -504,7 +504,7 @@ Sair:
 
         Catch ex As Exception
 
-            MessageBox.Show("Erro: " & Chr(13) & Chr(10) & ex.Message, gstrTituloMensagem, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Erro: " & vbCrLf & ex.Message, gstrTituloMensagem, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Set_Detalhe = False
 
         End Try
@@ -528,7 +528,7 @@ Sair:
 
             If Consultar(strSqlBuffer, rs, False, False) Then
                 With rs
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             ' A NULL status counts as open. A missing lot is created open, and the
                             ' result of that insert decides whether the export can go on.
@@ -578,7 +578,7 @@ Sair:
 
             If Consultar(strSqlBuffer, rs, True, False) Then
                 With rs
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         'Consulta ok, mas nenhum registro foi encontrado
                         If .RecordCount = 0 Then str_mensagem = "Conta não cadastrada (" & Conta_Contabil & ")." & vbNewLine & vbNewLine & _
                                                                 "Deseja cancelar?"
@@ -613,7 +613,7 @@ Sair:
 
             If Consultar(strSqlBuffer, rs, True, False) Then
                 With rs
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             ' Only the first matching header is used. A NULL id counts as "no
                             ' header", and a new one is created.
@@ -647,7 +647,7 @@ Sair:
 
             If Consultar(strSqlBuffer, rs, True, False) Then
                 With rs
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         If .RecordCount > 0 Then
                             ' Returns 0 when no lot has this period and code. Executa_Lancamentos
                             ' stops on 0.

@@ -272,7 +272,7 @@ Public Class frmBaixaIndividual
                        End If
 
                    End If
-                   If .State = 1 Then .Close()
+                   If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
 			End With
 		End If
 	End Sub
@@ -365,7 +365,7 @@ Public Class frmBaixaIndividual
 				End If
 				txtCod_tipo_bem.Text = ""
 				txtDescri_bem.Text = ""
-                   If .State = 1 Then .Close()
+                   If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
 			End With
            End If
 	End Sub
@@ -427,7 +427,7 @@ Public Class frmBaixaIndividual
                    Else
                        txtDescri_bem.Text = ""
                    End If
-                   If .State = 1 Then .Close()
+                   If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
                End With
            End If
 	End Sub
@@ -446,7 +446,7 @@ Public Class frmBaixaIndividual
                        atxtCodigo.Enabled = False
                        abtnBotao.Enabled = False
                    End If
-                   If .State = 1 Then .Close()
+                   If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
                End With
            End If
 
@@ -500,7 +500,7 @@ Public Class frmBaixaIndividual
                                txtDescri_a6.Text = ""
                        End Select
                    End If
-                   If .State = 1 Then .Close()
+                   If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
                End With
            End If
 	End Sub
@@ -520,7 +520,7 @@ Public Class frmBaixaIndividual
 			Else
 				LocalizarTabela = ""
 			End If
-			If lrs.State = 1 Then lrs.Close()
+			If lrs.State = ADODB.ObjectStateEnum.adStateOpen Then lrs.Close()
 		Else
 			LocalizarTabela = ""
 		End If
@@ -658,7 +658,7 @@ Public Class frmBaixaIndividual
                    Else
                        txtDescr_ordem.Text = ""
                    End If
-                   If .State = 1 Then .Close()
+                   If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
                End With
            End If
        End Sub
@@ -694,7 +694,7 @@ Public Class frmBaixaIndividual
                    Else
                        txtDescri_uar.Text = ""
                    End If
-                   If .State = 1 Then .Close()
+                   If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
                End With
            End If
        End Sub
@@ -727,7 +727,7 @@ Public Class frmBaixaIndividual
                        txtDescrInstalacao.Text = ""
                        ControlarCentroModular(False)
                    End If
-                   If .State = 1 Then .Close()
+                   If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
                End With
            End If
        End Sub
@@ -787,7 +787,7 @@ Public Class frmBaixaIndividual
                            .MoveNext()
                        End While
                    End If
-                   If .State = 1 Then .Close()
+                   If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
                End With
            End If
        End Sub

@@ -123,7 +123,7 @@ Public Class frmCadConsorcio
                         .MoveNext()
                     Loop
                 End If
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
     End Sub

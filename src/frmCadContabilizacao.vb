@@ -51,7 +51,7 @@ Public Class frmCadContabilizacao
                     txtConta.Text = ""
                 End If
 
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
     End Sub
@@ -94,7 +94,7 @@ Public Class frmCadContabilizacao
                     txtDescr_hp.Text = ""
                 End If
 
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
     End Sub
@@ -193,7 +193,7 @@ Public Class frmCadContabilizacao
             mvarRetorno = False
         End If
 
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
 
         If mvarRetorno Then
             Salvar()
@@ -234,7 +234,7 @@ Public Class frmCadContabilizacao
                 End If
             End If
 
-            If rs.State = 1 Then rs.Close()
+            If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         Else
             lngCustoContabID = txtId.Text
         End If
@@ -318,7 +318,7 @@ Public Class frmCadContabilizacao
 
                 End If
 
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
         Dim l_conta As String
@@ -349,7 +349,7 @@ Public Class frmCadContabilizacao
 
                 End If
 
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
 
@@ -488,7 +488,7 @@ Public Class frmCadContabilizacao
 
                 End If
 
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
 
         End If

@@ -95,7 +95,7 @@ Public Class frmCadHP
                                          "######", True)
                 txtDescricao.Text = CStr(IIf(String.IsNullOrEmpty(.Fields("descricao").Value.ToString()), "", .Fields("descricao").Value.ToString()))
             End If
-            If .State = 1 Then .Close()
+            If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
         End With
     End Sub
     Private Sub Excluir()

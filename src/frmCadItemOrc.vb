@@ -118,7 +118,7 @@ Public Class frmCadItemOrc
                         .MoveNext()
                     Loop
                 End If
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
     End Sub

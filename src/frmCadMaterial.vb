@@ -169,11 +169,11 @@ Public Class frmCadMaterial
         If Consultar(pstrSQL, rstTemp, True, False) Then
             If rstTemp.RecordCount > 0 Then
                 MsgBox("Material já cadastrado. Verifique os dados.", MsgBoxStyle.Exclamation, gstrTituloMensagem)
-                If rstTemp.State = 1 Then rstTemp.Close()
+                If rstTemp.State = ADODB.ObjectStateEnum.adStateOpen Then rstTemp.Close()
                 Exit Sub
             End If
         End If
-        If rstTemp.State = 1 Then rstTemp.Close()
+        If rstTemp.State = ADODB.ObjectStateEnum.adStateOpen Then rstTemp.Close()
 
         If txtIdAuxiliar.Text.Length = 0 Then
             ' MySQL accepts the SET form for INSERT, so one column list serves both statements.
@@ -338,7 +338,7 @@ Public Class frmCadMaterial
                 Else
                     txtId_material.Enabled = True
                 End If
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
     End Sub
@@ -551,7 +551,7 @@ Public Class frmCadMaterial
                 txtCod_tipo_bem.Text = ""
                 txtDescri_bem.Text = ""
 
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
     End Sub
@@ -643,7 +643,7 @@ Public Class frmCadMaterial
                 Else
                     txtDescri_bem.Text = ""
                 End If
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
     End Sub
@@ -664,7 +664,7 @@ Public Class frmCadMaterial
                     atxtCodigo.Enabled = False
                     abtnBotao.Enabled = False
                 End If
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
     End Sub
@@ -721,7 +721,7 @@ Public Class frmCadMaterial
                             txtDescri_a6.Text = ""
                     End Select
                 End If
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
     End Sub
@@ -863,7 +863,7 @@ Public Class frmCadMaterial
                 Else
                     txtDescri_uar.Text = ""
                 End If
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
 

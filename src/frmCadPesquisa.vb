@@ -206,7 +206,7 @@ Public Class frmCadPesquisa
                     End While
 
                     'Fecha o Recordset
-                    If .State = 1 Then
+                    If .State = ADODB.ObjectStateEnum.adStateOpen Then
                         .Close()
                     End If
 
@@ -267,7 +267,7 @@ Public Class frmCadPesquisa
 
                 End While
 
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     .Close()
                 End If
             End If
@@ -311,7 +311,7 @@ Public Class frmCadPesquisa
                     .MoveNext()
                 End While
 
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     .Close()
                 End If
             End If
@@ -365,7 +365,7 @@ Public Class frmCadPesquisa
                 StatusStrip.Items(0).Text = "0 objetos(s)"
             End If
 
-            If .State = 1 Then
+            If .State = ADODB.ObjectStateEnum.adStateOpen Then
                 .Close()
             End If
         End With

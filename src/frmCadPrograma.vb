@@ -102,7 +102,7 @@ Public Class frmCadPrograma
                     End While
                 End If
 
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     .Close()
                 End If
 

@@ -97,7 +97,7 @@ Public Class frmEncerramentoMensalODA
             End If
 
             ' A State of 1 means the recordset is open.
-            If rec.State = 1 Then rec.Close()
+            If rec.State = ADODB.ObjectStateEnum.adStateOpen Then rec.Close()
 
         End If
 
@@ -159,7 +159,7 @@ Public Class frmEncerramentoMensalODA
             strOrdem = ""
             strDescricao = ""
         End If
-        If rec.State = 1 Then rec.Close()
+        If rec.State = ADODB.ObjectStateEnum.adStateOpen Then rec.Close()
 
         '-------------------------------------------------------------------------------------------------------------------------------------
         'BUSCAR ID DO CONTRATO
@@ -174,7 +174,7 @@ Public Class frmEncerramentoMensalODA
                 idContrato = IIf(String.IsNullOrEmpty(rec.Fields("id_tipo_ordem").Value.ToString), "", rec.Fields("id_tipo_ordem").Value.ToString)
             End If
         End If
-        If rec.State = 1 Then rec.Close()
+        If rec.State = ADODB.ObjectStateEnum.adStateOpen Then rec.Close()
 
         '-------------------------------------------------------------------------------------------------------------------------------------
         'BUSCAR SALDO DA OBRA PARA VERIFICAR SE TEM CUSTOS LANCADOS
@@ -251,7 +251,7 @@ Public Class frmEncerramentoMensalODA
                 idLanCusto = IIf(String.IsNullOrEmpty(rec.Fields("id_lan_custo").Value.ToString), "1", rec.Fields("id_lan_custo").Value.ToString)
             End If
         End If
-        If rec.State = 1 Then rec.Close()
+        If rec.State = ADODB.ObjectStateEnum.adStateOpen Then rec.Close()
         If idLanCusto = 0 Then Exit Sub
 
         ' Accounts are looked up by order code, account, side and cost type. A side with no
@@ -315,7 +315,7 @@ Public Class frmEncerramentoMensalODA
         Else
             BuscarConta = ""
         End If
-        If rec.State = 1 Then rec.Close()
+        If rec.State = ADODB.ObjectStateEnum.adStateOpen Then rec.Close()
 
     End Function
 
@@ -379,10 +379,10 @@ Public Class frmEncerramentoMensalODA
             ' After the message, the function ends without a Return, so it yields 0. The caller
             ' then treats the order as having a zero balance.
             MsgBox("Erro ao buscar saldo da Ordem: " & astrOrdem & "  Sub-Ordem: " & astrSubOrdem & ". Verifique!", MsgBoxStyle.Critical, gstrTituloMensagem)
-            If rec.State = 1 Then rec.Close()
+            If rec.State = ADODB.ObjectStateEnum.adStateOpen Then rec.Close()
 
         End If
-        If rec.State = 1 Then rec.Close()
+        If rec.State = ADODB.ObjectStateEnum.adStateOpen Then rec.Close()
 
     End Function
 

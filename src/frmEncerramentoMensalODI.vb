@@ -53,7 +53,7 @@ Partial Public Class frmEncerramentoMensalODI
                 rec.MoveNext()
             End While
         End If
-        If rec.State = 1 Then rec.Close()
+        If rec.State = ADODB.ObjectStateEnum.adStateOpen Then rec.Close()
     End Sub
 
     Private Sub AtualizarAcao(ByVal Texto As String, ByVal Imagem As System.Drawing.Image)
@@ -95,7 +95,7 @@ Partial Public Class frmEncerramentoMensalODI
         Else
             erro_processamento = True
         End If
-        If rec.State = 1 Then rec.Close()
+        If rec.State = ADODB.ObjectStateEnum.adStateOpen Then rec.Close()
 
         If erro_processamento Then
             AtualizarAcao("Fim do processamento com erros;", imgErro)
@@ -126,7 +126,7 @@ Partial Public Class frmEncerramentoMensalODI
                                rec, gstrModeloOrdem, strOrdem, strSubOrdem, strConta, strData) Then
             dblSaldo = CDbl(rec("saldo").Value)
         End If
-        If rec.State = 1 Then rec.Close()
+        If rec.State = ADODB.ObjectStateEnum.adStateOpen Then rec.Close()
 
         If dblSaldo = 0 Then
             AtualizarAcao("Obra sem saldo a unitizar: " & strObra & ";", imgOK)
@@ -171,6 +171,6 @@ Partial Public Class frmEncerramentoMensalODI
                                rec, gstrModeloOrdem, strOrdem, strConta, strTipo) Then
             If Not rec.EOF Then BuscarConta = rec("conta").Value.ToString
         End If
-        If rec.State = 1 Then rec.Close()
+        If rec.State = ADODB.ObjectStateEnum.adStateOpen Then rec.Close()
     End Function
 End Class

@@ -164,7 +164,7 @@ Public Class frmExportacaoProjetosRealValor
                             ' Removing CR and LF keeps each value on one line. The result is
                             ' always a String (NULL gives ""), so numbers that reach this branch
                             ' are stored as text.
-                            ef.Worksheets(planilhaProjetos).Cells(r + lIne, c + CCol).Value = Trim(Replace(Replace(RS(c).Value.ToString, Chr(13), ""), Chr(10), ""))
+                            ef.Worksheets(planilhaProjetos).Cells(r + lIne, c + CCol).Value = Trim(Replace(Replace(RS(c).Value.ToString, vbCr, ""), vbLf, ""))
 
                     End Select
                 Next
@@ -241,7 +241,7 @@ Public Class frmExportacaoProjetosRealValor
                             ef.Worksheets(planilhaServicosTerceiros).Cells(r + lIne, c).Value = Format(RS(c).Value, "dd/MM/yyyy")
 
                         Case Else
-                            ef.Worksheets(planilhaServicosTerceiros).Cells(r + lIne, c).Value = Trim(Replace(Replace(RS(c).Value, Chr(13), ""), Chr(10), ""))
+                            ef.Worksheets(planilhaServicosTerceiros).Cells(r + lIne, c).Value = Trim(Replace(Replace(RS(c).Value, vbCr, ""), vbLf, ""))
 
                     End Select
 
@@ -313,7 +313,7 @@ Public Class frmExportacaoProjetosRealValor
                             ef.Worksheets(planilhaComRamais).Cells(r + lIne, c).Value = Format(RS(c).Value, "dd/MM/yyyy")
 
                         Case Else
-                            ef.Worksheets(planilhaComRamais).Cells(r + lIne, c).Value = Trim(Replace(Replace(RS(c).Value, Chr(13), ""), Chr(10), ""))
+                            ef.Worksheets(planilhaComRamais).Cells(r + lIne, c).Value = Trim(Replace(Replace(RS(c).Value, vbCr, ""), vbLf, ""))
 
                     End Select
 
@@ -394,7 +394,7 @@ Public Class frmExportacaoProjetosRealValor
                             ef.Worksheets(planilhaComMedidores).Cells(r + lIne, c).Value = Format(RS(c).Value, "dd/MM/yyyy")
 
                         Case Else
-                            ef.Worksheets(planilhaComMedidores).Cells(r + lIne, c).Value = Trim(Replace(Replace(RS(c).Value, Chr(13), ""), Chr(10), ""))
+                            ef.Worksheets(planilhaComMedidores).Cells(r + lIne, c).Value = Trim(Replace(Replace(RS(c).Value, vbCr, ""), vbLf, ""))
 
                     End Select
 

@@ -140,7 +140,7 @@ Public Class frmImportarCustosExcel
                         Call AtualizarAcao("Ordem: " & strOrdem & " Sub-Ordem: " & strSubOrdem & " Conta: " & strConta & " não foi aberto. Verifique!")
                         strErro = True
                     End If
-                    If rst1.State = 1 Then
+                    If rst1.State = ADODB.ObjectStateEnum.adStateOpen Then
                         rst1.Close()
                     End If
 
@@ -159,7 +159,7 @@ Public Class frmImportarCustosExcel
                             Call AtualizarAcao("Ordem: " & strOrdem & " Sub-Ordem: " & strSubOrdem & " Conta: " & strConta & " não foi classificado. Verifique!")
                             strErro = True
                         End If
-                        If rst1.State = 1 Then
+                        If rst1.State = ADODB.ObjectStateEnum.adStateOpen Then
                             rst1.Close()
                         End If
                     End If
@@ -179,7 +179,7 @@ Public Class frmImportarCustosExcel
                         Else
                             lngTipoOrdem = 0
                         End If
-                        If rst1.State = 1 Then
+                        If rst1.State = ADODB.ObjectStateEnum.adStateOpen Then
                             rst1.Close()
                         End If
                     End If

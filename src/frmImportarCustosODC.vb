@@ -35,7 +35,7 @@ Public Class frmImportarCustosODC
                     dblTotal += CDbl(.Fields("valor").Value)
                     .MoveNext()
                 Loop
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
             ListViewZebrada(lvCustos)
             lblTotal.Text = lvCustos.Items.Count & " custo(s) - Total: " & Format(dblTotal, "standard")
@@ -91,7 +91,7 @@ Public Class frmImportarCustosODC
             MsgBox("Erro ao importar os custos da ODC: " & ex.Message, MsgBoxStyle.Critical, gstrTituloMensagem)
             GravaErro("Erro em frmImportarCustosODC.btImportar: " & ex.Message, strSQL)
         End Try
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
     End Sub
 
     Private Function ValidarCampos() As Boolean

@@ -44,7 +44,7 @@ Public Class frmImportarMatAlmox
                 MsgBox("Nenhum registro encontrado!", MsgBoxStyle.Information, gstrTituloMensagem)
             End If
         End If
-        If rst.State = 1 Then
+        If rst.State = ADODB.ObjectStateEnum.adStateOpen Then
             rst.Close()
         End If
         frmAguarde.Dispose()

@@ -33,7 +33,7 @@ Public Class frmLocalizarImob
                     item.SubItems.Add(.Fields("registro").Value.ToString)
                     .MoveNext()
                 Loop
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
         lvImob.EndUpdate()

@@ -21,7 +21,7 @@ Public Class frmLogin
         End If
 
         If rs.RecordCount = 0 OrElse strSenha <> Crypt(txtSenha.Text) Then
-            If rs.State = 1 Then rs.Close()
+            If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
             MsgBox("Usuário ou senha inválidos!", MsgBoxStyle.Exclamation, gstrTituloMensagem)
             ' Campos travados pelo Trocar Empresa voltam a ser editáveis.
             txtUsuario.Enabled = True
@@ -36,7 +36,7 @@ Public Class frmLogin
         usuario.senha = txtSenha.Text
         usuario.nome = rs.Fields("nome").Value.ToString
         usuario.perfil_menus = CInt(Val(rs.Fields("perfil_menu").Value.ToString))
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
 
         ' Deve ser a última linha: o Load do frmPrincipal fecha e descarta este formulário.
         My.Forms.frmPrincipal.Show()

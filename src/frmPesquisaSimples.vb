@@ -106,7 +106,7 @@ Public Class frmPesquisaSimples
                     Next
                     .MoveNext()
                 Loop
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
         lvResultado.EndUpdate()

@@ -70,7 +70,7 @@ Public Class frmRelAdicoesPorOrdem
                         rel.Load(Application.StartupPath & "\rel\relAdicaoPorOrdem.rpt")
                     Catch ex As Exception
                         MsgBox("Não foi possível localizar o arquivo!" & Application.StartupPath & "\rel\relAdicaoPorOrdem.rpt", MsgBoxStyle.Critical)
-                        If .State = 1 Then .Close()
+                        If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
                         Me.Enabled = True
                         frmAguarde.Close()
                         Exit Sub
@@ -91,7 +91,7 @@ Public Class frmRelAdicoesPorOrdem
                 Else
                     MsgBox("Nenhum resultado encontrado", MsgBoxStyle.Information, "Atenção")
                 End If
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
         Me.Enabled = True

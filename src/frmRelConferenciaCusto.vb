@@ -99,7 +99,7 @@ Public Class frmRelConferenciaCusto
                         objRelatorio.Load(Application.StartupPath & "\rel\relConferenciaCusto.rpt")
                     Catch ex As Exception
                         MsgBox("Não foi possível localizar o arquivo!" & Application.StartupPath & "\rel\relConferenciaCusto.rpt", MsgBoxStyle.Critical)
-                        If .State = 1 Then
+                        If .State = ADODB.ObjectStateEnum.adStateOpen Then
                             .Close()
                         End If
                         Me.Enabled = True
@@ -122,7 +122,7 @@ Public Class frmRelConferenciaCusto
                 End If
 
                 ' A State of 1 means the recordset is open, so only an open recordset is closed.
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     .Close()
                 End If
             End With
@@ -165,7 +165,7 @@ Public Class frmRelConferenciaCusto
                     Loop
                 End If
 
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     .Close()
                 End If
             End With
@@ -190,7 +190,7 @@ Public Class frmRelConferenciaCusto
                     cbxTipoCusto.SelectedIndex = 0
                 End If
 
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     .Close()
                 End If
             End With

@@ -184,7 +184,7 @@ Public Class frmRelEspelhoOrdem
                     End If
 
                     ' rsTemp is reused for the next query, so it is closed here.
-                    If rsTemp.State = 1 Then rsTemp.Close()
+                    If rsTemp.State = ADODB.ObjectStateEnum.adStateOpen Then rsTemp.Close()
 
                     ' The Total row is written even when no groups came back, with value 0.
                     pstrSQL = "INSERT INTO temp_rel_espelho SET "
@@ -240,7 +240,7 @@ Public Class frmRelEspelhoOrdem
                         Loop
                     End If
 
-                    If rsTemp.State = 1 Then rsTemp.Close()
+                    If rsTemp.State = ADODB.ObjectStateEnum.adStateOpen Then rsTemp.Close()
 
                     pstrSQL = "INSERT INTO temp_rel_espelho SET "
                     pstrSQL &= "descricao = 'Total', "
@@ -258,7 +258,7 @@ Public Class frmRelEspelhoOrdem
                             ' The totals subreport reads the scratch table filled above.
                             Consultar("SELECT * FROM temp_rel_espelho", rsTemp, True, False)
                             pcryRelatorio.Subreports.Item("relEspelhoTotalizacao.rpt").SetDataSource(rsTemp)
-                            If rsTemp.State = 1 Then rsTemp.Close()
+                            If rsTemp.State = ADODB.ObjectStateEnum.adStateOpen Then rsTemp.Close()
 
                             pcryRelatorio.SetParameterValue("p_titulo", "Espelho de Ordem - Resumido")
                             pcryRelatorio.SetParameterValue("p_label", gstrModeloOrdem & " - " & gstrDescricaoOrdem)
@@ -272,7 +272,7 @@ Public Class frmRelEspelhoOrdem
 
                             Consultar("SELECT * FROM temp_rel_espelho", rsTemp, True, False)
                             pcryRelatorio.Subreports.Item("relEspelhoTotalizacao.rpt").SetDataSource(rsTemp)
-                            If rsTemp.State = 1 Then rsTemp.Close()
+                            If rsTemp.State = ADODB.ObjectStateEnum.adStateOpen Then rsTemp.Close()
 
                             pcryRelatorio.SetParameterValue("p_titulo", "Espelho de Ordem - Detalhado (Tensão + Tipo + Classificação)")
                             pcryRelatorio.SetParameterValue("p_label", gstrModeloOrdem & " - " & gstrDescricaoOrdem)
@@ -280,7 +280,7 @@ Public Class frmRelEspelhoOrdem
                         End If
                     Catch ex As Exception
                         MsgBox("Não foi possível localizar o arquivo .RPT!", MsgBoxStyle.Critical, gstrModeloOrdem)
-                        If .State = 1 Then .Close()
+                        If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
                         pcryRelatorio.Dispose()
                         Me.Enabled = True
                         frmAguarde.Close()
@@ -295,7 +295,7 @@ Public Class frmRelEspelhoOrdem
                     MsgBox("Nenhum resultado encontrado", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Atenção")
                 End If
 
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
 
@@ -329,7 +329,7 @@ Public Class frmRelEspelhoOrdem
                     Me.txtSubOrdem.Text = IIf(String.IsNullOrEmpty(.Fields("sub_ordem").Value.ToString), "", .Fields("sub_ordem").Value.ToString)
                     Me.txtDescr_ordem.Text = IIf(String.IsNullOrEmpty(.Fields("descricao").Value.ToString), "", .Fields("descricao").Value.ToString)
                 End If
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
     End Sub

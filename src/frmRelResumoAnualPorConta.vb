@@ -74,7 +74,7 @@ Public Class frmRelResumoAnualPorConta
                 Else
                     MsgBox("Nenhum resultado encontrado", MsgBoxStyle.Information, "Atenção")
                 End If
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
 
@@ -174,7 +174,7 @@ Public Class frmRelResumoAnualPorConta
                     Else
                         dblAnterior = 0
                     End If
-                    If objRs2.State = 1 Then objRs2.Close()
+                    If objRs2.State = ADODB.ObjectStateEnum.adStateOpen Then objRs2.Close()
 
                     'CALCULAR TOTAL CREDITO DO PERIODO ANTERIOR AO INICIO DO PERIODO SELECIONADO
                     pstrSQL = "SELECT COALESCE(SUM(custo.valor),0) AS total FROM lan_custo AS custo, cad_tipo_custo AS tipo_custo " & _
@@ -190,7 +190,7 @@ Public Class frmRelResumoAnualPorConta
                     Else
                         dblAnterior = 0
                     End If
-                    If objRs2.State = 1 Then objRs2.Close()
+                    If objRs2.State = ADODB.ObjectStateEnum.adStateOpen Then objRs2.Close()
                 End If
                 'ATUALIZAR COM O TOTAL DA TABELA
                 For iMes = 1 To 12
@@ -203,7 +203,7 @@ Public Class frmRelResumoAnualPorConta
                     Else
                         dblValor = 0
                     End If
-                    If objRs2.State = 1 Then objRs2.Close()
+                    If objRs2.State = ADODB.ObjectStateEnum.adStateOpen Then objRs2.Close()
                     pstrSQL = "UPDATE rel_ano SET "
                     ' Double-to-text uses the current culture, where the decimal mark may be a
                     ' comma. SQL needs a dot, so 1234,5 becomes 1234.5.
@@ -227,7 +227,7 @@ Public Class frmRelResumoAnualPorConta
                 Else
                     dblDebito = 0
                 End If
-                If objRs2.State = 1 Then objRs2.Close()
+                If objRs2.State = ADODB.ObjectStateEnum.adStateOpen Then objRs2.Close()
 
                 'CALCULAR TOTAL CREDITO DO MES SELECIONADO
                 pstrSQL = "SELECT COALESCE(SUM(custo.valor),0) AS total FROM lan_custo AS custo, cad_tipo_custo AS tipo_custo " & _
@@ -242,7 +242,7 @@ Public Class frmRelResumoAnualPorConta
                 Else
                     dblCredito = 0
                 End If
-                If objRs2.State = 1 Then objRs2.Close()
+                If objRs2.State = ADODB.ObjectStateEnum.adStateOpen Then objRs2.Close()
 
                 ' Every row adds its month's debit minus credit: balance 300, debit 100, credit 40
                 ' gives 360.
@@ -263,7 +263,7 @@ Public Class frmRelResumoAnualPorConta
             End While
         End If
 
-        If objRsRelat.State = 1 Then objRsRelat.Close()
+        If objRsRelat.State = ADODB.ObjectStateEnum.adStateOpen Then objRsRelat.Close()
 
     End Sub
 
@@ -302,7 +302,7 @@ Public Class frmRelResumoAnualPorConta
                         .MoveNext()
                     End While
                 End If
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
 

@@ -63,7 +63,7 @@ Public Class frmSelecionarRegional
 
         ' The recordset is still open when the check was skipped or passed, and it must be closed
         ' before leaving.
-        If rsAux.State = 1 Then rsAux.Close()
+        If rsAux.State = ADODB.ObjectStateEnum.adStateOpen Then rsAux.Close()
 
         CarregaDadosEmpresa()
         Call SelecionarOrdem()
@@ -136,7 +136,7 @@ Public Class frmSelecionarRegional
             strRazaoSocial = rsAux.Fields("nome").Value.ToString
             frmPrincipal.Text = "Vida.NET - " + rsAux.Fields("nome").Value.ToString
         End If
-        If rsAux.State = 1 Then rsAux.Close()
+        If rsAux.State = ADODB.ObjectStateEnum.adStateOpen Then rsAux.Close()
     End Sub
     Function getLogoEmpresa(ByVal nomeEmpresa As String) As Image
         Dim sSQL As String = ""
@@ -153,7 +153,7 @@ Public Class frmSelecionarRegional
         Else
             getLogoEmpresa = Nothing
         End If
-        If rsAux.State = 1 Then rsAux.Close()
+        If rsAux.State = ADODB.ObjectStateEnum.adStateOpen Then rsAux.Close()
     End Function
 
     Private Sub lvEmpresas_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lvEmpresas.KeyDown
@@ -199,7 +199,7 @@ Public Class frmSelecionarRegional
                     .MoveNext()
                 Loop
 
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End If
         End With
 
@@ -221,7 +221,7 @@ Public Class frmSelecionarRegional
                     frmPrincipal.labelNomeEmpresa.Text = rsAux.Fields("nome_reduzido").Value.ToString
                 End If
             End If
-            If rsAux.State = 1 Then
+            If rsAux.State = ADODB.ObjectStateEnum.adStateOpen Then
                 rsAux.Close()
             End If
 

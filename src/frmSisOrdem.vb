@@ -44,7 +44,7 @@ Public Class frmSisOrdem
                 Loop
             End If
             ' State 1 means the recordset is open.
-            If .State = 1 Then .Close()
+            If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
         End With
 
         lvOrdens.Focus()
@@ -99,7 +99,7 @@ Public Class frmSisOrdem
                 End If
             End If
 
-            If rst.State = 1 Then rst.Close()
+            If rst.State = ADODB.ObjectStateEnum.adStateOpen Then rst.Close()
 
             frmPrincipal.labelHostname.Text = mySqlHostName
 

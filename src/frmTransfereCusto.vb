@@ -110,7 +110,7 @@ Public Class frmTransfereCusto
                 txtCod_conta_origem.Text = IIf(String.IsNullOrEmpty(.Fields("cod_conta").Value.ToString), "", .Fields("cod_conta").Value.ToString)
                 txtTitulo_origem.Text = IIf(String.IsNullOrEmpty(.Fields("descricao").Value.ToString), "", .Fields("descricao").Value.ToString)
 
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     .Close()
                 End If
 
@@ -196,7 +196,7 @@ Public Class frmTransfereCusto
                 txtConta_contab_destino.Text = IIf(String.IsNullOrEmpty(.Fields("cod_conta").Value.ToString), "", .Fields("cod_conta").Value.ToString)
                 HistoricoDestino()
 
-                If .State = 1 Then
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then
                     .Close()
                 End If
             End With

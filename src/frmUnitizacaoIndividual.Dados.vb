@@ -177,7 +177,7 @@ Partial Public Class frmUnitizacaoIndividual
 
                 ' ADO state 1 means the recordset is open, so it is closed only when the query
                 ' left it open.
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
 
@@ -228,7 +228,7 @@ Partial Public Class frmUnitizacaoIndividual
                     ' UPDATEs below then target id 0.
                     intId_lan_custo = IIf(String.IsNullOrEmpty(rs.Fields("id_lan_custo").Value.ToString), "0", rs.Fields("id_lan_custo").Value.ToString)
                 End If
-                If rs.State = 1 Then rs.Close()
+                If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
                 'Buscar o total dos itens para somar o custo (consulta especifica pois são alteradas tambem ao incluir ou alterar itens)
                 pstrSQL = "SELECT SUM(valor) AS total "
                 pstrSQL &= "FROM cad_material_unitizado "
@@ -242,7 +242,7 @@ Partial Public Class frmUnitizacaoIndividual
                 Else
                     dblTotal = 0
                 End If
-                If rs.State = 1 Then rs.Close()
+                If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
                 ' When the total is zero or negative, the month's entry is deleted instead of
                 ' updated.
                 If dblTotal > 0 Then

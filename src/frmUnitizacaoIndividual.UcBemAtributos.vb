@@ -64,7 +64,7 @@ Partial Public Class frmUnitizacaoIndividual
                 Me.txtDescri_bem.Text = _
                     ""
 
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
     End Sub
@@ -155,7 +155,7 @@ Partial Public Class frmUnitizacaoIndividual
                     Me.txtDescri_bem.Text = ""
                 End If
 
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
     End Sub
@@ -182,7 +182,7 @@ Partial Public Class frmUnitizacaoIndividual
                     abtnBotao.Enabled = False
                 End If
 
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
 
@@ -231,7 +231,7 @@ Partial Public Class frmUnitizacaoIndividual
                     rs.MoveNext()
                 End While
             Else
-                If rs.State = 1 Then rs.Close()
+                If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
                 Return 0
             End If
         Else
@@ -240,7 +240,7 @@ Partial Public Class frmUnitizacaoIndividual
 
         End If
         ' rs is reused by the second query, so it is closed here first.
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
 
         Dim vperc As Double
 
@@ -284,7 +284,7 @@ Partial Public Class frmUnitizacaoIndividual
                 End While
             End If
         End If
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         ' If the second query fails or finds nothing, dTotalCI stays 0 and so does the result.
         Return (vperc * dTotalCI)
     End Function
@@ -373,7 +373,7 @@ Partial Public Class frmUnitizacaoIndividual
 
                 End If
 
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         End If
     End Sub
@@ -402,7 +402,7 @@ Partial Public Class frmUnitizacaoIndividual
                     LocalizarTabela = ""
                 End If
 
-                If .State = 1 Then .Close()
+                If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
             End With
         Else
             LocalizarTabela = ""
