@@ -72,7 +72,7 @@ Public Class frmRelMateriais
     ''' KeyPreview is on, so these shortcuts work from any control. Escape closes the form, Ctrl+P
     ''' prints, and Enter moves to the next control.
     ''' </summary>
-    Private Sub frmRelHP_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmRelMateriais_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         'Teclas de atalho
         If e.KeyCode = Keys.Escape Then

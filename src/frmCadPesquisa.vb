@@ -117,7 +117,7 @@ Public Class frmCadPesquisa
     ''' reads them, and the columns must exist first, because their count drives the field loop. The
     ''' owner stays disabled until FormClosed enables it again.
     ''' </summary>
-    Private Sub frmPesPadrao_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCadPesquisa_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The "explorer" theme gives the list the same look as Windows Explorer lists (uxtheme.dll: Windows only).
         If Environment.OSVersion.Platform = PlatformID.Win32NT Then SetWindowTheme(lvResultado.Handle, "explorer", Nothing)
         Me.Owner.Enabled = False
@@ -488,7 +488,7 @@ Public Class frmCadPesquisa
     ''' <summary>
     ''' A cleared selection tells the caller that no row was picked.
     ''' </summary>
-    Private Sub frmPesPadrao_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmCadPesquisa_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         If pblnDeuUmDuploClique = False Then
             lvResultado.SelectedItems.Clear()
         End If

@@ -6,7 +6,7 @@ Public Class frmRelAdicoesPorOrdem
 
     Public pstrTipoDeRelatorio As String
 
-    Private Sub frmRelBalanceteMensal_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmRelAdicoesPorOrdem_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         ElseIf e.Control And e.KeyCode = Keys.P Then
@@ -14,7 +14,7 @@ Public Class frmRelAdicoesPorOrdem
         End If
     End Sub
 
-    Private Sub frmRelBalanceteMensal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRelAdicoesPorOrdem_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         dtpMesAnoInicio.Value = DateSerial(CInt(pstrAnoContabil), CInt(pstrMesContabil), 1)
         If pstrTipoDeRelatorio = "Adição" Then
             Me.Text = "Relatório de adições por ordem"

@@ -11,7 +11,7 @@ Public Class frmRelConferenciaCusto
     Private pstrMesContabil As String = getConfig("MES_CONTABIL", "")
     Private pstrAnoContabil As String = getConfig("ANO_CONTABIL", "")
 
-    Private Sub frmRelBalanceteMensal_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmRelConferenciaCusto_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         '-------------------------------------
         'Rotina para capturar as teclas de funçao
         '
@@ -22,7 +22,7 @@ Public Class frmRelConferenciaCusto
         End If
     End Sub
 
-    Private Sub frmRelBalanceteMensal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRelConferenciaCusto_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Both pickers start at the configured accounting month. CInt requires MES_CONTABIL and
         ' ANO_CONTABIL to hold numbers.
         dtpDataInicial.Value = DateSerial(CInt(pstrAnoContabil), CInt(pstrMesContabil), 1)

@@ -20,7 +20,7 @@ Public Class frmRelCustoRP132
         End If
     End Sub
 
-    Private Sub frmRelBalanceteMensal_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmRelCustoRP132_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
 
             Me.Close()
@@ -29,7 +29,7 @@ Public Class frmRelCustoRP132
         End If
     End Sub
 
-    Private Sub frmRelBalanceteMensal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRelCustoRP132_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.dtpMesAno.Value = DateSerial(pstrAnoContabil, pstrMesContabil, 1)
     End Sub
 

@@ -24,7 +24,7 @@ Public Class frmRelEspelhoOrdem
         End If
     End Sub
 
-    Private Sub frmRelBalanceteMensal_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmRelEspelhoOrdem_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Windows.Forms.Keys.Escape Then
             Me.Close()
         ElseIf e.Control And e.KeyCode = Windows.Forms.Keys.P Then ' Imprimir
@@ -32,7 +32,7 @@ Public Class frmRelEspelhoOrdem
         End If
     End Sub
 
-    Private Sub frmRelBalanceteMensal_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRelEspelhoOrdem_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The default range is the current month, first day through last.
         Me.dtpDataInicial.Value = DateSerial(Now.Year, Now.Month, 1)
         Me.dtpDataFinal.Value = DateSerial(Now.Year, Now.Month, UltimoDiaMes(Now.Month, Now.Year))

@@ -28,7 +28,7 @@ Public Class frmRelMovimentacao
         End If
     End Sub
 
-    Private Sub frmRelBalanceteMensal_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmRelMovimentacao_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then 'Quando pressionado o tecla ESC 
             'Fechar o formulário 
             Me.Close()
@@ -37,7 +37,7 @@ Public Class frmRelMovimentacao
         End If
     End Sub
 
-    Private Sub frmRelBalanceteMensal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRelMovimentacao_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         dtpMesAno1.Value = DateSerial(pstrAnoContabil, pstrMesContabil, 1)
         dtpMesAno2.Value = DateSerial(pstrAnoContabil, pstrMesContabil, 1)
 

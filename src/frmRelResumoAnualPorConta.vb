@@ -11,7 +11,7 @@ Public Class frmRelResumoAnualPorConta
     Private pstrMesContabil As String = getConfig("MES_CONTABIL", "")
     Private pstrAnoContabil As String = getConfig("ANO_CONTABIL", "")
 
-    Private Sub frmRelBalanceteMensal_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmRelResumoAnualPorConta_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         ElseIf e.Control And e.KeyCode = Keys.P Then
@@ -19,7 +19,7 @@ Public Class frmRelResumoAnualPorConta
         End If
     End Sub
 
-    Private Sub frmRelBalanceteMensal_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRelResumoAnualPorConta_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The pickers show only MM/yyyy, so the day is irrelevant. The default range is January to
         ' December of the accounting year.
         dtpMesAno1.Value = DateSerial(pstrAnoContabil, 1, 1)

@@ -4,7 +4,7 @@ Public Class frmRelSlipContabil
     Private pstrMesContabil As String = getConfig("MES_CONTABIL", "")
     Private pstrAnoContabil As String = getConfig("ANO_CONTABIL", "")
 
-    Private Sub frmRelBalanceteMensal_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmRelSlipContabil_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         ElseIf e.Control And e.KeyCode = Keys.P Then
@@ -12,7 +12,7 @@ Public Class frmRelSlipContabil
         End If
     End Sub
 
-    Private Sub frmRelBalanceteMensal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRelSlipContabil_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         If IsNumeric(pstrAnoContabil) AndAlso IsNumeric(pstrMesContabil) Then
             dtpDataInicial.Value = DateSerial(CInt(pstrAnoContabil), CInt(pstrMesContabil), 1)

@@ -299,7 +299,7 @@ Partial Public Class frmUnitizacaoIndividual
 
 #Region "FORM"
 
-    Private Sub frmCadMaterial_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmUnitizacaoIndividual_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Carrega Forma de Cadastro
         cbxForma_cadast.Items.Add(New clsMeuItemData("I", "INDIVIDUAL"))
         cbxForma_cadast.Items.Add(New clsMeuItemData("M", "MASSA"))
