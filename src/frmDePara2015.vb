@@ -17,82 +17,82 @@ Public Class frmDePara2015
         Button1.Enabled = False
         Try
 
-        Dim lsCaminhoArquivoLog As String
-        ' Relative name with no folder, so the log lands in the process working directory. The
-        ' name has the form log_yyyyMMdd_HHmmss.txt.
-        lsCaminhoArquivoLog = "log_" & Format(Now, "yyyyMMdd") & "_" & Format(Now, "HHmmss") & ".txt"
+            Dim lsCaminhoArquivoLog As String
+            ' Relative name with no folder, so the log lands in the process working directory. The
+            ' name has the form log_yyyyMMdd_HHmmss.txt.
+            lsCaminhoArquivoLog = "log_" & Format(Now, "yyyyMMdd") & "_" & Format(Now, "HHmmss") & ".txt"
 
-        AddLog("Início da conversão", lsCaminhoArquivoLog)
+            AddLog("Início da conversão", lsCaminhoArquivoLog)
 
-        If IO.File.Exists(My.Application.Info.DirectoryPath & "\ctbdp\dp_" & LCase(strNomeEmpresa) & "_2015.dat") Then
-            AddLog("Arquivo \ctbdp\dp_" & LCase(strNomeEmpresa) & "_2015.dat encontrado", lsCaminhoArquivoLog)
+            If IO.File.Exists(My.Application.Info.DirectoryPath & "\ctbdp\dp_" & LCase(strNomeEmpresa) & "_2015.dat") Then
+                AddLog("Arquivo \ctbdp\dp_" & LCase(strNomeEmpresa) & "_2015.dat encontrado", lsCaminhoArquivoLog)
 
-            Dim lsSql As String = ""
-            Dim loRsConsultaAux As New ADODB.Recordset
+                Dim lsSql As String = ""
+                Dim loRsConsultaAux As New ADODB.Recordset
 
-            ' Each non-blank line must hold "old;new". A line without ";" makes Split(...)(1)
-            ' throw, and fields after the second are ignored.
-            Dim lsCsvLinhasDePara() As String = IO.File.ReadAllLines(My.Application.Info.DirectoryPath & "\ctbdp\dp_" & LCase(strNomeEmpresa) & "_2015.dat")
+                ' Each non-blank line must hold "old;new". A line without ";" makes Split(...)(1)
+                ' throw, and fields after the second are ignored.
+                Dim lsCsvLinhasDePara() As String = IO.File.ReadAllLines(My.Application.Info.DirectoryPath & "\ctbdp\dp_" & LCase(strNomeEmpresa) & "_2015.dat")
 
-            AddLog("Arquivo dp_" & LCase(strNomeEmpresa) & "_2015.dat carregado com sucesso", lsCaminhoArquivoLog)
+                AddLog("Arquivo dp_" & LCase(strNomeEmpresa) & "_2015.dat carregado com sucesso", lsCaminhoArquivoLog)
 
-            DePara("baixas_odd", "conta", "data", lsCsvLinhasDePara, lsCaminhoArquivoLog)
-            DePara("cad_classificacao_item", "cod_conta", "", lsCsvLinhasDePara, lsCaminhoArquivoLog)
-            ' Runs before cad_tipo_ordem is converted, so it compares old codes. Under SQL NOT IN
-            ' rules, a NULL cod_conta in cad_tipo_ordem makes this delete nothing.
-            Executar(("DELETE FROM cad_conta WHERE cod_conta NOT IN (SELECT cod_conta FROM cad_tipo_ordem GROUP BY cod_conta ORDER BY cod_conta) "))
-            ' Foreign key checks are off while cod_conta changes, so rows elsewhere that still
-            ' hold the old code do not block the update.
-            DePara("cad_conta", "cod_conta", "", lsCsvLinhasDePara, lsCaminhoArquivoLog, "", False)
-            DePara("cad_custo_contab", "cod_conta", "", lsCsvLinhasDePara, lsCaminhoArquivoLog)
-            DePara("cad_custo_contab_item", "conta", "", lsCsvLinhasDePara, lsCaminhoArquivoLog)
-            DePara("cad_material_unitizado", "conta", "data_imobilizacao", lsCsvLinhasDePara, lsCaminhoArquivoLog)
-            DePara("cad_material_unitizado", "conta_debito", "data_imobilizacao", lsCsvLinhasDePara, lsCaminhoArquivoLog)
-            DePara("cad_material_unitizado", "conta_credito", "data_imobilizacao", lsCsvLinhasDePara, lsCaminhoArquivoLog)
-            DePara("cad_ordem", "cod_conta", "dt_inicio", lsCsvLinhasDePara, lsCaminhoArquivoLog)
-            DePara("cad_tipo_ordem", "cod_conta", "", lsCsvLinhasDePara, lsCaminhoArquivoLog)
-            ' The criterion goes into both the SELECT and every UPDATE, so only active 'S'
-            ' accounts change.
-            DePara("ctb_plano_contas", "conta", "", lsCsvLinhasDePara, lsCaminhoArquivoLog, "`tipo` = 'S' AND `status` = 'ATIVA'")
-            DePara("lan_custo", "conta", "", lsCsvLinhasDePara, lsCaminhoArquivoLog)
-            ' Overload for lan_custo_item, which updates row by row by id instead of by code.
-            DePara(lsCsvLinhasDePara, lsCaminhoArquivoLog)
-            DePara("material_mov", "conta", "data", lsCsvLinhasDePara, lsCaminhoArquivoLog)
-            DePara("material_mov", "conta_debito", "data", lsCsvLinhasDePara, lsCaminhoArquivoLog)
-            DePara("material_mov", "conta_credito", "data", lsCsvLinhasDePara, lsCaminhoArquivoLog)
+                DePara("baixas_odd", "conta", "data", lsCsvLinhasDePara, lsCaminhoArquivoLog)
+                DePara("cad_classificacao_item", "cod_conta", "", lsCsvLinhasDePara, lsCaminhoArquivoLog)
+                ' Runs before cad_tipo_ordem is converted, so it compares old codes. Under SQL NOT IN
+                ' rules, a NULL cod_conta in cad_tipo_ordem makes this delete nothing.
+                Executar(("DELETE FROM cad_conta WHERE cod_conta NOT IN (SELECT cod_conta FROM cad_tipo_ordem GROUP BY cod_conta ORDER BY cod_conta) "))
+                ' Foreign key checks are off while cod_conta changes, so rows elsewhere that still
+                ' hold the old code do not block the update.
+                DePara("cad_conta", "cod_conta", "", lsCsvLinhasDePara, lsCaminhoArquivoLog, "", False)
+                DePara("cad_custo_contab", "cod_conta", "", lsCsvLinhasDePara, lsCaminhoArquivoLog)
+                DePara("cad_custo_contab_item", "conta", "", lsCsvLinhasDePara, lsCaminhoArquivoLog)
+                DePara("cad_material_unitizado", "conta", "data_imobilizacao", lsCsvLinhasDePara, lsCaminhoArquivoLog)
+                DePara("cad_material_unitizado", "conta_debito", "data_imobilizacao", lsCsvLinhasDePara, lsCaminhoArquivoLog)
+                DePara("cad_material_unitizado", "conta_credito", "data_imobilizacao", lsCsvLinhasDePara, lsCaminhoArquivoLog)
+                DePara("cad_ordem", "cod_conta", "dt_inicio", lsCsvLinhasDePara, lsCaminhoArquivoLog)
+                DePara("cad_tipo_ordem", "cod_conta", "", lsCsvLinhasDePara, lsCaminhoArquivoLog)
+                ' The criterion goes into both the SELECT and every UPDATE, so only active 'S'
+                ' accounts change.
+                DePara("ctb_plano_contas", "conta", "", lsCsvLinhasDePara, lsCaminhoArquivoLog, "`tipo` = 'S' AND `status` = 'ATIVA'")
+                DePara("lan_custo", "conta", "", lsCsvLinhasDePara, lsCaminhoArquivoLog)
+                ' Overload for lan_custo_item, which updates row by row by id instead of by code.
+                DePara(lsCsvLinhasDePara, lsCaminhoArquivoLog)
+                DePara("material_mov", "conta", "data", lsCsvLinhasDePara, lsCaminhoArquivoLog)
+                DePara("material_mov", "conta_debito", "data", lsCsvLinhasDePara, lsCaminhoArquivoLog)
+                DePara("material_mov", "conta_credito", "data", lsCsvLinhasDePara, lsCaminhoArquivoLog)
 
-            ' Runs after every conversion, so these fixed codes overwrite whatever the mapping
-            ' gave these orders. They are outside any START TRANSACTION issued here.
-            Select Case intIdEmpresa
+                ' Runs after every conversion, so these fixed codes overwrite whatever the mapping
+                ' gave these orders. They are outside any START TRANSACTION issued here.
+                Select Case intIdEmpresa
 
-                Case "204"
-                    lsSql = "UPDATE `cad_ordem` "
-                    lsSql &= "SET `cod_conta` = '1232.3.03.04' "
-                    lsSql &= "WHERE `id_ordem` IN(3175) "
+                    Case "204"
+                        lsSql = "UPDATE `cad_ordem` "
+                        lsSql &= "SET `cod_conta` = '1232.3.03.04' "
+                        lsSql &= "WHERE `id_ordem` IN(3175) "
 
-                    Executar(lsSql)
+                        Executar(lsSql)
 
-                    lsSql = "UPDATE `cad_ordem` "
-                    lsSql &= "SET `cod_conta` = '1232.3.03.09' "
-                    lsSql &= "WHERE `id_ordem` IN(3174, 3282, 3045, 3178) "
+                        lsSql = "UPDATE `cad_ordem` "
+                        lsSql &= "SET `cod_conta` = '1232.3.03.09' "
+                        lsSql &= "WHERE `id_ordem` IN(3174, 3282, 3045, 3178) "
 
-                    Executar(lsSql)
+                        Executar(lsSql)
 
-                    lsSql = "UPDATE `cad_ordem` "
-                    lsSql &= "SET `cod_conta` = '1119.2.01' "
-                    lsSql &= "WHERE `id_ordem` IN(2423) "
+                        lsSql = "UPDATE `cad_ordem` "
+                        lsSql &= "SET `cod_conta` = '1119.2.01' "
+                        lsSql &= "WHERE `id_ordem` IN(2423) "
 
-                    Executar(lsSql)
-            End Select
+                        Executar(lsSql)
+                End Select
 
-            AddLog("Fim da conversão", lsCaminhoArquivoLog)
+                AddLog("Fim da conversão", lsCaminhoArquivoLog)
 
-            MsgBox("Processo concluído!", MsgBoxStyle.Information)
-        Else
-            AddLog("Arquivo \ctbdp\dp_" & LCase(strNomeEmpresa) & "_2015.dat não encontrado", lsCaminhoArquivoLog)
-            AddLog("Fim da conversão", lsCaminhoArquivoLog)
-            MsgBox("O arquivo de/para não pôde ser localizado!", MsgBoxStyle.Exclamation)
-        End If
+                MsgBox("Processo concluído!", MsgBoxStyle.Information)
+            Else
+                AddLog("Arquivo \ctbdp\dp_" & LCase(strNomeEmpresa) & "_2015.dat não encontrado", lsCaminhoArquivoLog)
+                AddLog("Fim da conversão", lsCaminhoArquivoLog)
+                MsgBox("O arquivo de/para não pôde ser localizado!", MsgBoxStyle.Exclamation)
+            End If
 
         Finally
             loFormAguarde.Close()
@@ -136,63 +136,63 @@ Public Class frmDePara2015
         lsSql &= " ORDER BY 1 "
 
         Try
-        If Consultar(lsSql, loRs) Then
-            While Not loRs.EOF
-                Dim lbEncontrou As Boolean = False
-                Dim lsContaConvertida As String = loRs.Fields(0).Value.ToString
+            If Consultar(lsSql, loRs) Then
+                While Not loRs.EOF
+                    Dim lbEncontrou As Boolean = False
+                    Dim lsContaConvertida As String = loRs.Fields(0).Value.ToString
 
-                Dim de_para As StructDePara
-                For Each lsLinha As String In pCsvDePara
-                    If Trim(lsLinha) <> "" Then
-                        de_para = New StructDePara
-                        de_para.de = Split(lsLinha, ";")(0)
-                        de_para.para = Split(lsLinha, ";")(1)
+                    Dim de_para As StructDePara
+                    For Each lsLinha As String In pCsvDePara
+                        If Trim(lsLinha) <> "" Then
+                            de_para = New StructDePara
+                            de_para.de = Split(lsLinha, ";")(0)
+                            de_para.para = Split(lsLinha, ";")(1)
 
-                        If lsContaConvertida = de_para.de Then
-                            lbEncontrou = True
-                            lsSql = "UPDATE `" & pTabela & "` SET "
-                            lsSql &= "`" & pColunaConta & "` = '" & EscaparSql(de_para.para) & "' "
-                            lsSql &= "WHERE `" & pColunaConta & "` = '" & EscaparSql(lsContaConvertida) & "' "
-                            If pCriterioOpcional <> "" Then
-                                lsSql &= "AND " & pCriterioOpcional & " "
-                            End If
-                            If pColunaData <> "" Then
-                                ' Limits the UPDATE to the day of the current pair, written as
-                                ' yyyy-MM-dd, or to NULL dates when the pair has none.
-                                If IsDBNull(loRs.Fields(pColunaData).Value) Then
-                                    lsSql &= "AND `" & pColunaData & "` IS NULL "
+                            If lsContaConvertida = de_para.de Then
+                                lbEncontrou = True
+                                lsSql = "UPDATE `" & pTabela & "` SET "
+                                lsSql &= "`" & pColunaConta & "` = '" & EscaparSql(de_para.para) & "' "
+                                lsSql &= "WHERE `" & pColunaConta & "` = '" & EscaparSql(lsContaConvertida) & "' "
+                                If pCriterioOpcional <> "" Then
+                                    lsSql &= "AND " & pCriterioOpcional & " "
+                                End If
+                                If pColunaData <> "" Then
+                                    ' Limits the UPDATE to the day of the current pair, written as
+                                    ' yyyy-MM-dd, or to NULL dates when the pair has none.
+                                    If IsDBNull(loRs.Fields(pColunaData).Value) Then
+                                        lsSql &= "AND `" & pColunaData & "` IS NULL "
+                                    Else
+                                        lsSql &= "AND DATE(`" & pColunaData & "`) = '" & Format(loRs.Fields(pColunaData).Value, "yyyy-MM-dd") & "' "
+                                    End If
+                                End If
+
+                                ' Mid is 1-based. "1232.3.03.04" has "." at position 5, so such codes
+                                ' are never updated or reported, not just kept from erroring.
+                                If Mid(lsContaConvertida, 5, 1) = "." Then
+                                    ' Ignorar erro caso já tenha sido feito o De/Para de uma conta classificadora
                                 Else
-                                    lsSql &= "AND DATE(`" & pColunaData & "`) = '" & Format(loRs.Fields(pColunaData).Value, "yyyy-MM-dd") & "' "
+                                    If Not Executar(lsSql, False, , mensagem_erro) Then
+                                        AddLog("Erro ao atualizar a conta '" & lsContaConvertida & "': " & mensagem_erro, pCaminhoArquivoLog)
+                                    End If
                                 End If
-                            End If
 
-                            ' Mid is 1-based. "1232.3.03.04" has "." at position 5, so such codes
-                            ' are never updated or reported, not just kept from erroring.
-                            If Mid(lsContaConvertida, 5, 1) = "." Then
-                                ' Ignorar erro caso já tenha sido feito o De/Para de uma conta classificadora
-                            Else
-                                If Not Executar(lsSql, False, , mensagem_erro) Then
-                                    AddLog("Erro ao atualizar a conta '" & lsContaConvertida & "': " & mensagem_erro, pCaminhoArquivoLog)
-                                End If
+                                Exit For
                             End If
-
-                            Exit For
+                        End If
+                    Next
+                    If Mid(lsContaConvertida, 5, 1) = "." Then
+                        ' Ignorar erro caso já tenha sido feito o De/Para de uma conta classificadora
+                    Else
+                        If Not lbEncontrou Then
+                            AddLog("A conta correspondente à conta '" & lsContaConvertida & "' não foi encontrada", pCaminhoArquivoLog)
                         End If
                     End If
-                Next
-                If Mid(lsContaConvertida, 5, 1) = "." Then
-                    ' Ignorar erro caso já tenha sido feito o De/Para de uma conta classificadora
-                Else
-                    If Not lbEncontrou Then
-                        AddLog("A conta correspondente à conta '" & lsContaConvertida & "' não foi encontrada", pCaminhoArquivoLog)
-                    End If
-                End If
-                loRs.MoveNext()
-                ' Pumps messages so the wait form repaints during long loops.
-                My.Application.DoEvents()
-            End While
-            loRs.Close()
-        End If
+                    loRs.MoveNext()
+                    ' Pumps messages so the wait form repaints during long loops.
+                    My.Application.DoEvents()
+                End While
+                loRs.Close()
+            End If
         Catch
             Executar("ROLLBACK;")
             If FOREIGN_KEY_CHECKS = False Then
@@ -229,49 +229,49 @@ Public Class frmDePara2015
         lsSql &= "ORDER BY 1, 2 "
 
         Try
-        If Consultar(lsSql, loRs) Then
-            While Not loRs.EOF
-                Dim lbEncontrou As Boolean = False
-                Dim lsContaConvertida As String = loRs.Fields(0).Value.ToString
+            If Consultar(lsSql, loRs) Then
+                While Not loRs.EOF
+                    Dim lbEncontrou As Boolean = False
+                    Dim lsContaConvertida As String = loRs.Fields(0).Value.ToString
 
-                Dim de_para As StructDePara
-                For Each lsLinha As String In pCsvDePara
-                    If Trim(lsLinha) <> "" Then
-                        de_para = New StructDePara
-                        de_para.de = Split(lsLinha, ";")(0)
-                        de_para.para = Split(lsLinha, ";")(1)
+                    Dim de_para As StructDePara
+                    For Each lsLinha As String In pCsvDePara
+                        If Trim(lsLinha) <> "" Then
+                            de_para = New StructDePara
+                            de_para.de = Split(lsLinha, ";")(0)
+                            de_para.para = Split(lsLinha, ";")(1)
 
-                        If lsContaConvertida = de_para.de Then
-                            lbEncontrou = True
-                            lsSql = "UPDATE `lan_custo_item` SET "
-                            lsSql &= "`cod_conta_contab` = '" & EscaparSql(de_para.para) & "' "
-                            lsSql &= "WHERE `id_lan_custo_item` = '" & loRs.Fields("id_lan_custo_item").Value & "' "
+                            If lsContaConvertida = de_para.de Then
+                                lbEncontrou = True
+                                lsSql = "UPDATE `lan_custo_item` SET "
+                                lsSql &= "`cod_conta_contab` = '" & EscaparSql(de_para.para) & "' "
+                                lsSql &= "WHERE `id_lan_custo_item` = '" & loRs.Fields("id_lan_custo_item").Value & "' "
 
-                            If Mid(lsContaConvertida, 5, 1) = "." Then
-                                ' Ignorar erro caso já tenha sido feito o De/Para de uma conta classificadora
-                            Else
-                                If Not Executar(lsSql, False, , mensagem_erro) Then
-                                    AddLog("Erro ao atualizar a conta '" & lsContaConvertida & "': " & mensagem_erro, pCaminhoArquivoLog)
+                                If Mid(lsContaConvertida, 5, 1) = "." Then
+                                    ' Ignorar erro caso já tenha sido feito o De/Para de uma conta classificadora
+                                Else
+                                    If Not Executar(lsSql, False, , mensagem_erro) Then
+                                        AddLog("Erro ao atualizar a conta '" & lsContaConvertida & "': " & mensagem_erro, pCaminhoArquivoLog)
+                                    End If
                                 End If
-                            End If
 
-                            Exit For
+                                Exit For
+                            End If
+                        End If
+                    Next
+                    If Mid(lsContaConvertida, 5, 1) = "." Then
+                        ' Ignorar erro caso já tenha sido feito o De/Para de uma conta classificadora
+                    Else
+                        If Not lbEncontrou Then
+                            AddLog("A conta correspondente à conta '" & lsContaConvertida & "' não foi encontrada", pCaminhoArquivoLog)
                         End If
                     End If
-                Next
-                If Mid(lsContaConvertida, 5, 1) = "." Then
-                    ' Ignorar erro caso já tenha sido feito o De/Para de uma conta classificadora
-                Else
-                    If Not lbEncontrou Then
-                        AddLog("A conta correspondente à conta '" & lsContaConvertida & "' não foi encontrada", pCaminhoArquivoLog)
-                    End If
-                End If
 
-                loRs.MoveNext()
-                My.Application.DoEvents()
-            End While
-            loRs.Close()
-        End If
+                    loRs.MoveNext()
+                    My.Application.DoEvents()
+                End While
+                loRs.Close()
+            End If
         Catch
             Executar("ROLLBACK;")
             Throw

@@ -255,18 +255,18 @@ Partial Public Class frmUnitizacaoIndividual
                   "  AND c.cod_tipo_custo = '12' " & _
                   "  AND i.tipo = 'C'"
         If modMySQL.Consultar(pstrSQL, objRs, True, False) = True Then
-        With objRs
-            If .RecordCount > 0 Then
-                While Not .EOF
-                    conta = IIf(String.IsNullOrEmpty(.Fields("conta").Value.ToString()), "", .Fields("conta").Value.ToString)
-                    cbxCredito.Items.Add(conta)
-                    .MoveNext()
-                End While
-            Else
-                cbxCredito.Text = ""
-            End If
-            If .State = adStateOpen Then .Close()
-        End With
+            With objRs
+                If .RecordCount > 0 Then
+                    While Not .EOF
+                        conta = IIf(String.IsNullOrEmpty(.Fields("conta").Value.ToString()), "", .Fields("conta").Value.ToString)
+                        cbxCredito.Items.Add(conta)
+                        .MoveNext()
+                    End While
+                Else
+                    cbxCredito.Text = ""
+                End If
+                If .State = adStateOpen Then .Close()
+            End With
         End If
 
         ' When exactly one account is found, it is selected automatically. With several, the user
