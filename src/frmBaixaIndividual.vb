@@ -371,8 +371,9 @@ Public Class frmBaixaIndividual
 	End Sub
 
 	Private Sub txtId_tipo_uc_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCod_tipo_uc.LostFocus
-		If (Len(Trim(txtCod_tipo_uc.Text)) > 0) Then
-			BuscaDadosUC(txtCod_tipo_uc.Text)
+		Dim intCodigo As Integer
+		If (Len(Trim(txtCod_tipo_uc.Text)) > 0) AndAlso Integer.TryParse(txtCod_tipo_uc.Text, intCodigo) Then
+			BuscaDadosUC(intCodigo)
 		Else
 			txtDescri_uc.Text = ""
 			txtCod_tipo_bem.Text = ""
@@ -557,40 +558,45 @@ Public Class frmBaixaIndividual
 	End Sub
 
 	Private Sub txtA2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtA2.LostFocus
-		If (Len(Trim(txtA2.Text)) > 0) Then
-			BuscaDadosAtributos(txtA2.Text, "A2")
+		Dim intCodigo As Integer
+		If (Len(Trim(txtA2.Text)) > 0) AndAlso Integer.TryParse(txtA2.Text, intCodigo) Then
+			BuscaDadosAtributos(intCodigo, "A2")
 		Else
 			txtDescri_a2.Text = ""
 		End If
 	End Sub
 
 	Private Sub txtA3_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtA3.LostFocus
-		If (Len(Trim(txtA3.Text)) > 0) Then
-			BuscaDadosAtributos(txtA3.Text, "A3")
+		Dim intCodigo As Integer
+		If (Len(Trim(txtA3.Text)) > 0) AndAlso Integer.TryParse(txtA3.Text, intCodigo) Then
+			BuscaDadosAtributos(intCodigo, "A3")
 		Else
 			txtDescri_a3.Text = ""
 		End If
 	End Sub
 
 	Private Sub txtA4_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtA4.LostFocus
-		If (Len(Trim(txtA4.Text)) > 0) Then
-			BuscaDadosAtributos(txtA4.Text, "A4")
+		Dim intCodigo As Integer
+		If (Len(Trim(txtA4.Text)) > 0) AndAlso Integer.TryParse(txtA4.Text, intCodigo) Then
+			BuscaDadosAtributos(intCodigo, "A4")
 		Else
 			txtDescri_a4.Text = ""
 		End If
 	End Sub
 
 	Private Sub txtA5_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtA5.LostFocus
-		If (Len(Trim(txtA5.Text)) > 0) Then
-			BuscaDadosAtributos(txtA5.Text, "A5")
+		Dim intCodigo As Integer
+		If (Len(Trim(txtA5.Text)) > 0) AndAlso Integer.TryParse(txtA5.Text, intCodigo) Then
+			BuscaDadosAtributos(intCodigo, "A5")
 		Else
 			txtDescri_a5.Text = ""
 		End If
 	End Sub
 
 	Private Sub txtA6_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtA6.LostFocus
-		If (Len(Trim(txtA6.Text)) > 0) Then
-			BuscaDadosAtributos(txtA6.Text, "A6")
+		Dim intCodigo As Integer
+		If (Len(Trim(txtA6.Text)) > 0) AndAlso Integer.TryParse(txtA6.Text, intCodigo) Then
+			BuscaDadosAtributos(intCodigo, "A6")
 		Else
 			txtDescri_a6.Text = ""
 		End If

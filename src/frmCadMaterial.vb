@@ -544,7 +544,14 @@ Public Class frmCadMaterial
                     txtA6.Text = "" : txtDescri_a6.Text = "" : btPesA6.Enabled = False : txtA6.Enabled = False
                 Else
                     'Limpa os campos do tipo de UC
-                    txtDescri_uc.Text = ""
+                    Select Case astrTabela
+                        Case Is = "uc"
+                            txtDescri_uc.Text = ""
+                        Case Is = "uc2"
+                            txtDescri_uc2.Text = ""
+                        Case Is = "uc3"
+                            txtDescri_uc3.Text = ""
+                    End Select
                 End If
 
                 'Limpa os dados do tipo de bem
@@ -560,8 +567,9 @@ Public Class frmCadMaterial
     ''' Clearing the UC code also clears tipo de bem, since a tipo de bem is looked up under its UC.
     ''' </summary>
     Private Sub txtId_tipo_uc_LostFocus(sender As Object, e As System.EventArgs) Handles txtCod_tipo_uc.LostFocus
-        If Len(Trim(txtCod_tipo_uc.Text)) > 0 Then
-            BuscaDadosUC(txtCod_tipo_uc.Text, "uc")
+        Dim intCodigo As Integer
+        If Len(Trim(txtCod_tipo_uc.Text)) > 0 AndAlso Integer.TryParse(txtCod_tipo_uc.Text, intCodigo) Then
+            BuscaDadosUC(intCodigo, "uc")
         Else
             txtDescri_uc.Text = ""
             txtCod_tipo_bem.Text = ""
@@ -570,8 +578,9 @@ Public Class frmCadMaterial
     End Sub
 
     Private Sub txtId_tipo_uc2_LostFocus(sender As Object, e As System.EventArgs) Handles txtCod_tipo_uc2.LostFocus
-        If Len(Trim(txtCod_tipo_uc2.Text)) > 0 Then
-            BuscaDadosUC(txtCod_tipo_uc2.Text, "uc2")
+        Dim intCodigo As Integer
+        If Len(Trim(txtCod_tipo_uc2.Text)) > 0 AndAlso Integer.TryParse(txtCod_tipo_uc2.Text, intCodigo) Then
+            BuscaDadosUC(intCodigo, "uc2")
         Else
             txtDescri_uc2.Text = ""
             txtCod_tipo_bem.Text = ""
@@ -580,8 +589,9 @@ Public Class frmCadMaterial
     End Sub
 
     Private Sub txtId_tipo_uc3_LostFocus(sender As Object, e As System.EventArgs) Handles txtCod_tipo_uc3.LostFocus
-        If Len(Trim(txtCod_tipo_uc3.Text)) > 0 Then
-            BuscaDadosUC(txtCod_tipo_uc3.Text, "uc3")
+        Dim intCodigo As Integer
+        If Len(Trim(txtCod_tipo_uc3.Text)) > 0 AndAlso Integer.TryParse(txtCod_tipo_uc3.Text, intCodigo) Then
+            BuscaDadosUC(intCodigo, "uc3")
         Else
             txtDescri_uc3.Text = ""
             txtCod_tipo_bem.Text = ""
@@ -784,40 +794,45 @@ Public Class frmCadMaterial
     End Sub
 
     Private Sub txtA2_LostFocus(sender As Object, e As System.EventArgs) Handles txtA2.LostFocus
-        If Len(Trim(txtA2.Text)) > 0 Then
-            Call BuscaDadosAtributos(txtA2.Text, "A2")
+        Dim intCodigo As Integer
+        If Len(Trim(txtA2.Text)) > 0 AndAlso Integer.TryParse(txtA2.Text, intCodigo) Then
+            Call BuscaDadosAtributos(intCodigo, "A2")
         Else
             txtDescri_a2.Text = ""
         End If
     End Sub
 
     Private Sub txtA3_LostFocus(sender As Object, e As System.EventArgs) Handles txtA3.LostFocus
-        If Len(Trim(txtA3.Text)) > 0 Then
-            Call BuscaDadosAtributos(txtA3.Text, "A3")
+        Dim intCodigo As Integer
+        If Len(Trim(txtA3.Text)) > 0 AndAlso Integer.TryParse(txtA3.Text, intCodigo) Then
+            Call BuscaDadosAtributos(intCodigo, "A3")
         Else
             txtDescri_a3.Text = ""
         End If
     End Sub
 
     Private Sub txtA4_LostFocus(sender As Object, e As System.EventArgs) Handles txtA4.LostFocus
-        If Len(Trim(txtA4.Text)) > 0 Then
-            Call BuscaDadosAtributos(txtA4.Text, "A4")
+        Dim intCodigo As Integer
+        If Len(Trim(txtA4.Text)) > 0 AndAlso Integer.TryParse(txtA4.Text, intCodigo) Then
+            Call BuscaDadosAtributos(intCodigo, "A4")
         Else
             txtDescri_a4.Text = ""
         End If
     End Sub
 
     Private Sub txtA5_LostFocus(sender As Object, e As System.EventArgs) Handles txtA5.LostFocus
-        If Len(Trim(txtA5.Text)) > 0 Then
-            Call BuscaDadosAtributos(txtA5.Text, "A5")
+        Dim intCodigo As Integer
+        If Len(Trim(txtA5.Text)) > 0 AndAlso Integer.TryParse(txtA5.Text, intCodigo) Then
+            Call BuscaDadosAtributos(intCodigo, "A5")
         Else
             txtDescri_a5.Text = ""
         End If
     End Sub
 
     Private Sub txtA6_LostFocus(sender As Object, e As System.EventArgs) Handles txtA6.LostFocus
-        If Len(Trim(txtA6.Text)) > 0 Then
-            Call BuscaDadosAtributos(txtA6.Text, "A6")
+        Dim intCodigo As Integer
+        If Len(Trim(txtA6.Text)) > 0 AndAlso Integer.TryParse(txtA6.Text, intCodigo) Then
+            Call BuscaDadosAtributos(intCodigo, "A6")
         Else
             txtDescri_a6.Text = ""
         End If

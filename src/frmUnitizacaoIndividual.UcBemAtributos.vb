@@ -70,9 +70,9 @@ Partial Public Class frmUnitizacaoIndividual
     End Sub
 
     Private Sub txtId_tipo_uc_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCod_tipo_uc.LostFocus
-        If Len(Trim(Me.txtCod_tipo_uc.Text)) > 0 Then
-            ' The text is passed to an Integer parameter, so the field must hold a whole number.
-            BuscaDadosUC(Me.txtCod_tipo_uc.Text)
+        Dim intCodigo As Integer
+        If Len(Trim(Me.txtCod_tipo_uc.Text)) > 0 AndAlso Integer.TryParse(Me.txtCod_tipo_uc.Text, intCodigo) Then
+            BuscaDadosUC(intCodigo)
         Else
             Me.txtDescri_uc.Text = ""
             Me.txtCod_tipo_bem.Text = ""
@@ -465,42 +465,45 @@ Partial Public Class frmUnitizacaoIndividual
     End Sub
 
     Private Sub txtA2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtA2.LostFocus
-        If Len(Trim(Me.txtA2.Text)) > 0 Then
-            ' The code is passed to an Integer parameter, so the field must hold a whole number.
-            ' The same applies to A3 to A6.
-            BuscaDadosAtributos(Me.txtA2.Text, "A2")
+        Dim intCodigo As Integer
+        If Len(Trim(Me.txtA2.Text)) > 0 AndAlso Integer.TryParse(Me.txtA2.Text, intCodigo) Then
+            BuscaDadosAtributos(intCodigo, "A2")
         Else
             Me.txtDescri_a2.Text = ""
         End If
     End Sub
 
     Private Sub txtA3_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtA3.LostFocus
-        If Len(Trim(Me.txtA3.Text)) > 0 Then
-            BuscaDadosAtributos(Me.txtA3.Text, "A3")
+        Dim intCodigo As Integer
+        If Len(Trim(Me.txtA3.Text)) > 0 AndAlso Integer.TryParse(Me.txtA3.Text, intCodigo) Then
+            BuscaDadosAtributos(intCodigo, "A3")
         Else
             Me.txtDescri_a3.Text = ""
         End If
     End Sub
 
     Private Sub txtA4_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtA4.LostFocus
-        If Len(Trim(Me.txtA4.Text)) > 0 Then
-            BuscaDadosAtributos(Me.txtA4.Text, "A4")
+        Dim intCodigo As Integer
+        If Len(Trim(Me.txtA4.Text)) > 0 AndAlso Integer.TryParse(Me.txtA4.Text, intCodigo) Then
+            BuscaDadosAtributos(intCodigo, "A4")
         Else
             Me.txtDescri_a4.Text = ""
         End If
     End Sub
 
     Private Sub txtA5_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtA5.LostFocus
-        If Len(Trim(Me.txtA5.Text)) > 0 Then
-            BuscaDadosAtributos(Me.txtA5.Text, "A5")
+        Dim intCodigo As Integer
+        If Len(Trim(Me.txtA5.Text)) > 0 AndAlso Integer.TryParse(Me.txtA5.Text, intCodigo) Then
+            BuscaDadosAtributos(intCodigo, "A5")
         Else
             Me.txtDescri_a5.Text = ""
         End If
     End Sub
 
     Private Sub txtA6_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtA6.LostFocus
-        If Len(Trim(Me.txtA6.Text)) > 0 Then
-            BuscaDadosAtributos(Me.txtA6.Text, "A6")
+        Dim intCodigo As Integer
+        If Len(Trim(Me.txtA6.Text)) > 0 AndAlso Integer.TryParse(Me.txtA6.Text, intCodigo) Then
+            BuscaDadosAtributos(intCodigo, "A6")
         Else
             Me.txtDescri_a6.Text = ""
         End If
