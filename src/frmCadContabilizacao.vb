@@ -228,7 +228,7 @@ Public Class frmCadContabilizacao
         Executar(pstrSQL, True, 0, "")
 
         If Len(Trim(txtId.Text)) = 0 Then
-            If Consultar("SELECT MAX(id) as ultimo_id FROM cad_custo_contab", rs, True, False) Then
+            If Consultar("SELECT LAST_INSERT_ID() as ultimo_id", rs, True, False) Then
                 If rs.RecordCount > 0 Then
                     lngCustoContabID = IIf(String.IsNullOrEmpty(rs.Fields("ultimo_id").Value.ToString), 0, rs.Fields("ultimo_id").Value.ToString)
                 End If

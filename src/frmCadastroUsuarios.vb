@@ -129,8 +129,7 @@ Public Class frmCadastroUsuarios
                 'Identifica o último ID gerado na tabela de usuários
                 'para grava as permissões a serem concedidas a esse usuário
                 Dim rsLastId As New ADODB.Recordset
-                strSql = "SELECT MAX(`id`) AS `ultimoId` "
-                strSql &= "FROM `" & tabelaConfig & "`.`usuarios` "
+                strSql = "SELECT LAST_INSERT_ID() AS `ultimoId` "
                 If Consultar(strSql, rsLastId, True, False) Then
                     If rsLastId.RecordCount > 0 Then
                         'Gravar as permissões do usuário

@@ -375,8 +375,7 @@ Public Class frmLanRateio
 
             Executar(pstrSQL)
 
-            pstrSQL = "SELECT MAX(id_lan_custo) AS id_lan_custo " & _
-                        "FROM lan_custo"
+            pstrSQL = "SELECT LAST_INSERT_ID() AS id_lan_custo"
 
             If Consultar(pstrSQL, rsAux, True) Then
 

@@ -202,8 +202,7 @@ Public Class frmProJoa
                                         Executar(pstrSQL, True, 0, "")
 
                                         '1º Buscar qual é o ID do Ultimo lançamento efetuado.
-                                        pstrSQL = "SELECT MAX(id_lan_custo) AS id_lan_custo " & _
-                                                  "FROM lan_custo"
+                                        pstrSQL = "SELECT LAST_INSERT_ID() AS id_lan_custo"
 
                                         Consultar(pstrSQL, lrsLancamento, True, False)
 
