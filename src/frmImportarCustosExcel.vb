@@ -14,8 +14,7 @@ Public Class frmImportarCustosExcel
     End Sub
 
     Private Sub btPesquisar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btPesquisar.Click
-        ofd.ShowDialog(Me)
-        txtDiretorio.Text = ofd.FileName
+        If ofd.ShowDialog(Me) = DialogResult.OK Then txtDiretorio.Text = ofd.FileName
     End Sub
 
     Private Sub Importar()
