@@ -204,7 +204,6 @@ Public Class frmCadContabilizacao
 
     Private Sub Salvar()
         Dim lngCustoContabID As Integer
-        Dim rs As Recordset = New Recordset
 
         If Len(Trim(txtId.Text)) = 0 Then
             pstrSQL = "INSERT INTO cad_custo_contab SET "
@@ -228,13 +227,7 @@ Public Class frmCadContabilizacao
         Executar(pstrSQL, True, 0, "")
 
         If Len(Trim(txtId.Text)) = 0 Then
-            If Consultar("SELECT LAST_INSERT_ID() as ultimo_id", rs, True, False) Then
-                If rs.RecordCount > 0 Then
-                    lngCustoContabID = IIf(String.IsNullOrEmpty(rs.Fields("ultimo_id").Value.ToString), 0, rs.Fields("ultimo_id").Value.ToString)
-                End If
-            End If
-
-            If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
+            lngCustoContabID = getLastInsertID("cad_custo_contab")
         Else
             lngCustoContabID = txtId.Text
         End If

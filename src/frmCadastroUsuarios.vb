@@ -128,14 +128,8 @@ Public Class frmCadastroUsuarios
                 Executar(strSql, True, 0, "")
                 'Identifica o último ID gerado na tabela de usuários
                 'para grava as permissões a serem concedidas a esse usuário
-                Dim rsLastId As New ADODB.Recordset
-                strSql = "SELECT LAST_INSERT_ID() AS `ultimoId` "
-                If Consultar(strSql, rsLastId, True, False) Then
-                    If rsLastId.RecordCount > 0 Then
-                        'Gravar as permissões do usuário
-                        GravarPermissoes(rsLastId.Fields("ultimoId").Value)
-                    End If
-                End If
+                'Gravar as permissões do usuário
+                GravarPermissoes(getLastInsertID("`" & tabelaConfig & "`.`usuarios`"))
             End If
         Else
             strSql = "UPDATE `" & tabelaConfig & "`.`usuarios` SET "

@@ -237,21 +237,7 @@ Public Class frmEncerramentoMensalODA
         '-------------------------------------------------------------------------------------------------------------------------------------
         'BUSCAR ID_LAN_CUSTO
         '-------------------------------------------------------------------------------------------------------------------------------------
-        pstrSQL = "SELECT id_lan_custo FROM lan_custo " & _
-                  "WHERE modelo_ordem = """ & TextoSql(gstrModeloOrdem) & """ " & _
-                  "  AND cod_ordem = """ & TextoSql(astrOrdem) & """ " & _
-                  "  AND sub_ordem = """ & TextoSql(astrSubOrdem) & """ " & _
-                  "  AND conta = """ & TextoSql(astrConta) & """ " & _
-                  "  AND cod_tipo_custo = """ & TextoSql(strTipoCusto) & """ " & _
-                  "  AND lancto_contab_custo = 1 " & _
-                  "  AND data = """ & TextoSql(pstrAnoContabil & "-" & pstrMesContabil & "-" & UltimoDiaMes(pstrMesContabil, pstrAnoContabil)) & """ " & _
-                  "ORDER BY id_lan_custo DESC LIMIT 1 "
-        If Consultar(pstrSQL, rec, True, False) Then
-            If rec.RecordCount > 0 Then
-                idLanCusto = IIf(String.IsNullOrEmpty(rec.Fields("id_lan_custo").Value.ToString), "1", rec.Fields("id_lan_custo").Value.ToString)
-            End If
-        End If
-        If rec.State = ADODB.ObjectStateEnum.adStateOpen Then rec.Close()
+        idLanCusto = getLastInsertID("lan_custo")
         If idLanCusto = 0 Then Exit Sub
 
         ' Accounts are looked up by order code, account, side and cost type. A side with no

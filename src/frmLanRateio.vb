@@ -335,7 +335,6 @@ Public Class frmLanRateio
 
     Private Sub Processar()
 
-        Dim rsAux As New ADODB.Recordset
         Dim intIndex As Integer, intDespesa As Integer, intCustoId As Integer, dblValor As Double
         Dim intConta As Integer, dblValorRateio As Double
         Dim strData As String
@@ -375,23 +374,7 @@ Public Class frmLanRateio
 
             Executar(pstrSQL)
 
-            pstrSQL = "SELECT LAST_INSERT_ID() AS id_lan_custo"
-
-            If Consultar(pstrSQL, rsAux, True) Then
-
-                With rsAux
-
-                    If .RecordCount > 0 Then
-
-                        intCustoId = IIf(String.IsNullOrEmpty(.Fields("id_lan_custo").Value.ToString()), "", .Fields("id_lan_custo").Value.ToString())
-
-                    End If
-
-                    If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
-
-                End With
-
-            End If
+            intCustoId = getLastInsertID("lan_custo")
 
             pstrSQL = "INSERT INTO lan_contabil " & _
             "SET id_custo = """ & _

@@ -202,19 +202,7 @@ Public Class frmProJoa
                                         Executar(pstrSQL, True, 0, "")
 
                                         '1º Buscar qual é o ID do Ultimo lançamento efetuado.
-                                        pstrSQL = "SELECT LAST_INSERT_ID() AS id_lan_custo"
-
-                                        Consultar(pstrSQL, lrsLancamento, True, False)
-
-                                        If lrsLancamento.RecordCount > 0 Then
-                                            lusId_custo = IIf(String.IsNullOrEmpty(lrsLancamento.Fields("id_lan_custo").Value.ToString), "0", lrsLancamento.Fields("id_lan_custo").Value.ToString)
-                                        End If
-
-                                        ' The recordset is closed here because the same object is
-                                        ' opened again for the next query.
-                                        If lrsLancamento.State = ADODB.ObjectStateEnum.adStateOpen Then
-                                            lrsLancamento.Close()
-                                        End If
+                                        lusId_custo = getLastInsertID("lan_custo")
 
                                         '2º Buscar o tipo de custo de acordo com o modelo ordem.
                                         pstrSQL = "SELECT i.tipo, i.conta AS cod_conta_contab " & _

@@ -330,21 +330,7 @@ Partial Public Class frmUnitizacaoIndividual
             Executar(pstrSQL, True, 0, "")
 
             ' PEGO O NÚMERO DO LANÇAMENTO CORRETO
-            pstrSQL = "SELECT id_lan_custo AS ultimo FROM lan_custo WHERE cod_ordem = """ & EscaparSQL(txtCod_ordem.Text) & """ " & _
-                      "  AND sub_ordem = """ & EscaparSQL(txtSub_ordem.Text) & """ " & _
-                      "  AND conta = """ & EscaparSQL(cbxConta.Text) & """ " & _
-                      "  AND cod_tipo_custo = '12' " & _
-                      "  AND MONTH(data) = """ & EscaparSQL(Mid(txtData_imob.Text, 4, 2)) & """ " & _
-                      "  AND YEAR(data) = """ & EscaparSQL(Microsoft.VisualBasic.Right(txtData_imob.Text, 4)) & """ " & _
-                      "  AND modelo_ordem = """ & EscaparSQL(modPrincipal.gstrModeloOrdem) & """ " & _
-                      "  AND id_usuario = """ & usuario.id & """ " & _
-                      "ORDER BY id_lan_custo DESC LIMIT 1 "
-            If modMySQL.Consultar(pstrSQL, objRs, True, False) = True Then
-                If objRs.RecordCount > 0 Then
-                    id_lan_custo = IIf(String.IsNullOrEmpty(objRs.Fields("ultimo").Value.ToString()), "1", objRs.Fields("ultimo").Value.ToString)
-                End If
-            End If
-            If objRs.State = adStateOpen Then objRs.Close()
+            id_lan_custo = getLastInsertID("lan_custo")
             If id_lan_custo = 0 Then Exit Sub
 
             ' -----------------------------------------------
