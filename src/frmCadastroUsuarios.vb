@@ -72,15 +72,15 @@ Public Class frmCadastroUsuarios
             Exit Sub
         End If
 
-        'Valida o preenchimento do campo Senha
-        If Trim(txtSenha.Text) = "" Then
+        'Valida o preenchimento do campo Senha (na alteração, em branco mantém a senha gravada)
+        If Trim(txtSenha.Text) = "" And Len(Trim(txtId.Text)) = 0 Then
             MsgBox("Por favor, digite a senha do usuário!", MsgBoxStyle.Exclamation)
             txtSenha.Focus()
             Exit Sub
         End If
 
         'Valida o preenchimento do campo Confirmação Senha
-        If Trim(txtConfirmacaoSenha.Text) = "" Then
+        If Trim(txtConfirmacaoSenha.Text) = "" And Trim(txtSenha.Text) <> "" Then
             MsgBox("Por favor, digite a confirmação de senha do usuário!", MsgBoxStyle.Exclamation)
             txtConfirmacaoSenha.Focus()
             Exit Sub
@@ -134,7 +134,7 @@ Public Class frmCadastroUsuarios
         Else
             strSql = "UPDATE `" & tabelaConfig & "`.`usuarios` SET "
             strSql &= "`nome` = '" & EscaparSql(txtNomeCompleto.Text) & "', "
-            strSql &= "`senha` = '" & EscaparSql(Crypt(txtSenha.Text)) & "', "
+            If Trim(txtSenha.Text) <> "" Then strSql &= "`senha` = '" & EscaparSql(Crypt(txtSenha.Text)) & "', "
             strSql &= "`perfil_menu` = " & Microsoft.VisualBasic.Left(cbPerfilMenu.Text, 2) & " "
             'Condição para atualizar o usuário escolhido através do ID
             strSql &= "WHERE `id` = " & txtId.Text & " "
@@ -175,8 +175,9 @@ Public Class frmCadastroUsuarios
                 txtId.Text = rsUsuario.Fields("id").Value
                 txtNomeCompleto.Text = rsUsuario.Fields("nome").Value
                 txtLogin.Text = rsUsuario.Fields("login").Value
-                txtSenha.Text = Crypt(rsUsuario.Fields("senha").Value)
-                txtConfirmacaoSenha.Text = Crypt(rsUsuario.Fields("senha").Value)
+                ' A senha gravada não vem para a tela: em branco, Salvar mantém a que existe.
+                txtSenha.Text = ""
+                txtConfirmacaoSenha.Text = ""
                 txtUltimoAcesso.Text = (rsUsuario.Fields("ultimo_acesso").Value).ToString
 
                 If IsDBNull(rsUsuario.Fields("perfil_menu").Value) Then

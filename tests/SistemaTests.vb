@@ -92,7 +92,8 @@ Public Class SistemaTests
         Assert.Equal(1, cp.lvResultado.Items.Count)
         EscolherCadPesquisa()
         Assert.Equal(CStr(id), u.txtId.Text)
-        Assert.Equal("s3nha", u.txtSenha.Text)
+        ' A senha gravada não vem para a tela; salvar com ela em branco a mantém (o login abaixo entra).
+        Assert.Equal("", u.txtSenha.Text)
         Assert.True(u.lvEmpresas.Items(0).Checked)
         Assert.False(u.lvEmpresas.Items(1).Checked)
         u.txtNomeCompleto.Text = "Ana Alterada"
