@@ -303,6 +303,8 @@ Public Class frmCadastroUsuarios
             btProcurar.PerformClick()
         ElseIf e.KeyCode = Keys.Enter Then
             SendKeys.Send("{TAB}")
+            ' Enter só passa ao próximo campo; suprimido, não chega ao KeyPress, que salvaria.
+            e.SuppressKeyPress = True
         End If
     End Sub
 

@@ -76,6 +76,11 @@ Public Class SistemaTests
         Dim u = Global.vida.My.MyProject.Forms.frmCadastroUsuarios
         u.btNovo.PerformClick()
         u.txtNomeCompleto.Text = "Ana Teste"
+        ' Enter passa ao próximo campo, sem tentar salvar.
+        Dim teclar = GetType(Control).GetMethod("ProcessKeyMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        teclar.Invoke(u.txtNomeCompleto, {Message.Create(u.txtNomeCompleto.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero)})
+        teclar.Invoke(u.txtNomeCompleto, {Message.Create(u.txtNomeCompleto.Handle, &H102, New IntPtr(13), IntPtr.Zero)})
+        Assert.DoesNotContain("Por favor, digite o login do usuário!", Mensagens)
         u.txtLogin.Text = "ana"
         u.txtSenha.Text = "s3nha"
         u.txtConfirmacaoSenha.Text = "s3nha"
