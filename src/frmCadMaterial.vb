@@ -132,10 +132,8 @@ Public Class frmCadMaterial
         Dim blnRetorno = MostrarCamposNaoPreenchidos()
 
         If blnRetorno Then
-            Call Salvar()
-            ' Salvar returns nothing, so this close happens even when Salvar stopped at the
-            ' duplicate check.
-            If quem_chama = "frmImportarMatAlmox" Then
+            ' The form closes only when Salvar saved; a duplicate keeps it open with the entry.
+            If Salvar() AndAlso quem_chama = "frmImportarMatAlmox" Then
                 Me.Close()
             End If
         End If
@@ -146,9 +144,9 @@ Public Class frmCadMaterial
 
     ''' <summary>
     ''' Saves the form as a new row when txtIdAuxiliar is empty, otherwise updates the row with that
-    ''' id_auxiliar.
+    ''' id_auxiliar. Returns False, saving nothing, when the material is already registered.
     ''' </summary>
-    Private Sub Salvar()
+    Private Function Salvar() As Boolean
 
         'Faz a verificação para impedir a substituição de um material já cadastrado
         Dim rstTemp As New ADODB.Recordset
@@ -170,7 +168,7 @@ Public Class frmCadMaterial
             If rstTemp.RecordCount > 0 Then
                 MsgBox("Material já cadastrado. Verifique os dados.", MsgBoxStyle.Exclamation, gstrTituloMensagem)
                 If rstTemp.State = ADODB.ObjectStateEnum.adStateOpen Then rstTemp.Close()
-                Exit Sub
+                Return False
             End If
         End If
         If rstTemp.State = ADODB.ObjectStateEnum.adStateOpen Then rstTemp.Close()
@@ -232,8 +230,9 @@ Public Class frmCadMaterial
             Call frmEncerramentoMensalODI.ListarMateriaisNaoClassificados()
             Me.Close()
         End If
+        Return True
 
-    End Sub
+    End Function
 
     Private Sub LimparCamposLocal()
 

@@ -158,6 +158,12 @@ Public Class AuxiliaresTests
         Assert.Equal("ARRUELA QUADRADA 38 MM", m.txtDescricao.Text)
         Assert.Equal(1, m.cbxTipo.SelectedIndex)
         m.txtCod_tipo_uc.Text = "295"
+        ' Id já cadastrado: recusado, a tela fica aberta com o que foi digitado.
+        Sql("INSERT INTO material (id, descricao, uc) VALUES (20006, 'OUTRA', 0)")
+        m.btSalvar.PerformClick()
+        Assert.Contains("Material já cadastrado. Verifique os dados.", Mensagens)
+        Assert.True(m.Visible)
+        Sql("DELETE FROM material WHERE id = 20006")
         m.btSalvar.PerformClick()
         Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM material WHERE id = 20006 AND uc = 0 AND unidade = 'PC'")))
         Assert.True(f.Enabled)
