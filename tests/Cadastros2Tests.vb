@@ -115,6 +115,12 @@ Public Class Cadastros2Tests
         f.btPesTipoUC.PerformClick()
         EscolherCadPesquisa(0, "345")
         Assert.Equal("POSTE", f.txtDescri_uc.Text)
+        f.txtCod_tipo_uc2.Text = "345"
+        SairDoCampo(f.txtCod_tipo_uc2)
+        f.txtCod_tipo_uc2.Text = "999"
+        SairDoCampo(f.txtCod_tipo_uc2)
+        Assert.Equal("POSTE|", f.txtDescri_uc.Text & "|" & f.txtDescri_uc2.Text)
+        f.txtCod_tipo_uc2.Text = ""
         f.btPesTipoBem.PerformClick()
         EscolherCadPesquisa(1, "1")
         Assert.Equal("POSTE DE CONCRETO", f.txtDescri_bem.Text)
