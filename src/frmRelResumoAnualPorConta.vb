@@ -54,6 +54,9 @@ Public Class frmRelResumoAnualPorConta
                         objRpt.Load(Application.StartupPath & "\rel\relResumoAnualPorConta.rpt")
                     Catch ex As Exception
                         MsgBox("Não foi possível localizar o arquivo!" & Application.StartupPath & "\rel\relResumoAnualPorConta.rpt", MsgBoxStyle.Critical)
+                        If .State = ADODB.ObjectStateEnum.adStateOpen Then .Close()
+                        Me.Enabled = True
+                        frmAguarde.Close()
                         Exit Sub
                     End Try
 

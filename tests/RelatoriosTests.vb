@@ -125,6 +125,17 @@ Public Class RelatoriosTests
         Dim r = rpt.Dados.Rows(0)
         Assert.Equal({"03", "2031", "50", "50", "0", "250"}, {r("mes"), r("ano"), r("3").ToString, r("debito").ToString, r("credito").ToString, r("atual").ToString})
         Assert.Equal("ODI", rpt.Parametros("p_modelo_ordem"))
+        ' Sem o arquivo do relatório: avisa e a tela volta a responder.
+        Dim arquivo = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "rel", "relResumoAnualPorConta.rpt")
+        IO.File.Move(arquivo, arquivo & ".x")
+        Try
+            f.btImprimir.PerformClick()
+        Finally
+            IO.File.Move(arquivo & ".x", arquivo)
+        End Try
+        Assert.Contains(Mensagens, Function(m) m.StartsWith("Não foi possível localizar o arquivo!"))
+        Assert.True(f.Enabled)
+        Assert.False(Application.OpenForms.OfType(Of frmAguarde)().Any())
         f.Close()
     End Sub
 
