@@ -72,6 +72,8 @@ Partial Public Class frmUnitizacaoIndividual
         ValidarCampoObrigatorio(txtSub_ordem, "Sub Ordem deve ser informada", "")
         ValidarCampoObrigatorio(cbxConta, "Conta deve ser informada", "")
         ValidarCampoObrigatorio(txtDocto, "Documento deve ser informado", "")
+        ' Quantidade que não é número conta como não informada.
+        If Not IsNumeric(txtQtdade.Text) Then txtQtdade.Text = ""
         ValidarCampoObrigatorio(txtQtdade, "Quantidade deve ser informada", ".,")
         ValidarCampoObrigatorio(txtValor, "Valor deve ser informado", "")
         ValidarCampoObrigatorio(txtData_imob, "Data de imobilização deve ser informada", "/")
@@ -81,6 +83,7 @@ Partial Public Class frmUnitizacaoIndividual
         ValidarCampoObrigatorio(txtLocalizacao, "Localização deve ser informada", "")
         ValidarCampoObrigatorio(cbxDebito, "Contabilização de débito não encontrada", "")
         ValidarCampoObrigatorio(cbxCredito, "Contabilização de crédito não encontrada", "")
+        ValidarCampoObrigatorio(cbxForma_cadast, "Forma de cadastro deve ser informada", "")
         ' The asset number is required only when the first registration type is selected.
         If (cbxForma_cadast.SelectedIndex = 0) Then
             ValidarCampoObrigatorio(txtNum_patrimonial, "Número patrimonial deve ser informado", "")

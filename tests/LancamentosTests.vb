@@ -145,6 +145,12 @@ Public Class LancamentosTests
         f.btSalvar.PerformClick()
         Assert.True(Mensagens.Any(Function(m) m.Contains("Documento deve ser informado")))
         f.txtDocto.Text = "NF-78"
+        f.txtQtdade.Text = "abc"
+        f.cbxForma_cadast.SelectedIndex = -1
+        f.btSalvar.PerformClick()
+        Assert.True(Mensagens.Any(Function(m) m.Contains("Quantidade deve ser informada") AndAlso m.Contains("Forma de cadastro deve ser informada")))
+        f.txtQtdade.Text = "1,00"
+        f.cbxForma_cadast.SelectedIndex = 0
         f.txtNum_patrimonial.Text = "PAT-000101"
         Resposta = DialogResult.No
         f.btSalvar.PerformClick()
