@@ -419,16 +419,22 @@ Partial Public Class frmUnitizacaoIndividual
 
         ' The catalogue is replaced wholesale: every row is deleted, then all rows of cad_uar in
         ' the integration database are copied. SELECT * requires both tables to have the same
-        ' columns in the same order.
+        ' columns in the same order. Both run in one transaction: a failed copy rolls the
+        ' delete back, and OPTIMIZE, which commits, comes after.
+        Executar("START TRANSACTION;")
         pstrSQL = "DELETE FROM vida.cad_uar"
-        Executar(pstrSQL, True, 0, "")
-
-        pstrSQL = "OPTIMIZE TABLE vida.cad_uar"
         Executar(pstrSQL, True, 0, "")
 
         ' Backticks in the database name are doubled so it stays one quoted identifier; for
         ' example db`x becomes `db``x`.
         pstrSQL = "INSERT INTO vida.cad_uar SELECT * FROM `" & Replace(base, "`", "``") & "`.cad_uar "
+        If Executar(pstrSQL, True, 0, "") Then
+            Executar("COMMIT;")
+        Else
+            Executar("ROLLBACK;")
+        End If
+
+        pstrSQL = "OPTIMIZE TABLE vida.cad_uar"
         Executar(pstrSQL, True, 0, "")
 
         Me.Enabled = True

@@ -190,6 +190,11 @@ Public Class LancamentosTests
         f.btAtualizarUAR.PerformClick()
         Assert.Empty(Mensagens)
         Assert.Equal("5|MEDIÇÃO INDIRETA", Texto("SELECT CONCAT_WS('|', COUNT(*), MAX(IF(id_uar = 2, descricao, NULL))) FROM vida.cad_uar"))
+        ' Cópia que falha (banco do imob sem a tabela) não apaga o catálogo.
+        Sql("UPDATE config SET valor = 'sem_imob' WHERE chave = 'integracao.bd.imob'")
+        f.btAtualizarUAR.PerformClick()
+        Assert.Contains(Mensagens, Function(m) m.StartsWith("Erro ao executar a expressão SQL"))
+        Assert.Equal(5L, CLng(Valor("SELECT COUNT(*) FROM vida.cad_uar")))
         f.Close()
     End Sub
 
