@@ -82,6 +82,8 @@ Public Class frmBaixaIndividual
            ValidarCampoObrigatorio(txtCod_ordem, "Código da ordem deve ser informada ", "")
 		ValidarCampoObrigatorio(txtSub_ordem, "Sub Ordem deve ser informada", "")
            ValidarCampoObrigatorio(cbxConta, "Conta deve ser informada", "")
+		' Quantidade que não é número conta como não informada.
+		If Not IsNumeric(txtQtdade.Text) Then txtQtdade.Text = ""
 		ValidarCampoObrigatorio(txtQtdade, "Quantidade deve ser informada", ".,")
 		ValidarCampoObrigatorio(txtCod_tipo_uc, "Tipo de UC deve ser informado", "")
 		ValidarCampoObrigatorio(txtCod_tipo_bem, "Tipo de Bem deve ser informado", "")

@@ -205,6 +205,10 @@ Public Class LancamentosTests
     <Fact> Public Sub Baixa_BemDoImob_GravaAchaEExclui()
         Entrar()
         Dim f = AbrirBaixa("PAT-000102")
+        f.txtQtdade.Text = "abc"
+        f.btSalvar.PerformClick()
+        Assert.Contains(Mensagens, Function(m) m.Contains("Quantidade deve ser informada"))
+        f.txtQtdade.Text = "2,00"
         f.btSalvar.PerformClick()
         Assert.Equal("REG-2019-0002|10001|0001|1232.1.01|2.0000|295|MEDIDOR|1|MEDIDOR ELETRÔNICO|1|12|2026", _
                      Texto("SELECT CONCAT_WS('|', registro_imob, cod_ordem, sub_ordem, conta, qtdade, tipo_uc, descricao_uc, tipo_bem, descricao_bem, individual, mes, ano) FROM baixas_odd WHERE num_patrimonial = 'PAT-000102'"))
