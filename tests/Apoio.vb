@@ -144,7 +144,8 @@ Public Module Apoio
         Disparar(pCampo, "OnKeyDown", New KeyEventArgs(pTecla))
     End Sub
 
-    Private Sub Disparar(ByVal pControle As Control, ByVal pMetodo As String, ByVal e As EventArgs)
+    ''' <summary>Chama o método protegido do controle (ex.: OnLostFocus, ou ProcessKeyMessage com uma Message).</summary>
+    Public Sub Disparar(ByVal pControle As Control, ByVal pMetodo As String, ByVal e As Object)
         GetType(Control).GetMethod(pMetodo, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(pControle, {e})
     End Sub
 End Module

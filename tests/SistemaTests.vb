@@ -77,9 +77,8 @@ Public Class SistemaTests
         u.btNovo.PerformClick()
         u.txtNomeCompleto.Text = "Ana Teste"
         ' Enter passa ao próximo campo, sem tentar salvar.
-        Dim teclar = GetType(Control).GetMethod("ProcessKeyMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        teclar.Invoke(u.txtNomeCompleto, {Message.Create(u.txtNomeCompleto.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero)})
-        teclar.Invoke(u.txtNomeCompleto, {Message.Create(u.txtNomeCompleto.Handle, &H102, New IntPtr(13), IntPtr.Zero)})
+        Disparar(u.txtNomeCompleto, "ProcessKeyMessage", Message.Create(u.txtNomeCompleto.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero))
+        Disparar(u.txtNomeCompleto, "ProcessKeyMessage", Message.Create(u.txtNomeCompleto.Handle, &H102, New IntPtr(13), IntPtr.Zero))
         Assert.DoesNotContain("Por favor, digite o login do usuário!", Mensagens)
         u.txtLogin.Text = "ana"
         u.txtSenha.Text = "s3nha"
