@@ -365,7 +365,6 @@ Public Class frmEncerramentoMensalODA
             ' After the message, the function ends without a Return, so it yields 0. The caller
             ' then treats the order as having a zero balance.
             MsgBox("Erro ao buscar saldo da Ordem: " & astrOrdem & "  Sub-Ordem: " & astrSubOrdem & ". Verifique!", MsgBoxStyle.Critical, gstrTituloMensagem)
-            If rec.State = ADODB.ObjectStateEnum.adStateOpen Then rec.Close()
 
         End If
         If rec.State = ADODB.ObjectStateEnum.adStateOpen Then rec.Close()
